@@ -146,6 +146,20 @@ Partial Public Class UserDGV
 
 #Region "Drag and Drop"
 
+    ''' <summary>
+    ''' Records the row under the pointer and a drag box around it: a drag starts once the pointer
+    ''' leaves the box. Off a row the box is empty, so no row drag starts.
+    ''' </summary>
+    Private Sub dataGridView1_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs)
+        rowIndexSrc = DataGridView1.HitTest(e.X, e.Y).RowIndex
+        If rowIndexSrc >= 0 Then
+            Dim dragSize As Size = SystemInformation.DragSize
+            dragBoxSrc = New Rectangle(New Point(e.X - dragSize.Width \ 2, e.Y - dragSize.Height \ 2), dragSize)
+        Else
+            dragBoxSrc = Rectangle.Empty
+        End If
+    End Sub
+
     Private Function IsCellOrRowHeader(ByVal x As Integer, ByVal y As Integer) As Boolean
         Select Case DataGridView1.HitTest(x, y).Type
             Case DataGridViewHitTestType.Cell, DataGridViewHitTestType.RowHeader

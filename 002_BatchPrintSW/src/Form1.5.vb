@@ -577,4 +577,8 @@ Partial Public Class Form1
         Me.txtFileCountBeforeRestartSW.Text = frm.txtFileCountBeforeRestartSW.Text
     End Sub
 
+    Private Sub btnStartBatch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnStartBatch.Click
+        Throw New NotImplementedException
+    End Sub
+
 End Class

@@ -9,7 +9,6 @@ Imports GrowlApp
 Imports Ionic.Zip
 
 Imports Base
-Imports Base.clsLogToFile.Title
 
 
 Partial Public Class Form1
@@ -410,7 +409,7 @@ Partial Public Class Form1
     Private Function GetBarCodeBitmap() As Bitmap
         Try
             If Not cboBarCodes_Type.SelectedValue Is Nothing AndAlso txtBarCodes_Text_to_encode.Text <> "" Then
-                Dim oWriter As ZXing.IBarcodeWriter = New ZXing.BarcodeWriter() With {.Format = CType(cboBarCodes_Type.SelectedValue, ZXing.BarcodeFormat)}
+                Dim oWriter As ZXing.BarcodeWriter = New ZXing.BarcodeWriter() With {.Format = CType(cboBarCodes_Type.SelectedValue, ZXing.BarcodeFormat)}
                 Dim bm As Bitmap = oWriter.Write(txtBarCodes_Text_to_encode.Text)
                 Dim bm2 As New Bitmap(bm)
                 lblBarCodes_Error.Text = ""

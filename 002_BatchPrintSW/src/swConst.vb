@@ -1186,4 +1186,25 @@ Module swConst
 
 #End Region
 
+#Region " enum swDocumentTypes_e "
+    ''' <summary>
+    ''' The document type that OpenDoc6 is asked to open, by file extension.
+    ''' </summary>
+    Public Const swDocPART As Integer = 1
+    Public Const swDocASSEMBLY As Integer = 2
+    Public Const swDocDRAWING As Integer = 3
+
+#End Region
+
+#Region " enum swDocumentOrientation "
+    ''' <summary>
+    ''' The sheet orientation for printing; the print batch passes 1 for landscape, 2 for portrait.
+    ''' </summary>
+    Public Enum swDocumentOrientation
+        swDocLANDSCAPE = 1
+        swDocPORTRAIT = 2
+    End Enum
+
+#End Region
+
 End Module

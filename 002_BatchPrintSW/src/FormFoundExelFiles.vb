@@ -1,0 +1,3 @@
+Public Class FormFoundExelFiles
+    Inherits System.Windows.Forms.Form
+End Class

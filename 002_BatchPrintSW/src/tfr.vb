@@ -1,0 +1,3 @@
+Public Class tfr
+    Inherits System.Windows.Forms.Form
+End Class
