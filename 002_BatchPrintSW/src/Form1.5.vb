@@ -577,8 +577,174 @@ Partial Public Class Form1
         Me.txtFileCountBeforeRestartSW.Text = frm.txtFileCountBeforeRestartSW.Text
     End Sub
 
+    ''' <summary>
+    ''' Builds the file list from the selected Files Selection tab, hands the action's settings to
+    ''' the batch, locks the window with Exit turned into Cancel and runs the selected action. On
+    ''' "Load List from Excel Auto" it only starts the folder watch (Timer1), which Cancel stops.
+    ''' </summary>
     Private Sub btnStartBatch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnStartBatch.Click
-        Throw New NotImplementedException
+        Dim dt As DataTable = Nothing
+        Dim sFileTab As String = Me.tabFileSelection.SelectedTab.Text
+        Dim sAction As String = Me.tabAction.SelectedTab.Text
+
+        Me.ToolStripStatusLabel1.Text = "Please wait!"
+        Me.ToolStripStatusLabel1.ForeColor = Color.White
+        Me.ToolStripStatusLabel1.BackColor = Color.Red
+        Application.DoEvents()
+
+        If sFileTab = "Load List from Excel Auto" Then
+            DisableInterface()
+            Me.btnExit.Enabled = True
+            Me.btnExit.Text = "Cancel"
+            Me.ToolStripStatusLabel1.Text = "Waiting for Excel files..."
+            Timer1.Start()
+            Exit Sub
+        End If
+
+        ' Every action but Zip drives SolidWorks, and so do the tabs that list its documents.
+        If sAction <> "Zip" OrElse sFileTab = "All Open Documents" OrElse sFileTab = "Active Document" Then
+            If Not m_cBatch.Get_SW(m_iYearVersion, True) AndAlso Not m_cBatch.CreateSW(m_iYearVersion, True) Then
+                MsgBox("Cannot connect to SolidWorks " & m_iYearVersion.ToString & "!" & vbNewLine & "Please verify that the Batch Print SW version matches the SolidWorks version you use. If not, download the correct version of Batch Print SW from our website: www.britevio.example")
+                ResetInterface()
+                Exit Sub
+            End If
+        End If
+
+        Select Case sFileTab
+            Case "Drag and Drop"
+                dt = GridToFileTable(UserDGV_DragDrop.DataGridView1, "")
+            Case "Load List from Excel"
+                dt = ReadCellsFromExcelFile()
+            Case "Search Folder"
+                dt = GridToFileTable(UserDGV1_SearchFolders.DataGridView1, "")
+            Case "All Open Documents"
+                dt = m_cBatch.GetAllOpenDocumentFullNames()
+            Case "Active Document"
+                If Not m_cBatch.SetActiveModelDoc() Then
+                    MsgBox("There is no document to process!")
+                    ResetInterface()
+                    Exit Sub
+                End If
+                dt = New DataTable
+                dt.Columns.Add("Path and File Name", GetType(String))
+                dt.Rows.Add(m_cBatch.GetActiveDocumentFullName)
+            Case "Dependents"
+                UserDGV_FileSelection_Dependents.DataGridView1.EndEdit()
+                dt = GridToFileTable(UserDGV_FileSelection_Dependents.DataGridView1, "Sel.")
+        End Select
+        If dt Is Nothing Then
+            ResetInterface()
+            Exit Sub
+        End If
+
+        m_cBatch.dtFiles = dt
+        m_cBatch.sPrinterName = lstPlotDevices.Text
+        m_cBatch.sPaperName = lstMediaSizes.Text
+        m_cBatch.bUseSizeSavedInDoc = chkUseSizeSavedInDoc.Checked
+        m_cBatch.bScaleToFit = chkScaleToFit.Checked
+        m_cBatch.dScale = Val(txtScale.Text)
+        m_cBatch.iNumberCopies = CInt(Val(txtNumberCopies.Text))
+        m_cBatch.m_cntrPrintSheetOptions = grpSheetOptions.Controls
+        m_cBatch.bSaveToCATIA = chkSaveToCATIA.Checked
+        m_cBatch.bSaveToDWG = chkExport_ToDWG.Checked
+        m_cBatch.bSaveToDXF = chkSaveToDXF.Checked
+        m_cBatch.bSaveToeDrawings = chkSaveToeDrawings.Checked
+        m_cBatch.bSaveToIGES = chkSaveToIGES.Checked
+        m_cBatch.bSaveToJPG = chkSaveToJPG.Checked
+        m_cBatch.bSaveToPDF = chkConvert_ToPDF.Checked
+        m_cBatch.bSaveToSTEP = chkSaveToSTEP.Checked
+        m_cBatch.bSaveToSTL = chkSaveToSTL.Checked
+        m_cBatch.bSaveToTIF = chkSaveToTIF.Checked
+        m_cBatch.bUseInitialFileLocationConvertion = radUseInitialFileLocationConvertion.Checked
+        m_cBatch.sConvertedFileLocation = txtConvertedFileLocation.Text
+        m_cBatch.bZipFilesIndividually = radZipFilesIndividually.Checked
+        m_cBatch.sZipFileName = txtZipFileName.Text
+        m_cBatch.sZipFileLocation = txtZipFileLocation.Text
+
+        DisableInterface()
+        Me.btnExit.Enabled = True
+        Me.btnExit.Text = "Cancel"
+        Me.tabFilesSelection_BatchResults.SelectTab("TabPage10")
+
+        Select Case sAction
+            Case "Print" : m_cBatch.StartBatchPrint(Me)
+            Case "Convert" : m_cBatch.StartBatchConvert(Me)
+            Case "Zip" : m_cBatch.StartBatchZip(Me)
+            Case "Replace Text"
+                Dim sFind() As String = {"", txtFindText.Text}
+                Dim sReplace() As String = {"", txtReplaceText.Text}
+                If radReplace_Text__Multiple_Pairs.Checked Then
+                    sFind = ExcelColumnToArray(txtReplace_Text__FindTextColumn.Text)
+                    sReplace = ExcelColumnToArray(txtReplace_Text__ReplaceTextColumn.Text)
+                End If
+                If sFind IsNot Nothing AndAlso sReplace IsNot Nothing Then m_cBatch.StartBatch_ReplaceText(Me, sFind, sReplace)
+            Case "Export Flat Pattern" : m_cBatch.StartBatch_ExportFlatPattern(Me)
+            Case "Save Config. As Files" : m_cBatch.StartBatch_SaveConfigurationsAsFiles(Me)
+            Case "Save Config. As Drawings" : m_cBatch.StartBatch_SaveConfigurationsAsDrawings(Me)
+            Case "View" : m_cBatch.StartBatch_SaveViewToImageFile(Me)
+            Case "List Dependents" : m_cBatch.StartBatch_ListDependents(Me)
+            Case "List Mass Properties" : m_cBatch.StartBatch_List_Mass_Properties(Me)
+            Case "Export BOM" : m_cBatch.StartBatch_Export_BOM(Me)
+            Case "Visibility" : m_cBatch.StartBatch_Visibility(Me)
+            Case "Notes" : m_cBatch.StartBatch_Notes()
+            Case "Generate Assembly"
+                Dim dtPartData As DataTable = ReadPartDataFromExcelFile()
+                If dtPartData IsNot Nothing Then m_cBatch.StartBatch_GenerateAssembly(Me, dtPartData)
+        End Select
+
+        If sFileTab = "Load List from Excel" Then MarkCellsInExcelFile(m_cBatch.dtFiles)
+        If sFileTab = "All Open Documents" AndAlso chkCloseAllFiles.Checked Then m_cBatch.CloseAllDocuments(False)
+
+        EnableInterface()
+        ResetInterface()
     End Sub
+
+    ''' <summary>
+    ''' The grid's paths as a file table with the one column "Path and File Name". With a tick
+    ''' column named, only the ticked rows are taken.
+    ''' </summary>
+    Private Function GridToFileTable(ByVal dgv As DataGridView, ByVal sTickColumn As String) As DataTable
+        Dim dt As New DataTable
+        dt.Columns.Add("Path and File Name", GetType(String))
+        For Each r As DataGridViewRow In dgv.Rows
+            If r.IsNewRow Then Continue For
+            If sTickColumn <> "" AndAlso Not CBool(IIf(IsDBNull(r.Cells(sTickColumn).Value) OrElse r.Cells(sTickColumn).Value Is Nothing, False, r.Cells(sTickColumn).Value)) Then Continue For
+            dt.Rows.Add(r.Cells("Path and File Name").Value.ToString)
+        Next
+        Return dt
+    End Function
+
+    ''' <summary>
+    ''' One column of the Replace Text workbook as the batch takes it: index 0 is left empty and the
+    ''' cells follow from index 1.
+    ''' </summary>
+    Private Function ExcelColumnToArray(ByVal sColumn As String) As String()
+        Dim dt As DataTable = clsExcel.ReadCellsFromExcelFile(txtReplace_Text__Select_Source_ExcelFile.Text, txtReplace_Text__SheetNumber.Text, sColumn, txtReplace_Text__StartAtRow.Text)
+        If dt Is Nothing Then Return Nothing
+        Dim sValues(dt.Rows.Count) As String
+        sValues(0) = ""
+        For i As Integer = 0 To dt.Rows.Count - 1
+            sValues(i + 1) = dt.Rows(i)(0).ToString
+        Next
+        Return sValues
+    End Function
+
+    ''' <summary>
+    ''' The Generate Assembly workbook from its first row: column A the part, B to D its position.
+    ''' The batch skips the rows before the start row itself.
+    ''' </summary>
+    Private Function ReadPartDataFromExcelFile() As DataTable
+        Dim dt As New DataTable
+        For Each sColumn As String In New String() {"A", "B", "C", "D"}
+            Dim dtColumn As DataTable = clsExcel.ReadCellsFromExcelFile(txtGenerate_Assembly__Select_Source_ExcelFile.Text, txtGenerate_Assembly__SheetNumber.Text, sColumn, "1")
+            If dtColumn Is Nothing Then Return Nothing
+            dt.Columns.Add(sColumn)
+            For i As Integer = 0 To dtColumn.Rows.Count - 1
+                If i >= dt.Rows.Count Then dt.Rows.Add()
+                dt.Rows(i)(sColumn) = dtColumn.Rows(i)(0)
+            Next
+        Next
+        Return dt
+    End Function
 
 End Class
