@@ -118,7 +118,7 @@ Public Class Note
     End Sub
 
     Friend Function ToText() As String
-        Return String.Join("|", New String() {m_sSheet, m_sView, m_sName, String.Join("~", m_lText.ToArray), m_sX, m_sY, Str(m_dAngle).Trim, If(m_bVisible, "1", "0"), If(m_bBalloon, "1", "0")})
+        Return String.Join("|", New String() {m_sSheet, m_sView, m_sName, String.Join("~", m_lText.ToArray), m_sX, m_sY, Num(m_dAngle), If(m_bVisible, "1", "0"), If(m_bBalloon, "1", "0")})
     End Function
 
     Public Function GetNext() As Object
@@ -489,7 +489,7 @@ Public Class ModelDocExtension
         If PrintFileName <> "" Then
             File.WriteAllText(ModelDoc2.FullPath(PrintFileName), "Stand-in CAD plot" & vbLf & "Document: " & m_oDoc.m_sPath & vbLf & "Printer: " & Printer & vbLf &
                               "Pages: " & String.Join("; ", lPages.ToArray) & vbLf & "Orientation: " & If(oSetup.Orientation = 2, "Portrait", "Landscape") & vbLf &
-                              "Paper size: " & iPaperSize.ToString & vbLf & "Scale: " & If(oSetup.ScaleToFit, "Fit", Str(oSetup.Scale2).Trim & "%") & vbLf &
+                              "Paper size: " & iPaperSize.ToString & vbLf & "Scale: " & If(oSetup.ScaleToFit, "Fit", Num(oSetup.Scale2) & "%") & vbLf &
                               "Copies: " & NumCopies.ToString & vbLf & "Rebuilt: " & m_oDoc.m_bRebuilt.ToString & vbLf)
             Exit Sub
         End If
@@ -506,7 +506,7 @@ Public Class ModelDocExtension
             AddHandler oPrint.PrintPage, Sub(sender As Object, e As Drawing.Printing.PrintPageEventArgs)
                                              Using oFont As New Drawing.Font("Sans", 12)
                                                  e.Graphics.DrawRectangle(Drawing.Pens.Black, e.MarginBounds)
-                                                 e.Graphics.DrawString(m_oDoc.GetTitle & vbLf & lPages(iPage) & vbLf & "Scale: " & If(oSetup.ScaleToFit, "Fit", Str(oSetup.Scale2).Trim & "%"), oFont, Drawing.Brushes.Black, e.MarginBounds.Left + 10, e.MarginBounds.Top + 10)
+                                                 e.Graphics.DrawString(m_oDoc.GetTitle & vbLf & lPages(iPage) & vbLf & "Scale: " & If(oSetup.ScaleToFit, "Fit", Num(oSetup.Scale2) & "%"), oFont, Drawing.Brushes.Black, e.MarginBounds.Left + 10, e.MarginBounds.Top + 10)
                                              End Using
                                              iPage += 1
                                              e.HasMorePages = iPage < lPages.Count

@@ -100,7 +100,7 @@ Public Class ModelDoc2
         Dim lSheets As New List(Of Sheet)(m_lSheets)
         If m_oCurrentSheet IsNot Nothing Then lSheets.Remove(m_oCurrentSheet) : lSheets.Insert(0, m_oCurrentSheet)
         For Each oSheet As Sheet In lSheets
-            sb.Append("Sheet=" & oSheet.m_sName & "|" & Str(oSheet.m_dWidth).Trim & "|" & Str(oSheet.m_dHeight).Trim & vbLf)
+            sb.Append("Sheet=" & oSheet.m_sName & "|" & Num(oSheet.m_dWidth) & "|" & Num(oSheet.m_dHeight) & vbLf)
         Next
         For Each oView As View In m_lViews
             sb.Append("View=" & oView.m_sSheet & "|" & oView.m_sName & "|" & oView.m_sModel & "|" & oView.ReferencedConfiguration & vbLf)
@@ -123,7 +123,7 @@ Public Class ModelDoc2
         For Each a() As String In m_lBodies
             sb.Append("Body=" & String.Join("|", a) & vbLf)
         Next
-        If m_dThickness > 0 Then sb.Append("Thickness=" & Str(m_dThickness).Trim & vbLf)
+        If m_dThickness > 0 Then sb.Append("Thickness=" & Num(m_dThickness) & vbLf)
         For Each a() As String In m_lBom
             sb.Append("Bom=" & String.Join("|", a) & vbLf)
         Next
@@ -361,7 +361,7 @@ Public Class PartDoc
     Public Function ExportFlatPatternView(ByVal FilePath As String, ByVal Options As Integer) As Boolean
         If m_dThickness <= 0 Then Return False
         Dim sText As String = "Stand-in CAD export" & vbLf & "Document: " & m_sPath & vbLf & "Format: " & IO.Path.GetExtension(FilePath).ToUpper.TrimStart("."c) & " flat pattern" & vbLf &
-                              "Configuration: " & m_sActiveConfig & vbLf & "Thickness: " & Str(m_dThickness).Trim & vbLf & "Bend lines: " & If(Options <> 0, "removed", "kept") & vbLf
+                              "Configuration: " & m_sActiveConfig & vbLf & "Thickness: " & Num(m_dThickness) & vbLf & "Bend lines: " & If(Options <> 0, "removed", "kept") & vbLf
         Try
             File.WriteAllText(FullPath(FilePath), sText)
         Catch ex As Exception
@@ -414,7 +414,7 @@ Public Class DrawingDoc
     Friend Overrides Function PrintPages(ByVal iSheetNumber As Integer) As List(Of String)
         Dim lPages As New List(Of String)
         For i As Integer = 0 To m_lSheets.Count - 1
-            If iSheetNumber = 0 OrElse iSheetNumber = i + 1 Then lPages.Add(m_lSheets(i).m_sName & " (" & Str(m_lSheets(i).m_dWidth).Trim & " x " & Str(m_lSheets(i).m_dHeight).Trim & " m)")
+            If iSheetNumber = 0 OrElse iSheetNumber = i + 1 Then lPages.Add(m_lSheets(i).m_sName & " (" & Num(m_lSheets(i).m_dWidth) & " x " & Num(m_lSheets(i).m_dHeight) & " m)")
         Next
         Return lPages
     End Function

@@ -232,3 +232,12 @@ Public Class SldWorks24
     End Function
 
 End Class
+
+Friend Module StandInText
+
+    ''' <summary>A number as the document files write it: invariant, "." for decimals.</summary>
+    Friend Function Num(ByVal d As Double) As String
+        Return d.ToString(Globalization.CultureInfo.InvariantCulture)
+    End Function
+
+End Module
