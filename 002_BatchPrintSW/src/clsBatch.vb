@@ -324,11 +324,11 @@ Public Class clsBatch
       If oForm1.tabFileSelection.SelectedTab.Text <> "Active Document" Then
         If IO.File.Exists(m_dtFiles.Rows(lngRowCount).Item("Path and File Name").ToString) Then
           'Re-Start SolidWorks.
-          If CInt(oForm1.txtFileCountBeforeRestartSW.Text) = lngRowCount Then
+          If oForm1.txtFileCountBeforeRestartSW.Text <> "" AndAlso CInt(oForm1.txtFileCountBeforeRestartSW.Text) = lngRowCount Then
             ' The restart happens once per batch, just before the row whose zero-based index
-            ' equals the number in the box. A value of 5 restarts before the sixth file. CInt
-            ' throws if the box is not numeric. If the restart fails, the loop ends and the
-            ' remaining rows stay "Pending.".
+            ' equals the number in the box. A value of 5 restarts before the sixth file. An empty
+            ' box (the Options dialog never set it) restarts nothing. If the restart fails, the
+            ' loop ends and the remaining rows stay "Pending.".
             If Not RestartSW(oForm1.txtSWPath.Text, 2016) Then
               Exit For
             End If
@@ -524,7 +524,7 @@ Public Class clsBatch
       If oForm1.tabFileSelection.SelectedTab.Text <> "Active Document" Then
         If IO.File.Exists(m_dtFiles.Rows(lngRowCount).Item("Path and File Name").ToString) Then
           'Re-Start SolidWorks.
-          If CInt(oForm1.txtFileCountBeforeRestartSW.Text) = lngRowCount Then
+          If oForm1.txtFileCountBeforeRestartSW.Text <> "" AndAlso CInt(oForm1.txtFileCountBeforeRestartSW.Text) = lngRowCount Then
             If Not RestartSW(oForm1.txtSWPath.Text, 2016) Then
               Exit For
             End If

@@ -177,7 +177,7 @@ Partial Public Class clsSW_LateBind
         Dim warnings As Integer
         ' Extension is appended as is, so it must include the leading dot. For example,
         ' "C:\Out\Part1" and ".step" give "C:\Out\Part1.step".
-        Return m_swModelDoc.SaveAs4(CurrentPathNewFileName & Extension, swSaveAsVersion_e.swSaveAsCurrentVersion, 3, errors, warnings)
+        Return swModelDoc.SaveAs4(CurrentPathNewFileName & Extension, swSaveAsVersion_e.swSaveAsCurrentVersion, 3, errors, warnings)
     End Function
 
     Public Sub DeleteConfig(ByVal DocObj As Object)

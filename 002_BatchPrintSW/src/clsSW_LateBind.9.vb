@@ -71,9 +71,10 @@ Partial Public Class clsSW_LateBind
                 dtFiles_Results.Rows.Add(True, sPathAndFileName, "Pending.", m_swModelDoc.GetTitle, sPathAndFileName)
 
                 ' Dependents comes in groups of three, and only the first two items of each group
-                ' are read. An upper bound of 5 gives (5-1)/3 = 1.33, so i runs 0 and 1.
+                ' are read; each dependent's own path is the row's file for the batch. An upper
+                ' bound of 5 gives (5-1)/3 = 1.33, so i runs 0 and 1.
                 For i = 0 To ((UBound(Dependents, 1) - 1) / 3)
-                    dtFiles_Results.Rows.Add(True, sPathAndFileName, "Pending.", Dependents(3 * i), Dependents(3 * i + 1))
+                    dtFiles_Results.Rows.Add(True, Dependents(3 * i + 1), "Pending.", Dependents(3 * i), Dependents(3 * i + 1))
                 Next
             End If
 
