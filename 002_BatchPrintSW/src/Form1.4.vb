@@ -82,6 +82,8 @@ Partial Public Class Form1
             Dim dgvCellStyle As DataGridViewCellStyle = New DataGridViewCellStyle()
             ' One style instance is assigned to both grids, so changing it affects both.
             dgvCellStyle.SelectionBackColor = Color.SkyBlue
+            ' The link cells underline this font; Mono paints them only when the style names one.
+            dgvCellStyle.Font = Me.Font
 
             ' Create a DataGridView column Render Info
             Dim newCol1 As New DataGridViewLinkColumn

@@ -638,6 +638,8 @@ Public Class clsBatch
         Application.DoEvents()
 
         ArrayFiles(0) = dtFiles.Rows(lngRowCount).Item("Path and File Name").ToString
+        ' A fresh archive for each file, so each zip holds only its own file.
+        m_cIonicZip = New clsIonicZip
 
         ' Each zip is named after its source file. For example, C:\Jobs\P1.SLDPRT becomes P1.zip,
         ' and that name is appended to sZipFileLocation. An empty string from DoZip means success;
