@@ -81,23 +81,19 @@ Public Class clsMainFormSettings
     Private Shared Function GetValue(ByVal ctl As Control) As String
         If TypeOf ctl Is CheckBox Then Return CType(ctl, CheckBox).Checked.ToString
         If TypeOf ctl Is RadioButton Then Return CType(ctl, RadioButton).Checked.ToString
-        If TypeOf ctl Is ListControl Then Return If(CType(ctl, ListControl).SelectedIndex < 0, "", ctl.Text)
         Return ctl.Text
     End Function
 
+    ''' <summary>
+    ''' A list or combo box gets its text even while it has no items yet: the form fills the items
+    ''' later and selects the matching one by assigning the text again (lstPlotDevices.Text =
+    ''' lstPlotDevices.Text in Form1_Load).
+    ''' </summary>
     Private Shared Sub SetValue(ByVal ctl As Control, ByVal sValue As String)
         If TypeOf ctl Is CheckBox Then
             CType(ctl, CheckBox).Checked = CBool(sValue)
         ElseIf TypeOf ctl Is RadioButton Then
             CType(ctl, RadioButton).Checked = CBool(sValue)
-        ElseIf TypeOf ctl Is ListBox Then
-            Dim lst As ListBox = CType(ctl, ListBox)
-            Dim i As Integer = lst.FindStringExact(sValue)
-            If i >= 0 AndAlso lst.SelectionMode <> SelectionMode.None Then lst.SelectedIndex = i
-        ElseIf TypeOf ctl Is ComboBox Then
-            Dim cbo As ComboBox = CType(ctl, ComboBox)
-            Dim i As Integer = cbo.FindStringExact(sValue)
-            If i >= 0 Then cbo.SelectedIndex = i
         Else
             ctl.Text = sValue
         End If
