@@ -106,7 +106,7 @@ Public Class UserDGVTests
         Dim grid As DataGridView = m_dgv.DataGridView1
         Dim rSrc As Rectangle = grid.GetCellDisplayRectangle(0, 3, False)
         Dim rTar As Rectangle = grid.GetCellDisplayRectangle(0, 1, False)
-        RaiseOn(m_dgv, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, rSrc.X + 5, rSrc.Y + 5, 0))
+        RaiseOn(grid, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, rSrc.X + 5, rSrc.Y + 5, 0))
         Dim pDrop As Point = grid.PointToScreen(New Point(rTar.X + 5, rTar.Y + 5))
         RaiseOn(grid, "OnDragDrop", New DragEventArgs(New DataObject(grid.Rows(3)), 1, pDrop.X, pDrop.Y, DragDropEffects.Move, DragDropEffects.Move))
         Assert.AreEqual("ADBC", Values())

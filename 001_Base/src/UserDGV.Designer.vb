@@ -50,9 +50,9 @@ Partial Class UserDGV
         '
         Me.btnClearList.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.btnClearList.Font = New System.Drawing.Font("Arial Rounded MT Bold", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.btnClearList.Location = New System.Drawing.Point(138, 169)
+        Me.btnClearList.Location = New System.Drawing.Point(138, 166)
         Me.btnClearList.Name = "btnClearList"
-        Me.btnClearList.Size = New System.Drawing.Size(108, 19)
+        Me.btnClearList.Size = New System.Drawing.Size(108, 23)
         Me.btnClearList.TabIndex = 23
         Me.btnClearList.Text = "Clear List"
         Me.btnClearList.UseVisualStyleBackColor = True

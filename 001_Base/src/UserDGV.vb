@@ -41,7 +41,7 @@ Partial Public Class UserDGV
         ToolTip1.SetToolTip(btnClearList, "Clears selected items from the list or clears them all if no item is selected.")
         ' Tab moves focus out of the grid instead of between cells.
         DataGridView1.StandardTab = True
-        AddHandler Me.MouseDown, AddressOf dataGridView1_MouseDown
+        AddHandler DataGridView1.MouseDown, AddressOf dataGridView1_MouseDown
     End Sub
 #End Region
 
@@ -170,11 +170,11 @@ Partial Public Class UserDGV
     End Function
 
     ''' <summary>
-    ''' The handler is attached to the user control's own MouseMove, and it only acts while the left
+    ''' The handler is attached to the grid's MouseMove, and it only acts while the left
     ''' button is held. Outside a cell or row header it starts a drag that allows no effect. Inside,
     ''' a Move drag starts once the pointer leaves dragBoxSrc; an empty box never starts one.
     ''' </summary>
-    Private Sub dataGridView1_MouseMove(ByVal sender As Object, ByVal e As MouseEventArgs) Handles Me.MouseMove
+    Private Sub dataGridView1_MouseMove(ByVal sender As Object, ByVal e As MouseEventArgs) Handles DataGridView1.MouseMove
 
         If (e.Button And MouseButtons.Left) = MouseButtons.Left Then
             If Not IsCellOrRowHeader(e.X, e.Y) AndAlso rowIndexSrc >= 0 Then
@@ -237,7 +237,7 @@ Partial Public Class UserDGV
     ''' A Move drag is accepted only over a cell or row header. Anywhere else the effect is None, so
     ''' the drop is refused.
     ''' </summary>
-    Private Sub dataGridView1_DragOver(ByVal sender As Object, ByVal e As DragEventArgs) Handles Me.DragOver
+    Private Sub dataGridView1_DragOver(ByVal sender As Object, ByVal e As DragEventArgs) Handles DataGridView1.DragOver
         If e.AllowedEffect = DragDropEffects.Move Then
             Dim p As Point = DataGridView1.PointToClient(New Point(e.X, e.Y))
             Dim hr As DataGridViewHitTestType = DataGridView1.HitTest(p.X, p.Y).Type
