@@ -176,6 +176,8 @@ Partial Public Class Form1
         ' Repaints the status label before the paper sizes are read from the printer.
         System.Windows.Forms.Application.DoEvents()
 
+        ' Read before the list is cleared: once cleared, Text no longer gives the chosen paper.
+        Dim sMediaSize As String = lstMediaSizes.Text
         With lstMediaSizes
             .BeginUpdate()
             .Items.Clear()
@@ -195,7 +197,7 @@ Partial Public Class Form1
             .EndUpdate()
         End With
         ' Re-selects the previously chosen paper name if the new printer also offers it.
-        lstMediaSizes.Text = lstMediaSizes.Text
+        lstMediaSizes.Text = sMediaSize
         ' When the name is not offered, the text is cleared so no stale size stays shown.
         If lstMediaSizes.SelectedIndex < 0 Then lstMediaSizes.Text = ""
 
