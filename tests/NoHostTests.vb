@@ -75,3 +75,49 @@ Public Class HelpAndVersionTests
     End Sub
 
 End Class
+
+''' <summary>
+''' The library example of the README, run once: a pick list shown from a DataTable, the
+''' double-clicked row read back from Tag, and a UserDGV grid of its own.
+''' </summary>
+<TestFixture>
+Public Class LibraryExampleTests
+
+    <Test>
+    Public Sub SelectItem_DoubleClickedRow_IsReadBackFromTag()
+        Dim dt As New DataTable
+        dt.Columns.Add("Part")
+        dt.Columns.Add("Material")
+        dt.Rows.Add("Bracket.SLDPRT", "Steel")
+        dt.Rows.Add("Cover.SLDPRT", "Aluminium")
+
+        Dim frm As New Base.frmSelectItem(dt, "Double click a part.")
+        ' The user's double click on the second row, once the dialog shows.
+        Dim tmr As New Timer With {.Interval = 200}
+        AddHandler tmr.Tick, Sub()
+                                 tmr.Stop()
+                                 Dim ug As Base.UserDGV = frm.Controls.OfType(Of Base.UserDGV).First
+                                 ug.DataGridView1_CellContentDoubleClick(ug.DataGridView1, New DataGridViewCellEventArgs(0, 1))
+                             End Sub
+        tmr.Start()
+        frm.ShowDialog()
+        Dim r As DataGridViewRow = CType(frm.Tag, DataGridViewRow)
+        Assert.AreEqual("Cover.SLDPRT", r.Cells("Part").Value)
+        Assert.AreEqual("Aluminium", r.Cells("Material").Value)
+        frm.Dispose()
+
+        ' A UserDGV of one's own: its label counts the rows and the selection.
+        Dim f As New Form
+        Dim dgv As New Base.UserDGV With {.Dock = DockStyle.Fill}
+        f.Controls.Add(dgv)
+        dgv.DataGridView1.AllowUserToAddRows = False
+        dgv.DataGridView1.Columns.Add("Path", "Path and File Name")
+        dgv.DataGridView1.Rows.Add("C:\Parts\Bracket.SLDPRT")
+        dgv.DataGridView1.Rows.Add("C:\Parts\Cover.SLDPRT")
+        f.Show()
+        dgv.DataGridView1.Rows(1).Selected = True
+        Assert.AreEqual("Total: 2, Selected: 1", dgv.Label1.Text)
+        f.Close()
+    End Sub
+
+End Class
