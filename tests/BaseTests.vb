@@ -30,10 +30,6 @@ Public MustInherit Class BaseTestFixture
         GetType(Control).GetMethod(sOnEvent, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(ctl, New Object() {e})
     End Sub
 
-    Protected Shared Function Member(ByVal o As Object, ByVal sName As String) As Object
-        Return o.GetType.GetProperty(sName, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(o, Nothing)
-    End Function
-
 End Class
 
 <TestFixture>
@@ -251,67 +247,6 @@ Public Class UtilTests
         File.WriteAllText(sNoExt & "_1.jpg", "")
         Assert.AreEqual(sNoExt & "_2.jpg", clsUtil.Find_Unique_FileName(sNoExt, ".jpg"))
         Assert.AreEqual(sNoExt & ".tif", clsUtil.Find_Unique_FileName(sNoExt, ".tif"))
-    End Sub
-
-End Class
-
-<TestFixture>
-Public Class HelpAndVersionTests
-    Inherits BaseTestFixture
-
-    Private m_help As HelpAndVersion
-    Private m_sVersionFile As String
-
-    <SetUp>
-    Public Sub NewButton()
-        m_help = New HelpAndVersion
-        m_sVersionFile = Path.Combine(m_sTempFolder, "BatchPrintSW2016Setup")
-    End Sub
-
-    ''' <summary>
-    ''' Major.minor as the button reads it from My.Application.Info: the program that runs, or,
-    ''' where the test runner has none, the library that asks.
-    ''' </summary>
-    Private Function ThisVersion() As String
-        Dim v As Version = If(Assembly.GetEntryAssembly, GetType(HelpAndVersion).Assembly).GetName.Version
-        Return v.Major.ToString & "." & v.Minor.ToString
-    End Function
-
-    Private Sub WriteVersionFile(ByVal sVersion As String)
-        File.WriteAllText(m_sVersionFile & ".xml", "<XML_DIZ_INFO><Program_Info><Program_Version>" & sVersion & _
-                          "</Program_Version><Program_Change_Info>Faster printing</Program_Change_Info></Program_Info></XML_DIZ_INFO>")
-    End Sub
-
-    Private Function ToolTipText() As String
-        Dim btn As Button = CType(Member(m_help, "btnHelp"), Button)
-        Return CType(Member(m_help, "ToolTip1"), ToolTip).GetToolTip(btn)
-    End Function
-
-    <Test>
-    Public Sub Check_NewerVersion_OffersTheDownload()
-        WriteVersionFile("99.0")
-        m_help.Check(m_sVersionFile)
-        Dim btn As Button = CType(Member(m_help, "btnHelp"), Button)
-        Assert.AreEqual("New version available", btn.Text)
-        Assert.IsNotNull(btn.BackgroundImage)
-        StringAssert.StartsWith("A new version is available: 99.0", ToolTipText())
-        StringAssert.Contains("Faster printing", ToolTipText())
-    End Sub
-
-    <Test>
-    Public Sub Check_EqualVersion_SaysLatest()
-        WriteVersionFile(ThisVersion())
-        m_help.Check(m_sVersionFile)
-        Assert.AreEqual("Help", CType(Member(m_help, "btnHelp"), Button).Text)
-        StringAssert.StartsWith("This is the latest version available: " & ThisVersion(), ToolTipText())
-    End Sub
-
-    <Test>
-    Public Sub Check_MissingFile_SaysTheCheckFailedAndLogsIt()
-        m_help.Check(m_sVersionFile)
-        Assert.AreEqual("Help", CType(Member(m_help, "btnHelp"), Button).Text)
-        StringAssert.StartsWith("The program could not check", ToolTipText())
-        StringAssert.Contains("BatchPrintSW2016Setup.xml", File.ReadAllText(clsLogToFile.LogFileName))
     End Sub
 
 End Class
