@@ -409,7 +409,8 @@ Partial Public Class Form1
     Private Function GetBarCodeBitmap() As Bitmap
         Try
             If Not cboBarCodes_Type.SelectedValue Is Nothing AndAlso txtBarCodes_Text_to_encode.Text <> "" Then
-                Dim oWriter As ZXing.BarcodeWriter = New ZXing.BarcodeWriter() With {.Format = CType(cboBarCodes_Type.SelectedValue, ZXing.BarcodeFormat)}
+                ' Drawn at the picture's size: at the writer's default 100 x 100, PDF 417 fits no text.
+                Dim oWriter As ZXing.BarcodeWriter = New ZXing.BarcodeWriter() With {.Format = CType(cboBarCodes_Type.SelectedValue, ZXing.BarcodeFormat), .Options = New ZXing.Common.EncodingOptions With {.Width = picBarCodes.Width, .Height = picBarCodes.Height}}
                 Dim bm As Bitmap = oWriter.Write(txtBarCodes_Text_to_encode.Text)
                 Dim bm2 As New Bitmap(bm)
                 lblBarCodes_Error.Text = ""
