@@ -807,6 +807,7 @@ Public Class clsBatch
           End If
 
           If bResult Then
+            If oForm1.radReplace_Text__Replace.Checked Then Save()
             m_dtFiles.Rows(lngRowCount).Item("Status") = "Saved OK."
           Else
             m_dtFiles.Rows(lngRowCount).Item("Status") = "Error!"
@@ -928,7 +929,7 @@ Public Class clsBatch
 
 
           'Changes 21Jul2011
-          m_dtFiles.Rows(lngRowCount).Item("Status") = "Exported OK."
+          m_dtFiles.Rows(lngRowCount).Item("Status") = If(bConvertResult, "Exported OK.", "Error!")
 
           'Close file.
           If Form1.tabFileSelection.SelectedTab.Text <> "All Open Documents" And _
@@ -1159,8 +1160,7 @@ Public Class clsBatch
 
   End Function
   ''' <summary>
-  ''' Saves a view image of each part or assembly. The folder choice reuses the controls of the
-  ''' save-configurations option.
+  ''' Saves a view image of each part or assembly, beside it or into the folder of the View tab.
   ''' </summary>
   Public Function StartBatch_SaveViewToImageFile(ByRef oForm1 As Form1) As Boolean
     Dim sExportFilePath As String
@@ -1212,11 +1212,11 @@ Public Class clsBatch
 
           'Determine if file will be saved in same location as source file or in a different folder
           '=========================================================================================
-          If oForm1.radSaveConfig_UseInitialSWFileLoc.Checked Then
+          If oForm1.radView_UseInitialSWFileLoc.Checked Then
             'Changes 8Feb2012. The Folder.
             sExportFilePath = clsUtil.Path_FixTrailingSeparator(IO.Path.GetDirectoryName(m_dtFiles.Rows(lngRowCount).Item("Path and File Name").ToString), "")
           Else
-            sExportFilePath = clsUtil.Path_FixTrailingSeparator(m_oForm1.txtSaveConfig_UseFolder.Text, "")
+            sExportFilePath = clsUtil.Path_FixTrailingSeparator(m_oForm1.txtView_UseFolder.Text, "")
           End If
 
           '

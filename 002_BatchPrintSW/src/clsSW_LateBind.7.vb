@@ -139,10 +139,10 @@ Partial Public Class clsSW_LateBind
                 End If
 
                 If bDWG = True Then
-                    m_swModelDoc.ExportFlatPatternView(sTargetFileName & ".dwg", chkRemoveBendLines)
+                    ExportFlatPatternView = m_swModelDoc.ExportFlatPatternView(sTargetFileName & ".dwg", chkRemoveBendLines)
                 End If
                 If bDXF = True Then
-                    m_swModelDoc.ExportFlatPatternView(sTargetFileName & ".dxf", chkRemoveBendLines)
+                    ExportFlatPatternView = m_swModelDoc.ExportFlatPatternView(sTargetFileName & ".dxf", chkRemoveBendLines)
                 End If
 
             Next i
@@ -158,7 +158,7 @@ Partial Public Class clsSW_LateBind
                 '------------------------------------------------------------
 
                 'Save as DWG/DXF
-                SaveAs(m_swModelDoc, sNewPathAndFileNameNoEXT, ".dwg")      'should give only one sheet (Default Model only)
+                ExportFlatPatternView = SaveAs(m_swModelDoc, sNewPathAndFileNameNoEXT, ".dwg")      'should give only one sheet (Default Model only)
                 If UBound(vSheetTable) > 0 Then
                     .ActivateSheet(vSheetTable(1))     'should give only the first layout (Default Layout only)
                     ' The extra " 2" keeps the second sheet from overwriting the file of the first

@@ -167,12 +167,12 @@ Partial Public Class clsSW_LateBind
         m_swModelDoc.ViewZoomtofit2()
         If oForm1.chkView_JPEG.Checked = True Then
             Dim sNewFileName As String = clsUtil.Find_Unique_FileName(sNewPathAndFileNameNoEXT, ".jpg")
-            Dim bSaveAs As Boolean = SaveAs(m_swModelDoc, sNewFileName, ".jpg")
+            Dim bSaveAs As Boolean = SaveAs(m_swModelDoc, sNewFileName, "")
             If bSaveAs = False Then bReturn = False
         End If
         If oForm1.chkView_TIF.Checked = True Then
             Dim sNewFileName As String = clsUtil.Find_Unique_FileName(sNewPathAndFileNameNoEXT, ".tif")
-            Dim bSaveAs As Boolean = SaveAs(m_swModelDoc, sNewFileName, ".tif")
+            Dim bSaveAs As Boolean = SaveAs(m_swModelDoc, sNewFileName, "")
             If bSaveAs = False Then bReturn = False
         End If
         Return bReturn
