@@ -119,11 +119,14 @@ Public Class PrintTests
 
     ''' <summary>
     ''' Opens the main window through its own start (constructor and Load), closing the trial
-    ''' dialog as a user closes it, with no file list taken from the runner's command line. Stands
+    ''' dialog (and any other dialog left open) as a user closes it, with no file list taken from the runner's command line. Stands
     ''' in until the shared TestStart.OpenMainForm is in.
     ''' </summary>
+    Private Shared m_oDialogCloser As Timer
+
     Private Shared Function OpenMainForm() As BatchPrintSW.Form1
         Dim oTimer As New Timer With {.Interval = 300}
+        m_oDialogCloser = oTimer
         AddHandler oTimer.Tick, Sub()
                                     For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList
                                         If Not TypeOf frm Is BatchPrintSW.Form1 AndAlso frm.Modal Then frm.Close()
@@ -134,13 +137,13 @@ Public Class PrintTests
         f.GetType.GetField("m_sPartsFromArg", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(f, "")
         f.Show()
         Application.DoEvents()
-        oTimer.Stop()
         Return f
     End Function
 
     Private Shared Sub CloseMainForm(ByVal f As BatchPrintSW.Form1)
         f.Close()
         f.Dispose()
+        m_oDialogCloser.Stop()
     End Sub
 
     Private Shared Sub Run(ByVal sProgram As String, ByVal sArguments As String)
