@@ -1,0 +1,33 @@
+''' <summary>
+''' The main window as the program's start makes it (the default instance, which clsBatch also
+''' reads), behind the trial dialog, closed as a user closes it. The runner's own command line is
+''' not taken as a file list.
+''' </summary>
+Public Module TestStart
+
+    Public Function OpenMainForm() As BatchPrintSW.Form1
+        Dim frm As BatchPrintSW.Form1 = BatchPrintSW.My.MyProject.Forms.Form1
+        GetType(BatchPrintSW.Form1).GetField("m_sPartsFromArg", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(frm, "")
+        Dim oTimer As New Timer With {.Interval = 200}
+        AddHandler oTimer.Tick, Sub()
+                                    For Each oForm As Form In Application.OpenForms
+                                        If TypeOf oForm Is BatchPrintSW.tfr Then oForm.Close() : Return
+                                    Next
+                                End Sub
+        oTimer.Start()
+        frm.Show()
+        oTimer.Stop()
+        ' The splash screen, modal on its own thread, keeps the window disabled for four seconds.
+        Dim dEnd As Date = Now.AddSeconds(15)
+        Do Until frm.btnStartBatch.Enabled OrElse Now > dEnd
+            Application.DoEvents()
+            Threading.Thread.Sleep(50)
+        Loop
+        Return frm
+    End Function
+
+    Public Sub CloseMainForm(ByVal frm As BatchPrintSW.Form1)
+        frm.Close()
+    End Sub
+
+End Module
