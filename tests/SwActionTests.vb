@@ -46,33 +46,6 @@ Public Class SwActionTests
         File.SetAttributes(m_sDir & "sub/Bolt.SLDPRT", FileAttributes.Normal)
     End Sub
 
-    ''' <summary>The main window as the program starts it (the default instance), the trial
-    ''' dialog closed as a user closes it, once the splash has gone. Switch to TestStart.OpenMainForm once it is on main.</summary>
-    Private Shared Function OpenMainForm() As BatchPrintSW.Form1
-        Dim frm As BatchPrintSW.Form1 = BatchPrintSW.My.MyProject.Forms.Form1
-        GetType(BatchPrintSW.Form1).GetField("m_sPartsFromArg", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(frm, "")
-        Dim oTimer As New Timer With {.Interval = 200}
-        AddHandler oTimer.Tick, Sub()
-                                    For Each oForm As Form In Application.OpenForms
-                                        If TypeOf oForm Is BatchPrintSW.tfr Then oForm.Close() : Return
-                                    Next
-                                End Sub
-        oTimer.Start()
-        frm.Show()
-        oTimer.Stop()
-        ' The splash screen, modal on its own thread, keeps the window disabled for four seconds.
-        Dim dEnd As Date = Now.AddSeconds(15)
-        Do Until frm.btnStartBatch.Enabled OrElse Now > dEnd
-            Application.DoEvents()
-            Threading.Thread.Sleep(50)
-        Loop
-        Return frm
-    End Function
-
-    Private Shared Sub CloseMainForm(ByVal frm As BatchPrintSW.Form1)
-        frm.Close()
-    End Sub
-
     Private Sub Doc(ByVal sName As String, ByVal ParamArray aLines() As String)
         File.WriteAllText(m_sDir & sName, "[StandInCAD]" & vbLf & String.Join(vbLf, aLines) & vbLf)
     End Sub
