@@ -241,4 +241,122 @@ Public Class SwBatchTests
 
 #End Region
 
+#Region "Print"
+
+    ''' <summary>With the spooler the plot files stay in the spool folder until the next batch.</summary>
+    <Test>
+    Public Sub Print_StatusesAndThePlotOfEachSettingChoice()
+        Doc("Tall.SLDDRW", "Sheet=A4|0.21|0.297")
+        File.WriteAllText(m_sDir & "Bad.SLDPRT", "not a document")
+        m_oForm.lstPlotDevices.Text = "PDF"
+        m_oForm.chkUseSizeSavedInDoc.Checked = False
+        m_oForm.chkUse_Spooler.Checked = True
+        Dim sPlot As String = BatchPrintSW.clsPrint.m_sSpoolPath
+        m_oForm.rad0Degrees.Checked = True
+        m_oForm.radSpecifySheetNumber.Checked = True
+        m_oForm.txtSpecifySheetNumber.Text = "2"
+        m_oForm.chkScaleToFit.Checked = False
+        m_oForm.txtScale.Text = "50"
+        m_oForm.txtNumberCopies.Text = "2"
+        m_oForm.chkForceRebuild.Checked = True
+        Assert.AreEqual("Printed OK.;File not found.;Cannot open file.;", Column(Run("Print", "Frame.SLDDRW", "Gone.SLDDRW", "Bad.SLDPRT"), "Status"))
+        StringAssert.Contains("Pages: Sheet2 (0.21 x 0.297 m)" & vbLf & "Orientation: Landscape" & vbLf & "Paper size: 0" & vbLf & "Scale: 50%" & vbLf & "Copies: 2" & vbLf & "Rebuilt: True", File.ReadAllText(sPlot & "Frame.plt"))
+        m_oForm.rad90Degrees.Checked = True
+        m_oForm.radActiveSheet.Checked = True
+        m_oForm.chkScaleToFit.Checked = True
+        m_oForm.txtNumberCopies.Text = "1"
+        m_oForm.chkForceRebuild.Checked = False
+        Run("Print", "Frame.SLDDRW")
+        StringAssert.Contains("Pages: Sheet1 (0.42 x 0.297 m)" & vbLf & "Orientation: Portrait" & vbLf & "Paper size: 0" & vbLf & "Scale: Fit" & vbLf & "Copies: 1" & vbLf & "Rebuilt: False", File.ReadAllText(sPlot & "Frame.plt"))
+        m_oForm.radAutoSelectOrientation.Checked = True
+        m_oForm.radAllSheets.Checked = True
+        Run("Print", "Frame.SLDDRW", "Tall.SLDDRW")
+        StringAssert.Contains("Pages: Sheet1 (0.42 x 0.297 m); Sheet2 (0.21 x 0.297 m)" & vbLf & "Orientation: Landscape", File.ReadAllText(sPlot & "Frame.plt"))
+        StringAssert.Contains("Orientation: Portrait", File.ReadAllText(sPlot & "Tall.plt"))
+    End Sub
+
+#End Region
+
+#Region "Convert"
+
+    <Test>
+    Public Sub Convert_EveryFormatBesideTheFile_EachTypeToItsOwnFormats()
+        SetFormats(m_oForm.chkSaveToCATIA, m_oForm.chkExport_ToDWG, m_oForm.chkSaveToDXF, m_oForm.chkSaveToeDrawings, m_oForm.chkSaveToIGES, m_oForm.chkSaveToJPG, m_oForm.chkConvert_ToPDF, m_oForm.chkSaveToSTEP, m_oForm.chkSaveToSTL, m_oForm.chkSaveToTIF)
+        m_oForm.radUseInitialFileLocationConvertion.Checked = True
+        m_oForm.radAllSheets.Checked = True
+        m_oForm.chkConvert_SaveSheetsToIndividualPDF.Checked = False
+        m_oForm.chkConvert_Enable_3D_PDF.Checked = False
+        Assert.AreEqual("Converted OK.;Converted OK.;", Column(Run("Convert", "Unit.SLDASM", "Frame.SLDDRW"), "Status"))
+        Dim lFiles As New List(Of String)
+        For Each sFile As String In Directory.GetFiles(m_sDir)
+            If Not sFile.Contains(".SLD") Then lFiles.Add(Path.GetFileName(sFile))
+        Next
+        lFiles.Sort(StringComparer.Ordinal)
+        Assert.AreEqual("Frame.EDRW;Frame.dwg;Frame.dxf;Frame.jpg;Frame.pdf;Frame.tif;Unit.CGR;Unit.igs;Unit.jpg;Unit.pdf;Unit.step;Unit.stl;Unit.tif", String.Join(";", lFiles.ToArray))
+        StringAssert.Contains("Format: PDF" & vbLf & "Sheets: Sheet1, Sheet2" & vbLf & "3D: False", Body("Frame.pdf"))
+        StringAssert.Contains("Format: STEP" & vbLf & "Configuration: Default", Body("Unit.step"))
+    End Sub
+
+    <Test>
+    Public Sub Convert_OnePdfPerSheetAnd3DPdf_IntoAFolder()
+        SetFormats(m_oForm.chkConvert_ToPDF)
+        m_oForm.radUseFolderConvertion.Checked = True
+        m_oForm.txtConvertedFileLocation.Text = m_sDir & "sub/"
+        m_oForm.radAllSheets.Checked = True
+        m_oForm.chkConvert_SaveSheetsToIndividualPDF.Checked = True
+        m_oForm.chkConvert_Enable_3D_PDF.Checked = True
+        Run("Convert", "Frame.SLDDRW", "Frame.SLDPRT")
+        StringAssert.Contains("Sheets: Sheet1" & vbLf, Body("sub/Frame_Sheet1.pdf"))
+        StringAssert.Contains("Sheets: Sheet2" & vbLf, Body("sub/Frame_Sheet2.pdf"))
+        StringAssert.Contains("Document: " & m_sDir & "Frame.SLDPRT" & vbLf & "Format: PDF" & vbLf & "Configuration: Default", Body("sub/Frame.pdf"))
+        StringAssert.Contains("3D: True", Body("sub/Frame.pdf"))
+    End Sub
+
+    <Test>
+    Public Sub Convert_SettingsShownOnHover()
+        Dim oBoxes() As CheckBox = {m_oForm.chkSaveToSTEP, m_oForm.chkSaveToDXF, m_oForm.chkSaveToIGES, m_oForm.chkSaveToSTL}
+        Dim sLines() As String = {"STEP version number = STEP AP214 format", "Dxf Format = R2000", "IGES Export As Wireframe = False", "STL Deviation = 0.0002"}
+        For i As Integer = 0 To oBoxes.Length - 1
+            Raise(oBoxes(i), "OnMouseHover", EventArgs.Empty)
+            StringAssert.Contains(sLines(i), m_oForm.ToolTip1.GetToolTip(oBoxes(i)))
+        Next
+    End Sub
+
+#End Region
+
+#Region "Cancel and restart"
+
+    <Test>
+    Public Sub Cancel_StopsTheBatchBetweenFiles()
+        Dim dgv As DataGridView = m_oForm.UserDGV1_BatchResults.DataGridView1
+        Dim oCancel As EventHandler = Sub()
+                                          AddHandler CType(dgv.DataSource, DataTable).RowChanged, Sub(sender As Object, e As DataRowChangeEventArgs)
+                                                                                                     If e.Row("Status").ToString = "Zipped OK." AndAlso m_oForm.btnExit.Text = "Cancel" Then Click(m_oForm.btnExit)
+                                                                                                 End Sub
+                                      End Sub
+        AddHandler dgv.DataSourceChanged, oCancel
+        m_oForm.radZipFilesIndividually.Checked = True
+        m_oForm.txtZipFileLocation.Text = m_sDir & "sub/"
+        Try
+            Assert.AreEqual("Zipped OK.;Pending.;Pending.;", Column(Run("Zip", "Frame.SLDPRT", "Frame.SLDDRW", "Unit.SLDASM"), "Status"))
+        Finally
+            RemoveHandler dgv.DataSourceChanged, oCancel
+        End Try
+        Assert.IsFalse(File.Exists(m_sDir & "sub/Unit.zip"))
+    End Sub
+
+    ''' <summary>The count and path come from the Options dialog; a restart finds no host process
+    ''' of that name here, so the batch ends before the file with that index.</summary>
+    <Test>
+    Public Sub RestartSW_AfterTheCountOfFiles_NoSessionToRestartEndsTheBatch()
+        SetFormats(m_oForm.chkSaveToSTEP)
+        m_oForm.radUseInitialFileLocationConvertion.Checked = True
+        m_oForm.txtFileCountBeforeRestartSW.Text = "1"
+        m_oForm.txtSWPath.Text = m_sDir & "SLDWORKS.exe"
+        Assert.AreEqual("Converted OK.;Pending.;", Column(Run("Convert", "Frame.SLDPRT", "Unit.SLDASM"), "Status"))
+        Assert.IsFalse(File.Exists(m_sDir & "Unit.step"))
+    End Sub
+
+#End Region
+
 End Class
