@@ -478,7 +478,8 @@ Public Class ModelDocExtension
 
     ''' <summary>
     ''' Prints sheet PageNumber of a drawing (0: every sheet), or the model: to the plot file
-    ''' PrintFileName when one is given, else to the printer named Printer, one page per sheet.
+    ''' PrintFileName when one is given, else to the printer named Printer (empty: the default
+    ''' printer), one page per sheet.
     ''' </summary>
     Public Sub PrintOut2(ByVal PageNumber As Integer, ByVal NumCopies As Integer, ByVal Collate As Boolean, ByVal Printer As String, ByVal PrintFileName As String)
         Dim lPages As List(Of String) = m_oDoc.PrintPages(PageNumber)
@@ -495,7 +496,8 @@ Public Class ModelDocExtension
         End If
         Using oPrint As New Drawing.Printing.PrintDocument
             oPrint.DocumentName = m_oDoc.GetTitle
-            oPrint.PrinterSettings.PrinterName = Printer
+            ' An empty name prints to the default printer.
+            If Printer <> "" Then oPrint.PrinterSettings.PrinterName = Printer
             oPrint.PrinterSettings.Copies = CShort(NumCopies)
             oPrint.PrinterSettings.Collate = Collate
             oPrint.DefaultPageSettings.Landscape = (oSetup.Orientation <> 2)
