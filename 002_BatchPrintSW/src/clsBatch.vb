@@ -324,11 +324,11 @@ Public Class clsBatch
       If oForm1.tabFileSelection.SelectedTab.Text <> "Active Document" Then
         If IO.File.Exists(m_dtFiles.Rows(lngRowCount).Item("Path and File Name").ToString) Then
           'Re-Start SolidWorks.
-          If CInt(oForm1.txtFileCountBeforeRestartSW.Text) = lngRowCount Then
+          If oForm1.txtFileCountBeforeRestartSW.Text <> "" AndAlso CInt(oForm1.txtFileCountBeforeRestartSW.Text) = lngRowCount Then
             ' The restart happens once per batch, just before the row whose zero-based index
-            ' equals the number in the box. A value of 5 restarts before the sixth file. CInt
-            ' throws if the box is not numeric. If the restart fails, the loop ends and the
-            ' remaining rows stay "Pending.".
+            ' equals the number in the box. A value of 5 restarts before the sixth file. An empty
+            ' box (the Options dialog never set it) restarts nothing. If the restart fails, the
+            ' loop ends and the remaining rows stay "Pending.".
             If Not RestartSW(oForm1.txtSWPath.Text, 2016) Then
               Exit For
             End If
@@ -524,7 +524,7 @@ Public Class clsBatch
       If oForm1.tabFileSelection.SelectedTab.Text <> "Active Document" Then
         If IO.File.Exists(m_dtFiles.Rows(lngRowCount).Item("Path and File Name").ToString) Then
           'Re-Start SolidWorks.
-          If CInt(oForm1.txtFileCountBeforeRestartSW.Text) = lngRowCount Then
+          If oForm1.txtFileCountBeforeRestartSW.Text <> "" AndAlso CInt(oForm1.txtFileCountBeforeRestartSW.Text) = lngRowCount Then
             If Not RestartSW(oForm1.txtSWPath.Text, 2016) Then
               Exit For
             End If
@@ -807,6 +807,7 @@ Public Class clsBatch
           End If
 
           If bResult Then
+            If oForm1.radReplace_Text__Replace.Checked Then Save()
             m_dtFiles.Rows(lngRowCount).Item("Status") = "Saved OK."
           Else
             m_dtFiles.Rows(lngRowCount).Item("Status") = "Error!"
@@ -928,7 +929,7 @@ Public Class clsBatch
 
 
           'Changes 21Jul2011
-          m_dtFiles.Rows(lngRowCount).Item("Status") = "Exported OK."
+          m_dtFiles.Rows(lngRowCount).Item("Status") = If(bConvertResult, "Exported OK.", "Error!")
 
           'Close file.
           If Form1.tabFileSelection.SelectedTab.Text <> "All Open Documents" And _
@@ -1159,8 +1160,7 @@ Public Class clsBatch
 
   End Function
   ''' <summary>
-  ''' Saves a view image of each part or assembly. The folder choice reuses the controls of the
-  ''' save-configurations option.
+  ''' Saves a view image of each part or assembly, beside it or into the folder of the View tab.
   ''' </summary>
   Public Function StartBatch_SaveViewToImageFile(ByRef oForm1 As Form1) As Boolean
     Dim sExportFilePath As String
@@ -1212,11 +1212,11 @@ Public Class clsBatch
 
           'Determine if file will be saved in same location as source file or in a different folder
           '=========================================================================================
-          If oForm1.radSaveConfig_UseInitialSWFileLoc.Checked Then
+          If oForm1.radView_UseInitialSWFileLoc.Checked Then
             'Changes 8Feb2012. The Folder.
             sExportFilePath = clsUtil.Path_FixTrailingSeparator(IO.Path.GetDirectoryName(m_dtFiles.Rows(lngRowCount).Item("Path and File Name").ToString), "")
           Else
-            sExportFilePath = clsUtil.Path_FixTrailingSeparator(m_oForm1.txtSaveConfig_UseFolder.Text, "")
+            sExportFilePath = clsUtil.Path_FixTrailingSeparator(m_oForm1.txtView_UseFolder.Text, "")
           End If
 
           '
