@@ -47,6 +47,9 @@ Public NotInheritable Class frmSplashScreen
     End Sub
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
+        ' A modal dialog of the main thread can leave this window disabled (Mono), and a disabled
+        ' window ignores Close, so the next Tick tries again.
+        If Not Me.Enabled Then Exit Sub
         ' Stopping before disposing keeps a further Tick from arriving while the form closes.
         Me.Timer1.Stop()
         Me.Timer1.Dispose()
