@@ -11,8 +11,6 @@ Public Class SwActionTests
     <OneTimeSetUp>
     Public Sub OpenForm()
         m_oForm = OpenMainForm()
-        ' Under Mono a link cell of a style without font fails to paint (Font is not inherited).
-        m_oForm.UserDGV_DragDrop.DataGridView1.DefaultCellStyle.Font = m_oForm.Font
     End Sub
 
     <OneTimeTearDown>
