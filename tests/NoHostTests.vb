@@ -1,9 +1,44 @@
-Imports System.Reflection
-
 ''' <summary>
 ''' The jobs that need no CAD host: Help button, BarCodes tab, Options dialog, Log button,
 ''' Register button and the library's pick list.
 ''' </summary>
+Public Module NoHostStart
+
+    Public Const Hidden As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+
+    ''' <summary>
+    ''' The main window through its own start (constructor and Load), the trial dialog closed as a
+    ''' user closes it and no file list taken from the runner's command line; returned once usable:
+    ''' under Mono the splash, shown from its own thread, keeps it disabled until it closes itself.
+    ''' Stands in until the shared TestStart.OpenMainForm is in.
+    ''' </summary>
+    Public Function OpenMainWindow() As BatchPrintSW.Form1
+        Dim tmr As New Timer With {.Interval = 300}
+        AddHandler tmr.Tick, Sub()
+                                 For Each frm As BatchPrintSW.tfr In Application.OpenForms.OfType(Of BatchPrintSW.tfr).ToList
+                                     frm.btnClose.PerformClick()
+                                 Next
+                             End Sub
+        tmr.Start()
+        Dim f As New BatchPrintSW.Form1
+        GetType(BatchPrintSW.Form1).GetField("m_sPartsFromArg", Hidden).SetValue(f, "")
+        f.Show()
+        tmr.Stop()
+        Dim dEnd As Date = Now.AddSeconds(10)
+        Do While Not f.Enabled AndAlso Now < dEnd
+            Application.DoEvents()
+            Threading.Thread.Sleep(50)
+        Loop
+        Return f
+    End Function
+
+    Public Sub CloseMainWindow(ByVal f As BatchPrintSW.Form1)
+        f.Close()
+        f.Dispose()
+    End Sub
+
+End Module
+
 <TestFixture>
 Public Class HelpAndVersionTests
 
@@ -34,7 +69,7 @@ Public Class HelpAndVersionTests
     End Function
 
     Private Function TipOf(ByVal hv As Base.HelpAndVersion) As String
-        Dim tt As ToolTip = CType(hv.GetType.GetProperty("ToolTip1", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(hv), ToolTip)
+        Dim tt As ToolTip = CType(hv.GetType.GetProperty("ToolTip1", Hidden).GetValue(hv), ToolTip)
         Return tt.GetToolTip(hv.Controls(0))
     End Function
 
@@ -118,6 +153,179 @@ Public Class LibraryExampleTests
         dgv.DataGridView1.Rows(1).Selected = True
         Assert.AreEqual("Total: 2, Selected: 1", dgv.Label1.Text)
         f.Close()
+    End Sub
+
+End Class
+
+''' <summary>
+''' The BarCodes tab of the main window, started through the program's own start code.
+''' </summary>
+<TestFixture>
+Public Class BarCodesTests
+
+    Private m_f As BatchPrintSW.Form1
+
+    <SetUp>
+    Public Sub Open()
+        m_f = OpenMainWindow()
+    End Sub
+
+    <TearDown>
+    Public Sub Close()
+        CloseMainWindow(m_f)
+    End Sub
+
+    ''' <summary>Opens the BarCodes tab, as the user's click on it does.</summary>
+    Private Sub ShowBarCodesTab()
+        m_f.tabAction.SelectedTab = m_f.tabAction.TabPages.Cast(Of TabPage).First(Function(p) p.Text = "BarCodes")
+    End Sub
+
+    <Test>
+    Public Sub TypedText_IsDrawnAsTheChosenBarcode()
+        ShowBarCodesTab()
+        Assert.AreEqual({"Code 39", "Code 128", "PDF 417", "QR code"}, m_f.cboBarCodes_Type.Items.Cast(Of DataRowView).Select(Function(r) r("User_Code").ToString).ToArray)
+        m_f.txtBarCodes_Text_to_encode.Text = "Batch-42"
+        m_f.cboBarCodes_Type.Text = "PDF 417"
+        Dim oResult As ZXing.Result = New ZXing.BarcodeReader().Decode(CType(m_f.picBarCodes.Image, Bitmap))
+        Assert.AreEqual("Batch-42", oResult.Text)
+        Assert.AreEqual(ZXing.BarcodeFormat.PDF_417, oResult.BarcodeFormat)
+
+        Clipboard.Clear()
+        m_f.BarCodes_CopyToClipboard.PerformClick()
+        Assert.IsTrue(Clipboard.ContainsImage)
+    End Sub
+
+    <Test>
+    Public Sub TextTheTypeCannotEncode_ShowsTheLibraryMessage()
+        ShowBarCodesTab()
+        m_f.cboBarCodes_Type.Text = "Code 39"
+        m_f.txtBarCodes_Text_to_encode.Text = "ABC"
+        Assert.IsNotNull(m_f.picBarCodes.Image)
+        m_f.txtBarCodes_Text_to_encode.Text = "Ω"
+        Assert.AreEqual("Requested content contains a non-encodable character: 'Ω'", m_f.lblBarCodes_Error.Text)
+        Assert.IsNull(m_f.picBarCodes.Image)
+    End Sub
+
+    <Test>
+    Public Sub NoTypeChosen_AsksForOne()
+        ShowBarCodesTab()
+        m_f.cboBarCodes_Type.Text = ""
+        m_f.txtBarCodes_Text_to_encode.Text = "ABC"
+        Assert.AreEqual("Please select a barcode type.", m_f.lblBarCodes_Error.Text)
+    End Sub
+
+End Class
+
+''' <summary>
+''' The Options dialog, run by the main window's own (hidden) Options button handler.
+''' </summary>
+<TestFixture>
+Public Class OptionsTests
+
+    <Test>
+    Public Sub OptionsDialog_HandsPathAndCountBackAndSettingsKeepThem()
+        Dim f As BatchPrintSW.Form1 = OpenMainWindow()
+        ' The settings of the runs before are put back at the end, so no later run restarts the host.
+        Dim sSettings As String = Base.clsMainFormSettings.SettingsFileName(f)
+        Dim abSettings As Byte() = If(File.Exists(sSettings), File.ReadAllBytes(sSettings), Nothing)
+        Try
+            Dim sExe As String = Path.Combine(Path.GetTempPath, "NoHostTests_SLDWORKS.exe")
+            File.WriteAllText(sExe, "")
+            f.txtSWPath.Text = "/old/SLDWORKS.exe"
+            f.txtFileCountBeforeRestartSW.Text = "5"
+            Assert.IsFalse(f.btnOptions.Visible)
+
+            ' The user: sees both values, types 3, picks the file with Select File, then OK.
+            Dim sShown As String = ""
+            Dim tmr As New Timer With {.Interval = 300}
+            AddHandler tmr.Tick, Sub()
+                                     Dim frm As BatchPrintSW.frmOptions = Application.OpenForms.OfType(Of BatchPrintSW.frmOptions).FirstOrDefault
+                                     If frm Is Nothing Then Return
+                                     If sShown = "" Then
+                                         sShown = frm.txtSWPath.Text & "|" & frm.txtFileCountBeforeRestartSW.Text
+                                         frm.txtFileCountBeforeRestartSW.Text = "3"
+                                         frm.BeginInvoke(New MethodInvoker(AddressOf frm.btnSelectSW.PerformClick))
+                                     ElseIf frm.txtSWPath.Text <> sExe Then
+                                         ' Mono's file dialog: the file name typed in its box, then Open.
+                                         Dim cbo As ComboBox = CType(GetType(FileDialog).GetField("fileNameComboBox", Hidden).GetValue(frm.OpenFileDialog1), ComboBox)
+                                         If Not cbo.Visible Then Return
+                                         cbo.Text = sExe
+                                         CType(GetType(FileDialog).GetField("openSaveButton", Hidden).GetValue(frm.OpenFileDialog1), Button).PerformClick()
+                                     Else
+                                         tmr.Stop()
+                                         frm.btnOK.PerformClick()
+                                     End If
+                                 End Sub
+            tmr.Start()
+            GetType(BatchPrintSW.Form1).GetMethod("btnOptions_Click", Hidden).Invoke(f, {Nothing, EventArgs.Empty})
+
+            Assert.AreEqual("/old/SLDWORKS.exe|5", sShown)
+            Assert.AreEqual(sExe, f.txtSWPath.Text)
+            Assert.AreEqual("3", f.txtFileCountBeforeRestartSW.Text)
+            CloseMainWindow(f)
+            ' The next run's main window starts with them.
+            Using f2 As New BatchPrintSW.Form1
+                Assert.AreEqual(sExe, f2.txtSWPath.Text)
+                Assert.AreEqual("3", f2.txtFileCountBeforeRestartSW.Text)
+            End Using
+        Finally
+            If abSettings Is Nothing Then File.Delete(sSettings) Else File.WriteAllBytes(sSettings, abSettings)
+        End Try
+    End Sub
+
+End Class
+
+''' <summary>
+''' The Log and Register buttons of the main window.
+''' </summary>
+<TestFixture>
+Public Class LogAndRegisterTests
+
+    <Test>
+    Public Sub LogButton_ShowsThisRunsLines()
+        ' Mono's text box takes minutes over the long log every test run shares: the lines of the
+        ' runs before are set aside meanwhile and put back in front of this run's lines.
+        Dim sLog As String = Base.clsLogToFile.LogFileName
+        Dim sBefore As String = If(File.Exists(sLog), File.ReadAllText(sLog), "")
+        File.Delete(sLog)
+        Try
+            Dim f As BatchPrintSW.Form1 = OpenMainWindow()
+            CType(f.LogButton1.Controls(0), Button).PerformClick()
+            ' No program opens a text file here, so the log shows in a window of its own.
+            Dim frm As Form = Application.OpenForms.Cast(Of Form).First(Function(o) o.Text = sLog)
+            StringAssert.Contains(vbTab & "Initialization" & vbTab, frm.Controls(0).Text)
+            frm.Close()
+            CloseMainWindow(f)
+        Finally
+            File.WriteAllText(sLog, sBefore & File.ReadAllText(sLog))
+        End Try
+    End Sub
+
+    <Test>
+    Public Sub WrongKey_IsRefusedAndTheProgramStaysUnregistered()
+        Dim f As BatchPrintSW.Form1 = OpenMainWindow()
+        Assert.IsFalse(BatchPrintSW.t.ein())
+        Assert.IsTrue(f.btnr.Visible)
+
+        ' The user types a wrong key, clicks Register, reads the answer and closes the dialog.
+        Dim sMessage As String = ""
+        Dim tmr As New Timer With {.Interval = 300}
+        AddHandler tmr.Tick, Sub()
+                                 Dim frm As BatchPrintSW.tfr = Application.OpenForms.OfType(Of BatchPrintSW.tfr).FirstOrDefault
+                                 If frm Is Nothing Then Return
+                                 tmr.Stop()
+                                 frm.txtKey.Text = "0123456789ABCDEF"
+                                 frm.btnRegister.PerformClick()
+                                 sMessage = frm.lblMessage.Text
+                                 frm.btnClose.PerformClick()
+                             End Sub
+        tmr.Start()
+        f.btnr.PerformClick()
+
+        Assert.AreEqual("Wrong key: not registered.", sMessage)
+        Assert.IsFalse(BatchPrintSW.t.ein())
+        Assert.IsTrue(f.btnr.Visible)
+        CloseMainWindow(f)
     End Sub
 
 End Class
