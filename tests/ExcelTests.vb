@@ -1,19 +1,44 @@
 ''' <summary>
-''' The program's Excel classes against the Excel stand-in (stubs/Excel): workbooks are made and
-''' read back with ClosedXML.
+''' The jobs that read or write workbooks, run from the program's main window against the Excel
+''' stand-in (stubs/Excel) and, where a batch needs the host, the CAD stand-in (stubs/SldWorks).
+''' Workbooks are made and read back with ClosedXML, each test in a folder of its own (the Excel
+''' stand-in reopens its workbooks only when their list changes).
 ''' </summary>
-<TestFixture>
+<TestFixture, Apartment(Threading.ApartmentState.STA)>
 Public Class ExcelTests
 
+    Private m_oForm As BatchPrintSW.Form1
     Private m_sDir As String
+    Private m_lMessages As New List(Of String)
+    Private m_sPick As String
+    Private WithEvents m_oTimer As New Timer With {.Interval = 100}
+
+    <OneTimeSetUp>
+    Public Sub OpenForm()
+        m_oForm = OpenMainForm()
+        ' Form1_Load gives the two link-column grids a cell style without a font; Mono paints a link
+        ' cell only with one (Windows takes the grid's), else its paint throws and Mono's handler of
+        ' the exception calls Application.Exit, which disposes the window.
+        m_oForm.UserDGV_DragDrop.DataGridView1.DefaultCellStyle.Font = m_oForm.Font
+        m_oForm.UserDGV1_SearchFolders.DataGridView1.DefaultCellStyle.Font = m_oForm.Font
+        m_oTimer.Start()
+    End Sub
+
+    <OneTimeTearDown>
+    Public Sub CloseForm()
+        m_oTimer.Stop()
+        CloseMainForm(m_oForm)
+    End Sub
 
     <SetUp>
     Public Sub SetUp()
-        m_sDir = Path.Combine(Path.GetTempPath, "ExcelTests")
-        If Directory.Exists(m_sDir) Then Directory.Delete(m_sDir, True)
+        m_sDir = Path.Combine(Path.GetTempPath, "exceltests_" & Guid.NewGuid.ToString("N"))
         Directory.CreateDirectory(m_sDir)
         Environment.SetEnvironmentVariable("BATCHPRINTSW_EXCEL_OPEN_WORKBOOKS", Nothing)
         Environment.SetEnvironmentVariable("BATCHPRINTSW_EXCEL_SAVE_FOLDER", m_sDir)
+        m_lMessages.Clear()
+        m_oForm.UserDGV_DragDrop.DataGridView1.Rows.Clear()
+        m_oForm.txtFileCountBeforeRestartSW.Text = ""
     End Sub
 
     <TearDown>
@@ -22,10 +47,12 @@ Public Class ExcelTests
         Environment.SetEnvironmentVariable("BATCHPRINTSW_EXCEL_SAVE_FOLDER", Nothing)
     End Sub
 
+#Region "Helpers"
+
     ''' <summary>
     ''' A workbook of one sheet; each row is "cell|cell|...", from A1 down.
     ''' </summary>
-    Private Function MakeWorkbook(ByVal sName As String, ByVal ParamArray sRows() As String) As String
+    Private Function Book(ByVal sName As String, ByVal ParamArray sRows() As String) As String
         Dim sPath As String = Path.Combine(m_sDir, sName)
         Using oBook As New ClosedXML.Excel.XLWorkbook
             Dim oSheet = oBook.Worksheets.Add("Sheet1")
@@ -40,92 +67,271 @@ Public Class ExcelTests
         Return sPath
     End Function
 
-    Private Function FirstColumn(ByVal dt As DataTable) As List(Of String)
-        Dim lValues As New List(Of String)
-        For Each dr As DataRow In dt.Rows
-            lValues.Add(dr(0).ToString)
-        Next
-        Return lValues
+    ''' <summary>
+    ''' A document of the CAD stand-in.
+    ''' </summary>
+    Private Function Doc(ByVal sName As String, ByVal ParamArray sLines() As String) As String
+        Dim sPath As String = Path.Combine(m_sDir, sName)
+        File.WriteAllText(sPath, "[StandInCAD]" & vbLf & String.Join(vbLf, sLines) & vbLf)
+        Return sPath
     End Function
 
     ''' <summary>
-    ''' The open workbook is found by name, its column read from the start row down to the first
-    ''' empty cell, and the colours set on its cells are written into its file.
+    ''' Back to the Files Selection page (a batch leaves Batch Results shown), then the two tabs.
+    ''' </summary>
+    Private Sub SelectTabs(ByVal sFileTab As String, ByVal sAction As String)
+        m_oForm.tabFilesSelection_BatchResults.SelectTab(0)
+        For Each oTabs As TabControl In New TabControl() {m_oForm.tabFileSelection, m_oForm.tabAction}
+            For Each oPage As TabPage In oTabs.TabPages
+                If oPage.Text = If(oTabs Is m_oForm.tabAction, sAction, sFileTab) Then oTabs.SelectedTab = oPage
+            Next
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Answers the dialogs the program opens as a user would: in the list of open workbooks,
+    ''' m_sPick and OK; a message box (Mono's MessageBoxForm), OK, its text kept in m_lMessages.
+    ''' </summary>
+    Private Sub AnswerDialogs(ByVal sender As Object, ByVal e As EventArgs) Handles m_oTimer.Tick
+        Dim oFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+        For Each oOpen As Form In Application.OpenForms.Cast(Of Form).ToList
+            If TypeOf oOpen Is BatchPrintSW.FormFoundExelFiles AndAlso oOpen.Visible Then
+                CType(oOpen.Controls("lstExcelFiles"), ListBox).SelectedItem = m_sPick
+                CType(oOpen.Controls("btnOK"), Button).PerformClick()
+            ElseIf oOpen.GetType.Name = "MessageBoxForm" AndAlso oOpen.Visible Then
+                m_lMessages.Add(CStr(oOpen.GetType.GetField("msgbox_text", oFlags).GetValue(oOpen)))
+                CType(oOpen.GetType.GetField("buttons", oFlags).GetValue(oOpen), Button())(0).PerformClick()
+            End If
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' A click on the button with the mouse's left or right button: its MouseUp handler.
+    ''' </summary>
+    Private Sub ClickWith(ByVal oButton As Button, ByVal eButton As MouseButtons)
+        GetType(Control).GetMethod("OnMouseUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(oButton, New Object() {New MouseEventArgs(eButton, 1, 1, 1, 0)})
+    End Sub
+
+    Private Function Results() As DataTable
+        Return CType(m_oForm.UserDGV1_BatchResults.DataGridView1.DataSource, DataTable)
+    End Function
+
+    Private Function Column(ByVal dt As DataTable, ByVal sColumn As String) As String()
+        Return dt.Rows.Cast(Of DataRow).Select(Function(r) r(sColumn).ToString).ToArray
+    End Function
+
+    Private Sub WaitFor(ByVal bDone As Func(Of Boolean))
+        Dim dtEnd As Date = Now.AddSeconds(60)
+        Do Until bDone() OrElse Now > dtEnd
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+    End Sub
+
+#End Region
+
+#Region "Load List from Excel"
+
+    ''' <summary>
+    ''' Select Excel File picks the open workbook; the list comes from sheet 1, column B, row 2
+    ''' down to the first empty cell, joined to the folder prefix, the duplicate dropped; after
+    ''' the Convert batch each cell is coloured by its row's status.
     ''' </summary>
     <Test>
-    Public Sub OpenWorkbook_ColumnReadToTheFirstEmptyCell_CellsColoured()
-        Dim sBook As String = MakeWorkbook("list.xlsx", "Files", "|a.SLDPRT", "|b.SLDPRT", "", "|c.SLDPRT")
-        Environment.SetEnvironmentVariable("BATCHPRINTSW_EXCEL_OPEN_WORKBOOKS", sBook)
-        Dim cExcel As New BatchPrintSW.clsExcel
-        Assert.AreEqual(1, cExcel.ConnectToExcel(True, True, True, True))
-        Assert.IsTrue(cExcel.GetWorkbookAndActiveSheet("list.xlsx"))
-        Assert.IsTrue(cExcel.GetSheet(1, ""))
+    Public Sub LoadListFromExcel_ConvertsTheListedFiles_AndColoursTheirCells()
+        Doc("a.SLDPRT", "Config=Default")
+        File.WriteAllText(Path.Combine(m_sDir, "bad.SLDPRT"), "not a document")
+        Dim sBook As String = Book("list.xlsx", "Files", "|a.SLDPRT", "|missing.SLDPRT", "|bad.SLDPRT", "|a.SLDPRT", "", "|after.SLDPRT")
+        Environment.SetEnvironmentVariable("BATCHPRINTSW_EXCEL_OPEN_WORKBOOKS", Book("other.xlsx", "x") & ";" & sBook)
 
-        Dim dt As DataTable = Nothing
-        cExcel.ReadColumn("B", dt, 2, 0)
-        cExcel.ColorInterior(2, "B", 4)
-        cExcel.ColorInterior(3, "B", 3)
+        SelectTabs("Load List from Excel", "Convert")
+        m_sPick = sBook
+        m_oForm.btnSelectExcelFile.PerformClick()
+        Assert.AreEqual(sBook, m_oForm.txtReadDataFromFile.Text)
+        m_oForm.txtReadSheetNumber.Text = "1"
+        m_oForm.txtReadLookUpColumn.Text = "B"
+        m_oForm.txtReadStartAtRow.Text = "2"
+        m_oForm.optUseFolderLoadList.Checked = True
+        m_oForm.txtUseFolderListTab.Text = m_sDir & Path.DirectorySeparatorChar
+        m_oForm.optDuplicatesNo.Checked = True
+        m_oForm.chkSaveToSTEP.Checked = True
+        m_oForm.radUseInitialFileLocationConvertion.Checked = True
+        m_oForm.btnStartBatch.PerformClick()
 
-        CollectionAssert.AreEqual({"a.SLDPRT", "b.SLDPRT"}, FirstColumn(dt))
+        Assert.AreEqual(3, Results.Rows.Count)
+        Assert.IsTrue(File.Exists(Path.Combine(m_sDir, "a.step")))
         Using oBook As New ClosedXML.Excel.XLWorkbook(sBook)
-            Assert.AreEqual(Color.FromArgb(0, 255, 0).ToArgb, oBook.Worksheet(1).Cell("B2").Style.Fill.BackgroundColor.Color.ToArgb)
-            Assert.AreEqual(Color.FromArgb(255, 0, 0).ToArgb, oBook.Worksheet(1).Cell("B3").Style.Fill.BackgroundColor.Color.ToArgb)
+            Dim oSheet = oBook.Worksheet(1)
+            Assert.AreEqual(Color.FromArgb(0, 255, 0).ToArgb, oSheet.Cell("B2").Style.Fill.BackgroundColor.Color.ToArgb)   ' Converted OK.
+            Assert.AreEqual(Color.FromArgb(255, 0, 0).ToArgb, oSheet.Cell("B3").Style.Fill.BackgroundColor.Color.ToArgb)   ' File not found.
+            Assert.AreEqual(Color.FromArgb(255, 0, 255).ToArgb, oSheet.Cell("B4").Style.Fill.BackgroundColor.Color.ToArgb) ' Cannot open file.
+            Assert.AreEqual(ClosedXML.Excel.XLFillPatternValues.None, oSheet.Cell("B5").Style.Fill.PatternType)
         End Using
     End Sub
 
+    <Test>
+    Public Sub LoadListFromExcel_SaysWhenExcelTheWorkbookOrTheSheetIsNotThere()
+        Dim sBook As String = Book("list.xlsx", "a.SLDPRT")
+        SelectTabs("Load List from Excel", "Zip")
+        m_oForm.txtReadDataFromFile.Text = sBook
+        m_oForm.txtReadSheetNumber.Text = "1"
+        m_oForm.btnStartBatch.PerformClick()
+        Environment.SetEnvironmentVariable("BATCHPRINTSW_EXCEL_OPEN_WORKBOOKS", Book("other.xlsx", "x"))
+        m_oForm.btnStartBatch.PerformClick()
+        Environment.SetEnvironmentVariable("BATCHPRINTSW_EXCEL_OPEN_WORKBOOKS", sBook)
+        m_oForm.txtReadSheetNumber.Text = "2"
+        m_oForm.btnStartBatch.PerformClick()
+
+        CollectionAssert.AreEqual({"Excel is not running! Open an Excel file and try again.",
+                                   "The specified Excel file is not open: " & sBook,
+                                   "The specified sheet does not exits: 2"}, m_lMessages)
+    End Sub
+
+#End Region
+
+#Region "Load List from Excel Auto"
+
     ''' <summary>
-    ''' No running Excel, a workbook that is not open, a sheet that is not there: each is told.
+    ''' The watch takes the new workbook (not the lock file nor the template), prints its files
+    ''' in a host it starts and closes, and moves it to the archive, renamed since the name is
+    ''' taken there. After Cancel, a new workbook is left alone.
     ''' </summary>
     <Test>
-    Public Sub NoExcel_WorkbookNotOpen_SheetMissing_AreTold()
-        Dim cExcel As New BatchPrintSW.clsExcel
-        Assert.AreEqual(0, cExcel.ConnectToExcel(True, True, True, True))
-        Environment.SetEnvironmentVariable("BATCHPRINTSW_EXCEL_OPEN_WORKBOOKS", MakeWorkbook("open.xlsx", "a"))
-        Assert.AreEqual(1, cExcel.ConnectToExcel(True, True, True, True))
-        Assert.IsFalse(cExcel.GetWorkbookAndActiveSheet("other.xlsx"))
-        Assert.IsTrue(cExcel.GetWorkbookAndActiveSheet("open.xlsx"))
-        Assert.IsFalse(cExcel.GetSheet(2, ""))
-        Assert.IsNull(BatchPrintSW.clsExcel.ReadCellsFromExcelFile(Path.Combine(m_sDir, "open.xlsx"), "2", "A", "1"))
+    Public Sub LoadListFromExcelAuto_PrintsEachNewWorkbook_ThenArchivesIt()
+        Dim sWatch As String = Path.Combine(m_sDir, "watch")
+        Dim sArchive As String = Path.Combine(m_sDir, "archive")
+        Directory.CreateDirectory(sWatch)
+        Directory.CreateDirectory(sArchive)
+        Dim sList As String = Book("list.xlsx", "Drawings", Doc("a.SLDDRW", "Sheet=Auto sheet|0.42|0.297"))
+        File.Copy(sList, Path.Combine(sArchive, "list.xlsx"))
+        File.Copy(sList, Path.Combine(sWatch, "~$list.xlsx"))
+        File.Copy(sList, Path.Combine(sWatch, "Template.xlsx"))
+        File.Copy(sList, Path.Combine(sWatch, "list.xlsx"))
+
+        SelectTabs("Load List from Excel Auto", "Print")
+        m_oForm.lstPlotDevices.Text = "PDF"
+        m_oForm.radAllSheets.Checked = True
+        m_oForm.txtLoad_List_from_Excel_Auto__Select_Folder.Text = sWatch
+        m_oForm.txtLoad_List_from_Excel_Auto__Move_Excel_After.Text = sArchive
+        m_oForm.txtLoad_List_from_Excel_Auto__ReadSheetNumber.Text = "1"
+        m_oForm.txtLoad_List_from_Excel_Auto__ReadLookUpColumn.Text = "A"
+        m_oForm.txtLoad_List_from_Excel_Auto__ReadStartAtRow.Text = "2"
+        m_oForm.btnStartBatch.PerformClick()
+        WaitFor(Function() Not File.Exists(Path.Combine(sWatch, "list.xlsx")) AndAlso m_oForm.ToolStripStatusLabel1.Text = "Waiting for Excel files...")
+
+        Assert.AreEqual(2, Directory.GetFiles(sArchive, "list*.xlsx").Length)
+        Assert.AreEqual("Printed OK.", Results.Rows(0)("Status"))
+        Assert.IsNull(CreateObject("SldWorks.Application").ActiveDoc)
+
+        m_oForm.btnExit.PerformClick()
+        Assert.AreEqual("Exit", m_oForm.btnExit.Text)
+        File.Copy(sList, Path.Combine(sWatch, "next.xlsx"))
+        Dim dtEnd As Date = Now.AddSeconds(1)
+        WaitFor(Function() Now > dtEnd)
+        CollectionAssert.AreEquivalent({"~$list.xlsx", "Template.xlsx", "next.xlsx"}, Directory.GetFiles(sWatch).Select(Function(s) Path.GetFileName(s)))
+    End Sub
+
+#End Region
+
+#Region "Export to Excel"
+
+    ''' <summary>
+    ''' A left click exports the Drag and Drop list with hyperlinks, a right click the Batch
+    ''' Results without; each lands in a new workbook, read back here. An empty list is refused.
+    ''' </summary>
+    <Test>
+    Public Sub ExportToExcel_WritesTheListIntoANewWorkbook()
+        Dim sFile As String = Book("some.xlsx", "x")
+        m_oForm.AddToDGV(sFile)
+        m_oForm.AddToDGV(Path.Combine(m_sDir, "missing.SLDPRT"))
+
+        ClickWith(m_oForm.btnDragDrop_ExportToExcel, MouseButtons.Left)
+        Using oBook As New ClosedXML.Excel.XLWorkbook(Path.Combine(m_sDir, "Book1.xlsx"))
+            Dim oSheet = oBook.Worksheet(1)
+            Assert.AreEqual("Path and File Name", oSheet.Cell("A1").GetString)
+            Assert.AreEqual(sFile, oSheet.Cell("A2").GetString)
+            Assert.AreEqual(New Uri(sFile), oSheet.Cell("A2").GetHyperlink.ExternalAddress)
+            Assert.AreEqual(Path.Combine(m_sDir, "missing.SLDPRT"), oSheet.Cell("A3").GetString)
+            Assert.IsFalse(oSheet.Cell("A3").HasHyperlink)
+        End Using
+
+        SelectTabs("Drag and Drop", "Zip")
+        m_oForm.radZipFilesIndividually.Checked = True
+        m_oForm.txtZipFileLocation.Text = m_sDir & Path.DirectorySeparatorChar
+        m_oForm.btnStartBatch.PerformClick()
+        ClickWith(m_oForm.btnBatchResults_ExportToExcel, MouseButtons.Right)
+        Using oBook As New ClosedXML.Excel.XLWorkbook(Path.Combine(m_sDir, "Book2.xlsx"))
+            Dim oSheet = oBook.Worksheet(1)
+            Assert.AreEqual("Status", oSheet.Cell("B1").GetString)
+            Assert.AreEqual("Zipped OK.", oSheet.Cell("B2").GetString)
+            Assert.AreEqual("File Not Found", oSheet.Cell("B3").GetString)
+            Assert.IsFalse(oSheet.Cell("A2").HasHyperlink)
+        End Using
+
+        m_oForm.UserDGV1_SearchFolders.DataGridView1.Rows.Clear()
+        ClickWith(m_oForm.btnSearchFolders_ExportToExcel, MouseButtons.Left)
+        CollectionAssert.AreEqual({"There is nothing to export!"}, m_lMessages)
+    End Sub
+
+#End Region
+
+#Region "Replace Text and Generate Assembly from a workbook"
+
+    <Test>
+    Public Sub ReplaceText_TakesThePairsFromTheWorkbook()
+        Dim sDrawing As String = Doc("d.SLDDRW", "Sheet=S1|0.42|0.297", "Note=S1||N1|PART ABC-1 REV A|0|0|0|1|0")
+        m_oForm.AddToDGV(sDrawing)
+        SelectTabs("Drag and Drop", "Replace Text")
+        m_oForm.radReplace_Text__Multiple_Pairs.Checked = True
+        m_oForm.radReplace_Text__Replace.Checked = True
+        m_oForm.radAllSheets.Checked = True
+        m_oForm.txtReplace_Text__Select_Source_ExcelFile.Text = Book("pairs.xlsx", "Find|Replace", "ABC|XYZ", "REV A|REV B")
+        m_oForm.txtReplace_Text__SheetNumber.Text = "1"
+        m_oForm.txtReplace_Text__FindTextColumn.Text = "A"
+        m_oForm.txtReplace_Text__ReplaceTextColumn.Text = "B"
+        m_oForm.txtReplace_Text__StartAtRow.Text = "2"
+        m_oForm.btnStartBatch.PerformClick()
+
+        StringAssert.Contains("|PART XYZ-1 REV B|", File.ReadAllText(sDrawing))
     End Sub
 
     ''' <summary>
-    ''' A workbook file is read without being open, and left free to be moved.
+    ''' The assembly open in the host gets the parts the workbook lists from the start row on.
+    ''' </summary>
+    <Test>
+    Public Sub GenerateAssembly_PlacesThePartsTheWorkbookLists()
+        Dim sPart As String = Doc("p.SLDPRT", "Config=Default")
+        Dim sAssembly As String = Doc("asm.SLDASM", "Config=Default")
+        Dim oAssembly As Object = CreateObject("SldWorks.Application").OpenDoc6(sAssembly, 2, 0, "", 0, 0)
+        SelectTabs("Active Document", "Generate Assembly")
+        m_oForm.txtGenerate_Assembly__Select_Source_ExcelFile.Text = Book("parts.xlsx", "Part|X|Y|Z", sPart & "|0.1|0.2|0.3", Path.Combine(m_sDir, "none.SLDPRT") & "|0|0|0")
+        m_oForm.txtGenerate_Assembly__SheetNumber.Text = "1"
+        m_oForm.txtGenerate_Assembly__StartAtRow.Text = "2"
+        m_oForm.btnStartBatch.PerformClick()
+
+        Assert.AreEqual({"Part added.", "File not found."}, Column(Results, "Status"))
+        oAssembly.Save3(1, 0, 0)
+        StringAssert.Contains("Component=" & sPart & "|", File.ReadAllText(sAssembly))
+    End Sub
+
+#End Region
+
+#Region "Excel's classes: rules and error paths"
+
+    ''' <summary>
+    ''' A workbook file is read without being open; a sheet it does not have gives Nothing. Either
+    ''' way the file is left free to be moved.
     ''' </summary>
     <Test>
     Public Sub ReadCellsFromExcelFile_ReadsTheClosedFile_AndReleasesIt()
-        Dim sBook As String = MakeWorkbook("auto.xlsx", "Header", "x.SLDDRW", "y.SLDDRW")
+        Dim sBook As String = Book("auto.xlsx", "Header", "x.SLDDRW", "y.SLDDRW")
         Dim dt As DataTable = BatchPrintSW.clsExcel.ReadCellsFromExcelFile(sBook, "1", "A", "2")
         Assert.AreEqual("Path and File Name", dt.Columns(0).ColumnName)
-        CollectionAssert.AreEqual({"x.SLDDRW", "y.SLDDRW"}, FirstColumn(dt))
+        CollectionAssert.AreEqual({"x.SLDDRW", "y.SLDDRW"}, Column(dt, "Path and File Name"))
+        Assert.IsNull(BatchPrintSW.clsExcel.ReadCellsFromExcelFile(sBook, "2", "A", "1"))
         File.Move(sBook, sBook & ".moved")
     End Sub
 
-    ''' <summary>
-    ''' With hyperlinks, a cell naming an existing file links to it; without, no cell links.
-    ''' </summary>
-    <Test>
-    Public Sub GridExport_WithAndWithoutHyperlinks_IntoNewWorkbooks()
-        Dim sFile As String = MakeWorkbook("some.xlsx", "x")
-        Dim dgv As New DataGridView
-        dgv.Columns.Add("Path and File Name", "Path and File Name")
-        dgv.Columns.Add("Status", "Status")
-        dgv.Rows.Add(sFile, "Zipped OK.")
-        Dim cExport As New BatchPrintSW.clsDGV_to_XLS
-
-        cExport.WriteDataGridViewToXLS_COM(dgv, 0, 0, Nothing)
-        cExport.WriteDataGridViewToXLS_COM(dgv, Nothing)
-
-        Using oBook As New ClosedXML.Excel.XLWorkbook(Path.Combine(m_sDir, "Book1.xlsx"))
-            Dim oSheet = oBook.Worksheet(1)
-            Assert.AreEqual("Status", oSheet.Cell("B1").GetString)
-            Assert.AreEqual(sFile, oSheet.Cell("A2").GetString)
-            Assert.AreEqual("Zipped OK.", oSheet.Cell("B2").GetString)
-            Assert.AreEqual(New Uri(sFile), oSheet.Cell("A2").GetHyperlink.ExternalAddress)
-        End Using
-        Using oBook As New ClosedXML.Excel.XLWorkbook(Path.Combine(m_sDir, "Book2.xlsx"))
-            Assert.AreEqual(sFile, oBook.Worksheet(1).Cell("A2").GetString)
-            Assert.IsFalse(oBook.Worksheet(1).Cell("A2").HasHyperlink)
-        End Using
-    End Sub
+#End Region
 
 End Class

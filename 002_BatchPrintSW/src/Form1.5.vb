@@ -592,6 +592,30 @@ Partial Public Class Form1
         Me.ToolStripStatusLabel1.BackColor = Color.Red
         Application.DoEvents()
 
+        ' Handed over before the folder watch too: its batches print with them.
+        m_cBatch.sPrinterName = lstPlotDevices.Text
+        m_cBatch.sPaperName = lstMediaSizes.Text
+        m_cBatch.bUseSizeSavedInDoc = chkUseSizeSavedInDoc.Checked
+        m_cBatch.bScaleToFit = chkScaleToFit.Checked
+        m_cBatch.dScale = Val(txtScale.Text)
+        m_cBatch.iNumberCopies = CInt(Val(txtNumberCopies.Text))
+        m_cBatch.m_cntrPrintSheetOptions = grpSheetOptions.Controls
+        m_cBatch.bSaveToCATIA = chkSaveToCATIA.Checked
+        m_cBatch.bSaveToDWG = chkExport_ToDWG.Checked
+        m_cBatch.bSaveToDXF = chkSaveToDXF.Checked
+        m_cBatch.bSaveToeDrawings = chkSaveToeDrawings.Checked
+        m_cBatch.bSaveToIGES = chkSaveToIGES.Checked
+        m_cBatch.bSaveToJPG = chkSaveToJPG.Checked
+        m_cBatch.bSaveToPDF = chkConvert_ToPDF.Checked
+        m_cBatch.bSaveToSTEP = chkSaveToSTEP.Checked
+        m_cBatch.bSaveToSTL = chkSaveToSTL.Checked
+        m_cBatch.bSaveToTIF = chkSaveToTIF.Checked
+        m_cBatch.bUseInitialFileLocationConvertion = radUseInitialFileLocationConvertion.Checked
+        m_cBatch.sConvertedFileLocation = txtConvertedFileLocation.Text
+        m_cBatch.bZipFilesIndividually = radZipFilesIndividually.Checked
+        m_cBatch.sZipFileName = txtZipFileName.Text
+        m_cBatch.sZipFileLocation = txtZipFileLocation.Text
+
         If sFileTab = "Load List from Excel Auto" Then
             DisableInterface()
             Me.btnExit.Enabled = True
@@ -638,28 +662,6 @@ Partial Public Class Form1
         End If
 
         m_cBatch.dtFiles = dt
-        m_cBatch.sPrinterName = lstPlotDevices.Text
-        m_cBatch.sPaperName = lstMediaSizes.Text
-        m_cBatch.bUseSizeSavedInDoc = chkUseSizeSavedInDoc.Checked
-        m_cBatch.bScaleToFit = chkScaleToFit.Checked
-        m_cBatch.dScale = Val(txtScale.Text)
-        m_cBatch.iNumberCopies = CInt(Val(txtNumberCopies.Text))
-        m_cBatch.m_cntrPrintSheetOptions = grpSheetOptions.Controls
-        m_cBatch.bSaveToCATIA = chkSaveToCATIA.Checked
-        m_cBatch.bSaveToDWG = chkExport_ToDWG.Checked
-        m_cBatch.bSaveToDXF = chkSaveToDXF.Checked
-        m_cBatch.bSaveToeDrawings = chkSaveToeDrawings.Checked
-        m_cBatch.bSaveToIGES = chkSaveToIGES.Checked
-        m_cBatch.bSaveToJPG = chkSaveToJPG.Checked
-        m_cBatch.bSaveToPDF = chkConvert_ToPDF.Checked
-        m_cBatch.bSaveToSTEP = chkSaveToSTEP.Checked
-        m_cBatch.bSaveToSTL = chkSaveToSTL.Checked
-        m_cBatch.bSaveToTIF = chkSaveToTIF.Checked
-        m_cBatch.bUseInitialFileLocationConvertion = radUseInitialFileLocationConvertion.Checked
-        m_cBatch.sConvertedFileLocation = txtConvertedFileLocation.Text
-        m_cBatch.bZipFilesIndividually = radZipFilesIndividually.Checked
-        m_cBatch.sZipFileName = txtZipFileName.Text
-        m_cBatch.sZipFileLocation = txtZipFileLocation.Text
 
         DisableInterface()
         Me.btnExit.Enabled = True
