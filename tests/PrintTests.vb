@@ -1,8 +1,8 @@
 ''' <summary>
 ''' Printing through the program's own code: the Print tab's printer and paper lists, and the
-''' print batch and its spooler against the cups-pdf printer "PDF" that test.sh sets up. cups-pdf
-''' writes each job as a PDF into the folder its configuration names; the tests read them back with
-''' pdftotext.
+''' print batch and its spooler against the cups-pdf printer "PDF" that test.sh sets up, in the
+''' main window that TestStart opens. cups-pdf writes each job as a PDF into the folder its
+''' configuration names; the tests read them back with pdftotext.
 ''' </summary>
 <TestFixture, NonParallelizable>
 Public Class PrintTests
@@ -58,6 +58,33 @@ Public Class PrintTests
         For Each sPage As String In {"Frame sheet A", "Frame sheet B", "Cover sheet", "Bracket"}
             StringAssert.Contains(sPage, sPrinted)
         Next
+    End Sub
+
+    <Test>
+    Public Sub Spooler_PlotFilesSpooledOnePerDocument_ThenSentAsOneJob()
+        ' What the last batch left in the spool folder.
+        Dim sSpool As String = BatchPrintSW.clsPrint.m_sSpoolPath
+        Directory.CreateDirectory(sSpool)
+        File.WriteAllText(sSpool & "Left over.plt", "Left over")
+        Dim dtStart As DateTime = Now
+        Dim sStatus() As String = RunPrintBatch(True, Doc("Frame, rev A.SLDDRW", "Sheet=Frame sheet A|0.42|0.297"), Doc("Bracket.SLDPRT", "Config=Default"))
+        Assert.AreEqual({"Printed OK.", "Printed OK."}, sStatus)
+        ' One plot file per document (the title with commas renamed back) and the printer's spliced file.
+        Dim sSpooled As New List(Of String)
+        For Each sFile As String In Directory.GetFiles(sSpool)
+            sSpooled.Add(Path.GetFileName(sFile))
+        Next
+        sSpooled.Sort(StringComparer.Ordinal)
+        Assert.AreEqual({"Bracket.plt", "Frame, rev A.plt", "PDF.spl"}, sSpooled)
+        StringAssert.Contains("Frame, rev A.SLDDRW", File.ReadAllText(sSpool & "Frame, rev A.plt"))
+        ' The spliced file, which goes to the printer: both plot files in printing order.
+        Assert.AreEqual(File.ReadAllText(sSpool & "Frame, rev A.plt") & File.ReadAllText(sSpool & "Bracket.plt"), File.ReadAllText(sSpool & "PDF.spl"))
+        ' It reached the printer as one job after both documents were printed. (CUPS turns the
+        ' stand-in's text plot into a PDF whose glyphs pdftotext cannot map back, so the job is
+        ' known by its name.)
+        Dim oPrinted As List(Of FileInfo) = PrintedPdfs(dtStart, 1)
+        Assert.AreEqual(1, oPrinted.Count)
+        StringAssert.StartsWith("BatchPrintSW_spooler", oPrinted(0).Name)
     End Sub
 
 #End Region
@@ -117,35 +144,6 @@ Public Class PrintTests
         Next
     End Sub
 
-    ''' <summary>
-    ''' Opens the main window through its own start (constructor and Load), closing the trial
-    ''' dialog (and any other dialog left open) as a user closes it, with no file list taken from the runner's command line. Stands
-    ''' in until the shared TestStart.OpenMainForm is in.
-    ''' </summary>
-    Private Shared m_oDialogCloser As Timer
-
-    Private Shared Function OpenMainForm() As BatchPrintSW.Form1
-        Dim oTimer As New Timer With {.Interval = 300}
-        m_oDialogCloser = oTimer
-        AddHandler oTimer.Tick, Sub()
-                                    For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList
-                                        If Not TypeOf frm Is BatchPrintSW.Form1 AndAlso frm.Modal Then frm.Close()
-                                    Next
-                                End Sub
-        oTimer.Start()
-        Dim f As New BatchPrintSW.Form1
-        f.GetType.GetField("m_sPartsFromArg", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(f, "")
-        f.Show()
-        Application.DoEvents()
-        Return f
-    End Function
-
-    Private Shared Sub CloseMainForm(ByVal f As BatchPrintSW.Form1)
-        f.Close()
-        f.Dispose()
-        m_oDialogCloser.Stop()
-    End Sub
-
     Private Shared Sub Run(ByVal sProgram As String, ByVal sArguments As String)
         Dim p As Process = Process.Start(New ProcessStartInfo(sProgram, sArguments) With {.UseShellExecute = False, .RedirectStandardError = True})
         p.StandardError.ReadToEnd()
@@ -172,9 +170,9 @@ Public Class PrintTests
     End Function
 
     ''' <summary>
-    ''' The text of the PDFs cups-pdf writes after dtSince, waiting until iCount of them are there.
+    ''' The PDFs cups-pdf writes after dtSince, oldest first, waiting until iCount of them are there.
     ''' </summary>
-    Private Shared Function PrintedPdfTexts(ByVal dtSince As DateTime, ByVal iCount As Integer) As List(Of String)
+    Private Shared Function PrintedPdfs(ByVal dtSince As DateTime, ByVal iCount As Integer) As List(Of FileInfo)
         Dim oFiles As New List(Of FileInfo)
         Dim dtEnd As DateTime = Now.AddSeconds(60)
         Do
@@ -189,8 +187,13 @@ Public Class PrintTests
         ' cups-pdf writes the file first and fills it after; let the last one finish.
         Threading.Thread.Sleep(1000)
         oFiles.Sort(Function(a, b) a.LastWriteTime.CompareTo(b.LastWriteTime))
+        Return oFiles
+    End Function
+
+    ''' <summary>The text of the PDFs cups-pdf writes after dtSince (see PrintedPdfs).</summary>
+    Private Shared Function PrintedPdfTexts(ByVal dtSince As DateTime, ByVal iCount As Integer) As List(Of String)
         Dim oTexts As New List(Of String)
-        For Each oFile As FileInfo In oFiles
+        For Each oFile As FileInfo In PrintedPdfs(dtSince, iCount)
             Dim p As Process = Process.Start(New ProcessStartInfo("pdftotext", """" & oFile.FullName & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
             oTexts.Add(p.StandardOutput.ReadToEnd)
             p.WaitForExit()
