@@ -25,7 +25,7 @@ Public Module NoHostStart
         f.Show()
         tmr.Stop()
         Dim dEnd As Date = Now.AddSeconds(10)
-        Do While Not f.Enabled AndAlso Now < dEnd
+        Do While (Not f.Enabled OrElse Application.OpenForms.OfType(Of Base.frmSplashScreen).Any) AndAlso Now < dEnd
             Application.DoEvents()
             Threading.Thread.Sleep(50)
         Loop
@@ -165,12 +165,12 @@ Public Class BarCodesTests
 
     Private m_f As BatchPrintSW.Form1
 
-    <SetUp>
+    <OneTimeSetUp>
     Public Sub Open()
         m_f = OpenMainWindow()
     End Sub
 
-    <TearDown>
+    <OneTimeTearDown>
     Public Sub Close()
         CloseMainWindow(m_f)
     End Sub
