@@ -211,6 +211,7 @@ Public Class ExcelTests
         SelectTabs("Load List from Excel Auto", "Print")
         m_oForm.lstPlotDevices.Text = "PDF"
         m_oForm.radAllSheets.Checked = True
+        m_oForm.chkUse_Spooler.Checked = False
         m_oForm.txtLoad_List_from_Excel_Auto__Select_Folder.Text = sWatch
         m_oForm.txtLoad_List_from_Excel_Auto__Move_Excel_After.Text = sArchive
         m_oForm.txtLoad_List_from_Excel_Auto__ReadSheetNumber.Text = "1"
@@ -221,7 +222,8 @@ Public Class ExcelTests
 
         Assert.AreEqual(2, Directory.GetFiles(sArchive, "list*.xlsx").Length)
         Assert.AreEqual("Printed OK.", Results.Rows(0)("Status"))
-        Assert.IsNull(CreateObject("SldWorks.Application").ActiveDoc)
+        Dim cBatch As BatchPrintSW.clsBatch = GetType(BatchPrintSW.Form1).GetField("m_cBatch", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(m_oForm)
+        Assert.IsFalse(cBatch.Get_SW(2016), "the host is closed")
 
         m_oForm.btnExit.PerformClick()
         Assert.AreEqual("Exit", m_oForm.btnExit.Text)
