@@ -113,9 +113,6 @@ Public Class PrintTests
     Private Shared Function RunPrintBatch(ByVal bSpooler As Boolean, ByVal ParamArray sFiles() As String) As String()
         Dim f As BatchPrintSW.Form1 = OpenMainForm()
         Try
-            ' Mono paints a link cell only with a font in its style (Windows takes the grid's).
-            Dim dgv As DataGridView = Ctl(f, "UserDGV_DragDrop").Controls.Find("DataGridView1", True)(0)
-            dgv.DefaultCellStyle.Font = dgv.Font
             For Each sFile As String In sFiles
                 f.AddToDGV(sFile)
             Next
