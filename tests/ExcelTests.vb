@@ -16,11 +16,6 @@ Public Class ExcelTests
     <OneTimeSetUp>
     Public Sub OpenForm()
         m_oForm = OpenMainForm()
-        ' Form1_Load gives the two link-column grids a cell style without a font; Mono paints a link
-        ' cell only with one (Windows takes the grid's), else its paint throws and Mono's handler of
-        ' the exception calls Application.Exit, which disposes the window.
-        m_oForm.UserDGV_DragDrop.DataGridView1.DefaultCellStyle.Font = m_oForm.Font
-        m_oForm.UserDGV1_SearchFolders.DataGridView1.DefaultCellStyle.Font = m_oForm.Font
         m_oTimer.Start()
     End Sub
 
