@@ -11,4 +11,22 @@ if ! lpstat -r | grep -qx "scheduler is running"; then
 fi
 lpstat -p PDF >/dev/null 2>&1 || lpadmin -p PDF -v cups-pdf:/ -m lsb/usr/cups-pdf/CUPS-PDF_opt.ppd -E 2>/dev/null
 RUNNER=$(ls -d "${NUGET_PACKAGES:-$HOME/.nuget/packages}"/nunit.consolerunner/3.16.3/tools/nunit3-console.exe)
-xvfb-run -a -s "-screen 0 1280x1024x24" mono "$RUNNER" tests/bin/Debug/net48/Tests.dll --noresult "$@"
+if [[ $# -gt 0 ]]; then
+  xvfb-run -a -s "-screen 0 1280x1024x24" mono "$RUNNER" tests/bin/Debug/net48/Tests.dll --noresult "$@"
+  exit
+fi
+# Each fixture runs in a process of its own: Mono's Windows Forms keeps state from one main window
+# to the next that a long run of them does not survive.
+set +e
+PASSED=0; FAILED=0; RC=0
+for CLASS in $(grep -h -A1 "^<TestFixture" tests/*.vb | sed -n 's/^Public Class \([A-Za-z0-9_]*\).*/\1/p'); do
+  OUT=$(xvfb-run -a -s "-screen 0 1280x1024x24" mono "$RUNNER" tests/bin/Debug/net48/Tests.dll --noresult --where "class == Tests.$CLASS" 2>&1)
+  ((RC |= $?))
+  echo "$OUT" | sed -n '/^Errors, Failures and Warnings/,/^Run Settings/p;/Test Count:/p' | sed "s/^/$CLASS: /"
+  LINE=$(grep "Test Count:" <<<"$OUT" | tail -1)
+  [[ -n "$LINE" ]] || { echo "$CLASS: no result"; echo "$OUT" | tail -20; RC=1; FAILED=$((FAILED + 1)); }
+  P=$(sed -nE 's/.*Passed: ([0-9]+).*/\1/p' <<<"$LINE"); F=$(sed -nE 's/.*Failed: ([0-9]+).*/\1/p' <<<"$LINE")
+  PASSED=$((PASSED + ${P:-0})); FAILED=$((FAILED + ${F:-0}))
+done
+echo "$PASSED passed, $FAILED failed"
+exit $RC
