@@ -5,38 +5,6 @@
 Public Module NoHostStart
 
     Public Const Hidden As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
-
-    ''' <summary>
-    ''' The main window through its own start (constructor and Load), the trial dialog closed as a
-    ''' user closes it and no file list taken from the runner's command line; returned once usable:
-    ''' under Mono the splash, shown from its own thread, keeps it disabled until it closes itself.
-    ''' Stands in until the shared TestStart.OpenMainForm is in.
-    ''' </summary>
-    Public Function OpenMainWindow() As BatchPrintSW.Form1
-        Dim tmr As New Timer With {.Interval = 300}
-        AddHandler tmr.Tick, Sub()
-                                 For Each frm As BatchPrintSW.tfr In Application.OpenForms.OfType(Of BatchPrintSW.tfr).ToList
-                                     frm.btnClose.PerformClick()
-                                 Next
-                             End Sub
-        tmr.Start()
-        Dim f As New BatchPrintSW.Form1
-        GetType(BatchPrintSW.Form1).GetField("m_sPartsFromArg", Hidden).SetValue(f, "")
-        f.Show()
-        tmr.Stop()
-        Dim dEnd As Date = Now.AddSeconds(10)
-        Do While (Not f.Enabled OrElse Application.OpenForms.OfType(Of Base.frmSplashScreen).Any) AndAlso Now < dEnd
-            Application.DoEvents()
-            Threading.Thread.Sleep(50)
-        Loop
-        Return f
-    End Function
-
-    Public Sub CloseMainWindow(ByVal f As BatchPrintSW.Form1)
-        f.Close()
-        f.Dispose()
-    End Sub
-
 End Module
 
 <TestFixture>
@@ -167,12 +135,12 @@ Public Class BarCodesTests
 
     <OneTimeSetUp>
     Public Sub Open()
-        m_f = OpenMainWindow()
+        m_f = OpenMainForm()
     End Sub
 
     <OneTimeTearDown>
     Public Sub Close()
-        CloseMainWindow(m_f)
+        CloseMainForm(m_f)
     End Sub
 
     ''' <summary>Opens the BarCodes tab, as the user's click on it does.</summary>
@@ -224,7 +192,7 @@ Public Class OptionsTests
 
     <Test>
     Public Sub OptionsDialog_HandsPathAndCountBackAndSettingsKeepThem()
-        Dim f As BatchPrintSW.Form1 = OpenMainWindow()
+        Dim f As BatchPrintSW.Form1 = OpenMainForm()
         ' The settings of the runs before are put back at the end, so no later run restarts the host.
         Dim sSettings As String = Base.clsMainFormSettings.SettingsFileName(f)
         Dim abSettings As Byte() = If(File.Exists(sSettings), File.ReadAllBytes(sSettings), Nothing)
@@ -262,7 +230,7 @@ Public Class OptionsTests
             Assert.AreEqual("/old/SLDWORKS.exe|5", sShown)
             Assert.AreEqual(sExe, f.txtSWPath.Text)
             Assert.AreEqual("3", f.txtFileCountBeforeRestartSW.Text)
-            CloseMainWindow(f)
+            CloseMainForm(f)
             ' The next run's main window starts with them.
             Using f2 As New BatchPrintSW.Form1
                 Assert.AreEqual(sExe, f2.txtSWPath.Text)
@@ -289,13 +257,13 @@ Public Class LogAndRegisterTests
         Dim sBefore As String = If(File.Exists(sLog), File.ReadAllText(sLog), "")
         File.Delete(sLog)
         Try
-            Dim f As BatchPrintSW.Form1 = OpenMainWindow()
+            Dim f As BatchPrintSW.Form1 = OpenMainForm()
             CType(f.LogButton1.Controls(0), Button).PerformClick()
             ' No program opens a text file here, so the log shows in a window of its own.
             Dim frm As Form = Application.OpenForms.Cast(Of Form).First(Function(o) o.Text = sLog)
             StringAssert.Contains(vbTab & "Initialization" & vbTab, frm.Controls(0).Text)
             frm.Close()
-            CloseMainWindow(f)
+            CloseMainForm(f)
         Finally
             File.WriteAllText(sLog, sBefore & File.ReadAllText(sLog))
         End Try
@@ -303,7 +271,7 @@ Public Class LogAndRegisterTests
 
     <Test>
     Public Sub WrongKey_IsRefusedAndTheProgramStaysUnregistered()
-        Dim f As BatchPrintSW.Form1 = OpenMainWindow()
+        Dim f As BatchPrintSW.Form1 = OpenMainForm()
         Assert.IsFalse(BatchPrintSW.t.ein())
         Assert.IsTrue(f.btnr.Visible)
 
@@ -325,7 +293,7 @@ Public Class LogAndRegisterTests
         Assert.AreEqual("Wrong key: not registered.", sMessage)
         Assert.IsFalse(BatchPrintSW.t.ein())
         Assert.IsTrue(f.btnr.Visible)
-        CloseMainWindow(f)
+        CloseMainForm(f)
     End Sub
 
 End Class
