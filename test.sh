@@ -20,11 +20,17 @@ fi
 set +e
 PASSED=0; FAILED=0; RC=0
 for CLASS in $(grep -h -A1 "^<TestFixture" tests/*.vb | sed -n 's/^Public Class \([A-Za-z0-9_]*\).*/\1/p'); do
-  OUT=$(xvfb-run -a -s "-screen 0 1280x1024x24" mono "$RUNNER" tests/bin/Debug/net48/Tests.dll --noresult --where "class == Tests.$CLASS" 2>&1)
-  ((RC |= $?))
+  # A run that Mono itself ends (a native crash, no result at all) is tried once more.
+  for TRY in 1 2; do
+    OUT=$(xvfb-run -a -s "-screen 0 1280x1024x24" mono "$RUNNER" tests/bin/Debug/net48/Tests.dll --noresult --where "class == Tests.$CLASS" 2>&1)
+    R=$?
+    grep -q "Test Count:" <<<"$OUT" && break
+    echo "$CLASS: no result (try $TRY)"
+  done
+  ((RC |= R))
   echo "$OUT" | sed -n '/^Errors, Failures and Warnings/,/^Run Settings/p;/Test Count:/p' | sed "s/^/$CLASS: /"
   LINE=$(grep "Test Count:" <<<"$OUT" | tail -1)
-  [[ -n "$LINE" ]] || { echo "$CLASS: no result"; echo "$OUT" | tail -20; RC=1; FAILED=$((FAILED + 1)); }
+  [[ -n "$LINE" ]] || { echo "$OUT" | tail -20; RC=1; FAILED=$((FAILED + 1)); }
   P=$(sed -nE 's/.*Passed: ([0-9]+).*/\1/p' <<<"$LINE"); F=$(sed -nE 's/.*Failed: ([0-9]+).*/\1/p' <<<"$LINE")
   PASSED=$((PASSED + ${P:-0})); FAILED=$((FAILED + ${F:-0}))
 done
