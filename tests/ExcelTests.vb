@@ -66,9 +66,7 @@ Public Class ExcelTests
     ''' A document of the CAD stand-in.
     ''' </summary>
     Private Function Doc(ByVal sName As String, ByVal ParamArray sLines() As String) As String
-        Dim sPath As String = Path.Combine(m_sDir, sName)
-        File.WriteAllText(sPath, "[StandInCAD]" & vbLf & String.Join(vbLf, sLines) & vbLf)
-        Return sPath
+        Return WriteStandInDoc(Path.Combine(m_sDir, sName), sLines)
     End Function
 
     ''' <summary>

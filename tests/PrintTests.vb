@@ -101,9 +101,7 @@ Public Class PrintTests
 
     ''' <summary>A document of the host's stand-in.</summary>
     Private Function Doc(ByVal sName As String, ByVal ParamArray aLines() As String) As String
-        Dim sPath As String = Path.Combine(m_sDir, sName)
-        File.WriteAllText(sPath, "[StandInCAD]" & vbLf & String.Join(vbLf, aLines) & vbLf)
-        Return sPath
+        Return WriteStandInDoc(Path.Combine(m_sDir, sName), aLines)
     End Function
 
     ''' <summary>

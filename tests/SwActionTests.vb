@@ -45,7 +45,7 @@ Public Class SwActionTests
     End Sub
 
     Private Sub Doc(ByVal sName As String, ByVal ParamArray aLines() As String)
-        File.WriteAllText(m_sDir & sName, "[StandInCAD]" & vbLf & String.Join(vbLf, aLines) & vbLf)
+        WriteStandInDoc(m_sDir & sName, aLines)
     End Sub
 
     Private Function Body(ByVal sName As String) As String

@@ -30,4 +30,10 @@ Public Module TestStart
         frm.Close()
     End Sub
 
+    ''' <summary>Writes a document of the CAD host's stand-in (its format: stubs/SldWorks/SldWorks.vb).</summary>
+    Public Function WriteStandInDoc(ByVal sPath As String, ByVal aLines() As String) As String
+        File.WriteAllText(sPath, "[StandInCAD]" & vbLf & String.Join(vbLf, aLines) & vbLf)
+        Return sPath
+    End Function
+
 End Module
