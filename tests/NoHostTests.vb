@@ -95,15 +95,24 @@ Public Class LibraryExampleTests
         dt.Rows.Add("Cover.SLDPRT", "Aluminium")
 
         Dim frm As New Base.frmSelectItem(dt, "Double click a part.")
-        ' The user's double click on the second row, once the dialog shows.
+        ' The user's double clicks, as the grid gets them, once the dialog shows: on the header row
+        ' (nothing is returned), then on the second row.
+        Dim bHeaderReturnedNothing As Boolean
         Dim tmr As New Timer With {.Interval = 200}
         AddHandler tmr.Tick, Sub()
                                  tmr.Stop()
-                                 Dim ug As Base.UserDGV = frm.Controls.OfType(Of Base.UserDGV).First
-                                 ug.DataGridView1_CellContentDoubleClick(ug.DataGridView1, New DataGridViewCellEventArgs(0, 1))
+                                 Dim grid As DataGridView = frm.Controls.OfType(Of Base.UserDGV).First.DataGridView1
+                                 Dim oDoubleClick As Reflection.MethodInfo = GetType(DataGridView).GetMethod("OnMouseDoubleClick", Hidden)
+                                 For Each iRow As Integer In {-1, 1}
+                                     Dim rc As Rectangle = grid.GetCellDisplayRectangle(0, iRow, False)
+                                     oDoubleClick.Invoke(grid, New Object() {New MouseEventArgs(MouseButtons.Left, 2, rc.X + 5, rc.Y + 5, 0)})
+                                     If iRow = -1 Then bHeaderReturnedNothing = frm.Visible AndAlso frm.Tag Is Nothing
+                                 Next
+                                 frm.Hide()
                              End Sub
         tmr.Start()
         frm.ShowDialog()
+        Assert.IsTrue(bHeaderReturnedNothing)
         Dim r As DataGridViewRow = CType(frm.Tag, DataGridViewRow)
         Assert.AreEqual("Cover.SLDPRT", r.Cells("Part").Value)
         Assert.AreEqual("Aluminium", r.Cells("Material").Value)

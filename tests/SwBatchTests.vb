@@ -144,16 +144,19 @@ Public Class SwBatchTests
         Assert.AreEqual("Frame.SLDPRT;Unit.SLDASM;", ZipEntries(m_sDir & "All.zip"))
     End Sub
 
+    ''' <summary>As a user: paste, Clear List takes the selected (current) first row, a second
+    ''' Clear List with nothing selected takes the rest.</summary>
     <Test>
     Public Sub PasteThenClearList()
         SelectTab(m_oForm.tabFileSelection, "Drag and Drop")
         m_oForm.UserDGV_DragDrop.DataGridView1.Rows.Clear()
-        Clipboard.SetText(m_sDir & "Frame.SLDPRT" & vbCrLf & vbCrLf & m_sDir & "Unit.SLDASM" & vbCrLf)
+        Clipboard.SetText(m_sDir & "Frame.SLDPRT" & vbCrLf & vbCrLf & m_sDir & "Unit.SLDASM" & vbCrLf & m_sDir & "Frame.SLDDRW" & vbCrLf)
         Click(m_oForm.btnPaste)
-        Assert.AreEqual(2, m_oForm.UserDGV_DragDrop.DataGridView1.Rows.Count)
-        m_oForm.UserDGV_DragDrop.DataGridView1.ClearSelection()
+        Assert.AreEqual(3, m_oForm.UserDGV_DragDrop.DataGridView1.Rows.Count)
         Click(m_oForm.UserDGV_DragDrop.btnClearList)
-        Assert.AreEqual(0, m_oForm.UserDGV_DragDrop.DataGridView1.Rows.Count)
+        Assert.AreEqual(2, m_oForm.UserDGV_DragDrop.DataGridView1.Rows.Count)
+        Click(m_oForm.UserDGV_DragDrop.btnClearList)
+        Assert.AreEqual("Total: 0, Selected: 0", m_oForm.UserDGV_DragDrop.Label1.Text)
     End Sub
 
     ''' <summary>The search pattern "*.sld*" matches case by case under Mono: lower-case names.</summary>
@@ -207,10 +210,12 @@ Public Class SwBatchTests
         Click(m_oForm.btnFileSelection_List_Dependents)
         Dim dgv As DataGridView = m_oForm.UserDGV_FileSelection_Dependents.DataGridView1
         Assert.AreEqual("Unit.SLDASM;Frame.SLDPRT;Bolt.SLDPRT;", Column(CType(dgv.DataSource, DataTable), "Dependency Name"))
-        Raise(dgv, "OnColumnHeaderMouseDoubleClick", New DataGridViewCellMouseEventArgs(0, -1, 0, 0, New MouseEventArgs(MouseButtons.Left, 2, 0, 0, 0)))
+        SelectTab(m_oForm.tabFileSelection, "Dependents")
+        ' One double click on the "Sel." header, as the grid gets it, reverses every tick once.
+        Dim rc As Rectangle = dgv.GetCellDisplayRectangle(0, -1, False)
+        Raise(dgv, "OnMouseDoubleClick", New MouseEventArgs(MouseButtons.Left, 2, rc.X + 5, rc.Y + 5, 0))
         Assert.AreEqual("False;False;False;", Column(CType(dgv.DataSource, DataTable), "Sel."))
         dgv.Rows(2).Cells("Sel.").Value = True
-        SelectTab(m_oForm.tabFileSelection, "Dependents")
         Dim dt As DataTable = Start("List Mass Properties")
         Assert.AreEqual(m_sDir & "sub/Bolt.SLDPRT;", Column(dt, "Path and File Name"))
         Assert.AreEqual("0.5;", Column(dt, "Mass (kg)"))

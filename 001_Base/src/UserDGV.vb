@@ -85,6 +85,20 @@ Partial Public Class UserDGV
     End Sub
 
     ''' <summary>
+    ''' Mono's grid never raises CellContentDoubleClick nor ColumnHeaderMouseDoubleClick; there
+    ''' both are raised from the grid's own mouse double click. Windows raises them itself.
+    ''' </summary>
+    Private Sub DataGridView1_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles DataGridView1.MouseDoubleClick
+        If Type.GetType("Mono.Runtime") Is Nothing Then Exit Sub
+        Dim hit As DataGridView.HitTestInfo = DataGridView1.HitTest(e.X, e.Y)
+        If hit.Type = DataGridViewHitTestType.Cell Then
+            RaiseEvent DataGridView_CellContentDoubleClick(sender, New DataGridViewCellEventArgs(hit.ColumnIndex, hit.RowIndex))
+        ElseIf hit.Type = DataGridViewHitTestType.ColumnHeader Then
+            RaiseEvent DataGridView_ColumnHeaderMouseDoubleClick(sender, New DataGridViewCellMouseEventArgs(hit.ColumnIndex, -1, e.X, e.Y, e))
+        End If
+    End Sub
+
+    ''' <summary>
     ''' The count label is refreshed on add, remove and selection change so it matches the grid.
     ''' </summary>
     Private Sub DataGridView1_RowsAdded(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewRowsAddedEventArgs) Handles DataGridView1.RowsAdded
@@ -297,10 +311,11 @@ Partial Public Class UserDGV
 
     ''' <summary>
     ''' Repaints the row that lost the current cell so its row-wide focus rectangle is erased.
-    ''' CurrentCellAddress.Y is -1 when there is no current cell, which the check skips.
+    ''' CurrentCellAddress.Y is -1 when there is no current cell, which the check skips, as it
+    ''' skips a row that a removal took away.
     ''' </summary>
     Public Sub dataGridView1_CurrentCellChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGridView1.CurrentCellChanged
-        If oldRowIndex <> -1 Then
+        If oldRowIndex <> -1 AndAlso oldRowIndex < DataGridView1.RowCount Then
             DataGridView1.InvalidateRow(oldRowIndex)
         End If
         oldRowIndex = DataGridView1.CurrentCellAddress.Y
