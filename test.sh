@@ -22,7 +22,7 @@ PASSED=0; FAILED=0; RC=0
 for CLASS in $(grep -h -A1 "^<TestFixture" tests/*.vb | sed -n 's/^Public Class \([A-Za-z0-9_]*\).*/\1/p'); do
   # A run that Mono itself ends (a native crash, no result at all) is tried again, twice at most.
   for TRY in 1 2 3; do
-    OUT=$(xvfb-run -a -s "-screen 0 1280x1024x24" mono "$RUNNER" tests/bin/Debug/net48/Tests.dll --noresult --where "class == Tests.$CLASS" 2>&1)
+    OUT=$(xvfb-run -a -s "-screen 0 1280x1024x24" mono "$RUNNER" tests/bin/Debug/net48/Tests.dll --inprocess --noresult --where "class == Tests.$CLASS" 2>&1)
     R=$?
     grep -q "Test Count:" <<<"$OUT" && break
     echo "$CLASS: no result (try $TRY)"

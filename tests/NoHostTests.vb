@@ -157,12 +157,31 @@ Public Class BarCodesTests
         m_f.tabAction.SelectedTab = m_f.tabAction.TabPages.Cast(Of TabPage).First(Function(p) p.Text = "BarCodes")
     End Sub
 
+    ''' <summary>The tab's first visit after a start that restored no type: the list unbound, its
+    ''' text empty, then the tab opened.</summary>
+    Private Sub ShowBarCodesTabFirstTime()
+        m_f.cboBarCodes_Type.DataSource = Nothing
+        m_f.cboBarCodes_Type.Text = ""
+        m_f.tabAction.SelectedIndex = 0
+        ShowBarCodesTab()
+    End Sub
+
+    ''' <summary>Picks a type as the list gets a user's pick: dropped down, the mouse released on
+    ''' the item (Mono's drop-down list).</summary>
+    Private Sub PickType(ByVal sType As String)
+        Dim cbo As ComboBox = m_f.cboBarCodes_Type
+        cbo.DroppedDown = True
+        Dim oList As Control = CType(GetType(ComboBox).GetField("listbox_ctrl", Hidden).GetValue(cbo), Control)
+        Dim rc As Rectangle = CType(oList.GetType.GetMethod("GetItemDisplayRectangle", Hidden).Invoke(oList, New Object() {cbo.FindStringExact(sType), 0}), Rectangle)
+        GetType(Control).GetMethod("OnMouseUp", Hidden).Invoke(oList, New Object() {New MouseEventArgs(MouseButtons.Left, 1, rc.X + 2, rc.Y + rc.Height \ 2, 0)})
+    End Sub
+
     <Test>
     Public Sub TypedText_IsDrawnAsTheChosenBarcode()
         ShowBarCodesTab()
         Assert.AreEqual({"Code 39", "Code 128", "PDF 417", "QR code"}, m_f.cboBarCodes_Type.Items.Cast(Of DataRowView).Select(Function(r) r("User_Code").ToString).ToArray)
         m_f.txtBarCodes_Text_to_encode.Text = "Batch-42"
-        m_f.cboBarCodes_Type.Text = "PDF 417"
+        PickType("PDF 417")
         Dim oResult As ZXing.Result = New ZXing.BarcodeReader().Decode(CType(m_f.picBarCodes.Image, Bitmap))
         Assert.AreEqual("Batch-42", oResult.Text)
         Assert.AreEqual(ZXing.BarcodeFormat.PDF_417, oResult.BarcodeFormat)
@@ -172,11 +191,13 @@ Public Class BarCodesTests
         Assert.IsTrue(Clipboard.ContainsImage)
     End Sub
 
+    ''' <summary>Code 39 as the first pick draws the text typed before; text it cannot encode
+    ''' shows the library's message.</summary>
     <Test>
     Public Sub TextTheTypeCannotEncode_ShowsTheLibraryMessage()
-        ShowBarCodesTab()
-        m_f.cboBarCodes_Type.Text = "Code 39"
+        ShowBarCodesTabFirstTime()
         m_f.txtBarCodes_Text_to_encode.Text = "ABC"
+        PickType("Code 39")
         Assert.IsNotNull(m_f.picBarCodes.Image)
         m_f.txtBarCodes_Text_to_encode.Text = "Ω"
         Assert.AreEqual("Requested content contains a non-encodable character: 'Ω'", m_f.lblBarCodes_Error.Text)
@@ -185,8 +206,7 @@ Public Class BarCodesTests
 
     <Test>
     Public Sub NoTypeChosen_AsksForOne()
-        ShowBarCodesTab()
-        m_f.cboBarCodes_Type.Text = ""
+        ShowBarCodesTabFirstTime()
         m_f.txtBarCodes_Text_to_encode.Text = "ABC"
         Assert.AreEqual("Please select a barcode type.", m_f.lblBarCodes_Error.Text)
     End Sub

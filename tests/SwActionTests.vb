@@ -142,6 +142,7 @@ Public Class SwActionTests
         Assert.AreEqual({"Plate_Default.sldprt", "Plate_Default.step", "Plate_Default.stl", "Plate_Long.sldprt", "Plate_Long.step", "Plate_Long.stl"}, Directory.GetFiles(m_sDir & "out").Select(Function(s) Path.GetFileName(s)).OrderBy(Function(s) s).ToArray)
         StringAssert.Contains("Format: STEP" & vbLf & "Configuration: Long" & vbLf & "Configurations: Long" & vbLf, Body("out/Plate_Long.step"))
         StringAssert.DoesNotContain("Design table", Body("out/Plate_Long.step"))
+        StringAssert.DoesNotMatch("Config=Default|DesignTable", Body("out/Plate_Long.sldprt"))
         m_oForm.chkSaveConfig_PrefixWithFileName.Checked = False
         m_oForm.chkSaveConfig_DeleteDesignTable.Checked = False
         m_oForm.radSaveConfig_UseInitialSWFileLoc.Checked = True

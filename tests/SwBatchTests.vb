@@ -265,14 +265,14 @@ Public Class SwBatchTests
         m_oForm.txtNumberCopies.Text = "2"
         m_oForm.chkForceRebuild.Checked = True
         Assert.AreEqual("Printed OK.;File not found.;Cannot open file.;", Column(Run("Print", "Frame.SLDDRW", "Gone.SLDDRW", "Bad.SLDPRT"), "Status"))
-        StringAssert.Contains("Pages: Sheet2 (0.21 x 0.297 m)" & vbLf & "Orientation: Landscape" & vbLf & "Paper size: 0" & vbLf & "Scale: 50%" & vbLf & "Copies: 2" & vbLf & "Rebuilt: True", File.ReadAllText(sPlot & "Frame.plt"))
+        StringAssert.Contains("Pages: Sheet2 (0.21 x 0.297 m)" & vbLf & "Orientation: Portrait" & vbLf & "Paper size: 0" & vbLf & "Scale: 50%" & vbLf & "Copies: 2" & vbLf & "Rebuilt: True", File.ReadAllText(sPlot & "Frame.plt"))
         m_oForm.rad90Degrees.Checked = True
         m_oForm.radActiveSheet.Checked = True
         m_oForm.chkScaleToFit.Checked = True
         m_oForm.txtNumberCopies.Text = "1"
         m_oForm.chkForceRebuild.Checked = False
         Run("Print", "Frame.SLDDRW")
-        StringAssert.Contains("Pages: Sheet1 (0.42 x 0.297 m)" & vbLf & "Orientation: Portrait" & vbLf & "Paper size: 0" & vbLf & "Scale: Fit" & vbLf & "Copies: 1" & vbLf & "Rebuilt: False", File.ReadAllText(sPlot & "Frame.plt"))
+        StringAssert.Contains("Pages: Sheet1 (0.42 x 0.297 m)" & vbLf & "Orientation: Landscape" & vbLf & "Paper size: 0" & vbLf & "Scale: Fit" & vbLf & "Copies: 1" & vbLf & "Rebuilt: False", File.ReadAllText(sPlot & "Frame.plt"))
         m_oForm.radAutoSelectOrientation.Checked = True
         m_oForm.radAllSheets.Checked = True
         Run("Print", "Frame.SLDDRW", "Tall.SLDDRW")
@@ -291,7 +291,9 @@ Public Class SwBatchTests
         m_oForm.radAllSheets.Checked = True
         m_oForm.chkConvert_SaveSheetsToIndividualPDF.Checked = False
         m_oForm.chkConvert_Enable_3D_PDF.Checked = False
+        m_oForm.chkExport_ToDWG_Scale1To1.Checked = True
         Assert.AreEqual("Converted OK.;Converted OK.;", Column(Run("Convert", "Unit.SLDASM", "Frame.SLDDRW"), "Status"))
+        StringAssert.Contains("Scale 1:1: True", Body("Frame.dwg"))
         Dim lFiles As New List(Of String)
         For Each sFile As String In Directory.GetFiles(m_sDir)
             If Not sFile.Contains(".SLD") Then lFiles.Add(Path.GetFileName(sFile))

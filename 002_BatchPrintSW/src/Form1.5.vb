@@ -440,10 +440,10 @@ Partial Public Class Form1
                 Me.cboBarCodes_Type.DisplayMember = "User_Code"
                 Me.cboBarCodes_Type.ValueMember = "Internal_Code"
                 ' Binding a DataSource changes the selected item, so the text held before
-                ' binding is saved here and restored after.
+                ' binding is saved here and its item selected after (none for an empty text).
                 Dim s As String = Me.cboBarCodes_Type.Text
                 Me.cboBarCodes_Type.DataSource = dtSaveType
-                Me.cboBarCodes_Type.Text = s
+                Me.cboBarCodes_Type.SelectedIndex = Me.cboBarCodes_Type.FindStringExact(s)
                 ' Called with Nothing so that the dependent fields refresh for the restored
                 ' barcode type.
                 txtBarCodes_Text_to_encode_TextChanged(Nothing, Nothing)
@@ -670,7 +670,10 @@ Partial Public Class Form1
 
         Select Case sAction
             Case "Print" : m_cBatch.StartBatchPrint(Me)
-            Case "Convert" : m_cBatch.StartBatchConvert(Me)
+            Case "Convert"
+                ' The host's own setting: handed over once the host is connected.
+                m_cBatch.bSaveToDWGScale1To1 = chkExport_ToDWG_Scale1To1.Checked
+                m_cBatch.StartBatchConvert(Me)
             Case "Zip" : m_cBatch.StartBatchZip(Me)
             Case "Replace Text"
                 Dim sFind() As String = {"", txtFindText.Text}

@@ -379,15 +379,15 @@ Public Class clsBatch
 
         ' Also setting orientation
         Select Case Form1.radAutoSelectOrientation.Checked
-          ' The orientation code is 0 for auto, 1 for 0 degrees (landscape) and 2 for 90 degrees
-          ' (portrait). The variable is declared outside the row loop, so if none of the three is
+          ' The orientation code is 0 for auto, 1 for 0 degrees (portrait) and 2 for 90 degrees
+          ' (landscape). The variable is declared outside the row loop, so if none of the three is
           ' checked it keeps the previous row's value, starting from 0.
           Case True : iSheetOrientation = 0 ' Autoselect
           Case Else
             Select Case Form1.rad0Degrees.Checked
-              Case True : iSheetOrientation = 1 ' Landscape
+              Case True : iSheetOrientation = 1 ' Portrait
               Case Else
-                If Form1.rad90Degrees.Checked Then iSheetOrientation = 2 ' Portrait
+                If Form1.rad90Degrees.Checked Then iSheetOrientation = 2 ' Landscape
             End Select
         End Select
 

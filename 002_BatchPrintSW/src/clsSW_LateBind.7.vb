@@ -319,6 +319,7 @@ Partial Public Class clsSW_LateBind
                             success = False
                         End If
                     End If
+                    If Not vSwConf.Save3(SWCONST.swSaveAsOptions_e.swSaveAsOptions_Silent, iOpenDocError, iOpenDocWarning) Then success = False
                     CloseDocument(sNewPath & aModelList(i) & ".sldprt")
                 End If
             Next

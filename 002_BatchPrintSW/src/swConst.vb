@@ -1198,11 +1198,11 @@ Module swConst
 
 #Region " enum swDocumentOrientation "
     ''' <summary>
-    ''' The sheet orientation for printing; the print batch passes 1 for landscape, 2 for portrait.
+    ''' The sheet orientation for printing, as printer codes: 1 portrait, 2 landscape.
     ''' </summary>
     Public Enum swDocumentOrientation
-        swDocLANDSCAPE = 1
-        swDocPORTRAIT = 2
+        swDocLANDSCAPE = 2
+        swDocPORTRAIT = 1
     End Enum
 
 #End Region

@@ -394,7 +394,7 @@ Public Class PageSetup
     Private m_bScaleToFit As Boolean = True
     Private m_dScale As Double = 100
 
-    ''' <summary>1 landscape, 2 portrait.</summary>
+    ''' <summary>1 portrait, 2 landscape.</summary>
     Public Property Orientation() As Integer
         Get
             Return m_iOrientation
@@ -489,7 +489,7 @@ Public Class ModelDocExtension
         If lPages.Count = 0 Then Exit Sub
         If PrintFileName <> "" Then
             File.WriteAllText(ModelDoc2.FullPath(PrintFileName), "Stand-in CAD plot" & vbLf & "Document: " & m_oDoc.m_sPath & vbLf & "Printer: " & Printer & vbLf &
-                              "Pages: " & String.Join("; ", lPages.ToArray) & vbLf & "Orientation: " & If(oSetup.Orientation = 2, "Portrait", "Landscape") & vbLf &
+                              "Pages: " & String.Join("; ", lPages.ToArray) & vbLf & "Orientation: " & If(oSetup.Orientation = 2, "Landscape", "Portrait") & vbLf &
                               "Paper size: " & iPaperSize.ToString & vbLf & "Scale: " & If(oSetup.ScaleToFit, "Fit", Num(oSetup.Scale2) & "%") & vbLf &
                               "Copies: " & NumCopies.ToString & vbLf & "Rebuilt: " & m_oDoc.m_bRebuilt.ToString & vbLf)
             Exit Sub
@@ -500,7 +500,7 @@ Public Class ModelDocExtension
             If Printer <> "" Then oPrint.PrinterSettings.PrinterName = Printer
             oPrint.PrinterSettings.Copies = CShort(NumCopies)
             oPrint.PrinterSettings.Collate = Collate
-            oPrint.DefaultPageSettings.Landscape = (oSetup.Orientation <> 2)
+            oPrint.DefaultPageSettings.Landscape = (oSetup.Orientation = 2)
             For Each oSize As Drawing.Printing.PaperSize In oPrint.PrinterSettings.PaperSizes
                 If oSize.RawKind = iPaperSize Then oPrint.DefaultPageSettings.PaperSize = oSize
             Next
