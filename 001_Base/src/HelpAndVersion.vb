@@ -27,8 +27,9 @@ Public Class HelpAndVersion
 
         m_sThis_Program_Version = My.Application.Info.Version.Major.ToString() & "." & My.Application.Info.Version.Minor.ToString()
 
-        ' This is a string comparison, character by character. For example "2.0" > "1.9" is true.
-        If m_sWeb_Program_Version <> "" AndAlso m_sWeb_Program_Version > m_sThis_Program_Version Then
+        ' The versions are compared as numbers, part by part. For example "1.10" is newer than "1.9".
+        Dim oWebVersion As System.Version = Nothing
+        If m_sWeb_Program_Version <> "" AndAlso System.Version.TryParse(m_sWeb_Program_Version, oWebVersion) AndAlso oWebVersion > New System.Version(m_sThis_Program_Version) Then
             ' ========================================================================
             ' SHOW AVAILABLE UPDATE & CHANGE INFO
             clsGradients.PaintControl(btnHelp, System.Drawing.Color.OrangeRed, System.Drawing.Color.White)
@@ -64,7 +65,8 @@ Public Class HelpAndVersion
 
         ' This test matches the one in Check, so the download opens exactly when the button was
         ' flagged as newer.
-        If m_sWeb_Program_Version <> "" AndAlso m_sWeb_Program_Version > m_sThis_Program_Version Then
+        Dim oWebVersion As System.Version = Nothing
+        If m_sWeb_Program_Version <> "" AndAlso System.Version.TryParse(m_sWeb_Program_Version, oWebVersion) AndAlso oWebVersion > New System.Version(m_sThis_Program_Version) Then
             Process.Start(m_sPathAndFileName & ".zip")
         Else
             Process.Start("http://www.britevio.com")
@@ -111,8 +113,9 @@ Public Class HelpAndVersion
         ' read nodes until the document ends
         ' read elements and attributes and whitespace
 
+        Dim xr As XmlTextReader = Nothing
         Try
-            Dim xr As XmlTextReader = New XmlTextReader(sPathAndFileName)
+            xr = New XmlTextReader(sPathAndFileName)
             xr.XmlResolver = Nothing
             xr.WhitespaceHandling = WhitespaceHandling.None
             xr.Read()
@@ -129,10 +132,11 @@ Public Class HelpAndVersion
                 Dim sProgramName As String = xr.ReadElementString("Program_Name")
                 Dim sProgramVersion As String = xr.ReadElementString("Program_Version")
             Loop
-
-            xr.Close()
         Catch ex As Exception
             clsLogToFile.WriteToErrorLog(clsLogToFile.Title.Exception, ex.ToString, "")
+        Finally
+            ' Closed on a failed read too, so the file is not left open.
+            If xr IsNot Nothing Then xr.Close()
         End Try
     End Sub
 
