@@ -128,13 +128,13 @@ Public Class ExcelTests
     ''' <summary>
     ''' Select Excel File picks the open workbook; the list comes from sheet 1, column B, row 2
     ''' down to the first empty cell, joined to the folder prefix, the duplicate dropped; after
-    ''' the Convert batch each cell is coloured by its row's status.
+    ''' the Convert batch each file's first cell is coloured by its status.
     ''' </summary>
     <Test>
     Public Sub LoadListFromExcel_ConvertsTheListedFiles_AndColoursTheirCells()
         Doc("a.SLDPRT", "Config=Default")
         File.WriteAllText(Path.Combine(m_sDir, "bad.SLDPRT"), "not a document")
-        Dim sBook As String = Book("list.xlsx", "Files", "|a.SLDPRT", "|missing.SLDPRT", "|bad.SLDPRT", "|a.SLDPRT", "", "|after.SLDPRT")
+        Dim sBook As String = Book("list.xlsx", "Files", "|a.SLDPRT", "|a.SLDPRT", "|missing.SLDPRT", "|bad.SLDPRT", "", "|after.SLDPRT")
         Environment.SetEnvironmentVariable("BATCHPRINTSW_EXCEL_OPEN_WORKBOOKS", Book("other.xlsx", "x") & ";" & sBook)
 
         SelectTabs("Load List from Excel", "Convert")
@@ -156,9 +156,9 @@ Public Class ExcelTests
         Using oBook As New ClosedXML.Excel.XLWorkbook(sBook)
             Dim oSheet = oBook.Worksheet(1)
             Assert.AreEqual(Color.FromArgb(0, 255, 0).ToArgb, oSheet.Cell("B2").Style.Fill.BackgroundColor.Color.ToArgb)   ' Converted OK.
-            Assert.AreEqual(Color.FromArgb(255, 0, 0).ToArgb, oSheet.Cell("B3").Style.Fill.BackgroundColor.Color.ToArgb)   ' File not found.
-            Assert.AreEqual(Color.FromArgb(255, 0, 255).ToArgb, oSheet.Cell("B4").Style.Fill.BackgroundColor.Color.ToArgb) ' Cannot open file.
-            Assert.AreEqual(ClosedXML.Excel.XLFillPatternValues.None, oSheet.Cell("B5").Style.Fill.PatternType)
+            Assert.AreEqual(ClosedXML.Excel.XLFillPatternValues.None, oSheet.Cell("B3").Style.Fill.PatternType)            ' the duplicate
+            Assert.AreEqual(Color.FromArgb(255, 0, 0).ToArgb, oSheet.Cell("B4").Style.Fill.BackgroundColor.Color.ToArgb)   ' File not found.
+            Assert.AreEqual(Color.FromArgb(255, 0, 255).ToArgb, oSheet.Cell("B5").Style.Fill.BackgroundColor.Color.ToArgb) ' Cannot open file.
         End Using
     End Sub
 
@@ -187,19 +187,16 @@ Public Class ExcelTests
     ''' <summary>
     ''' The watch takes the new workbook (not the lock file nor the template), prints its files
     ''' in a host it starts and closes, and moves it to the archive, renamed since the name is
-    ''' taken there. After Cancel, a new workbook is left alone.
+    ''' taken there. The watched folder is made only once the watch runs: the failed listings before
+    ''' do not end the watch. After Cancel, a new workbook is left alone.
     ''' </summary>
     <Test>
     Public Sub LoadListFromExcelAuto_PrintsEachNewWorkbook_ThenArchivesIt()
         Dim sWatch As String = Path.Combine(m_sDir, "watch")
         Dim sArchive As String = Path.Combine(m_sDir, "archive")
-        Directory.CreateDirectory(sWatch)
         Directory.CreateDirectory(sArchive)
         Dim sList As String = Book("list.xlsx", "Drawings", Doc("a.SLDDRW", "Sheet=Auto sheet|0.42|0.297"))
         File.Copy(sList, Path.Combine(sArchive, "list.xlsx"))
-        File.Copy(sList, Path.Combine(sWatch, "~$list.xlsx"))
-        File.Copy(sList, Path.Combine(sWatch, "Template.xlsx"))
-        File.Copy(sList, Path.Combine(sWatch, "list.xlsx"))
 
         SelectTabs("Load List from Excel Auto", "Print")
         m_oForm.lstPlotDevices.Text = "PDF"
@@ -211,6 +208,12 @@ Public Class ExcelTests
         m_oForm.txtLoad_List_from_Excel_Auto__ReadLookUpColumn.Text = "A"
         m_oForm.txtLoad_List_from_Excel_Auto__ReadStartAtRow.Text = "2"
         m_oForm.btnStartBatch.PerformClick()
+        Dim dtMade As Date = Now.AddSeconds(1)
+        WaitFor(Function() Now > dtMade)
+        Directory.CreateDirectory(sWatch)
+        File.Copy(sList, Path.Combine(sWatch, "~$list.xlsx"))
+        File.Copy(sList, Path.Combine(sWatch, "Template.xlsx"))
+        File.Copy(sList, Path.Combine(sWatch, "list.xlsx"))
         WaitFor(Function() Not File.Exists(Path.Combine(sWatch, "list.xlsx")) AndAlso m_oForm.ToolStripStatusLabel1.Text = "Waiting for Excel files...")
 
         Assert.AreEqual(2, Directory.GetFiles(sArchive, "list*.xlsx").Length)

@@ -67,8 +67,10 @@ Public Class PrintTests
         Directory.CreateDirectory(sSpool)
         File.WriteAllText(sSpool & "Left over.plt", "Left over")
         Dim dtStart As DateTime = Now
-        Dim sStatus() As String = RunPrintBatch(True, Doc("Frame, rev A.SLDDRW", "Sheet=Frame sheet A|0.42|0.297"), Doc("Bracket.SLDPRT", "Config=Default"))
-        Assert.AreEqual({"Printed OK.", "Printed OK."}, sStatus)
+        ' The drawing is listed twice: its second plot file replaces the first.
+        Dim sFrame As String = Doc("Frame, rev A.SLDDRW", "Sheet=Frame sheet A|0.42|0.297")
+        Dim sStatus() As String = RunPrintBatch(True, sFrame, sFrame, Doc("Bracket.SLDPRT", "Config=Default"))
+        Assert.AreEqual({"Printed OK.", "Printed OK.", "Printed OK."}, sStatus)
         ' One plot file per document (the title with commas renamed back) and the printer's spliced file.
         Dim sSpooled As New List(Of String)
         For Each sFile As String In Directory.GetFiles(sSpool)

@@ -320,6 +320,16 @@ Public Class SwBatchTests
     End Sub
 
     <Test>
+    Public Sub Convert_IntoAMissingFolder_EachFileFails()
+        SetFormats(m_oForm.chkConvert_ToPDF, m_oForm.chkSaveToSTEP)
+        m_oForm.radUseFolderConvertion.Checked = True
+        m_oForm.txtConvertedFileLocation.Text = m_sDir & "missing/"
+        m_oForm.radAllSheets.Checked = True
+        m_oForm.chkConvert_SaveSheetsToIndividualPDF.Checked = True
+        Assert.AreEqual("Error!;Error!;", Column(Run("Convert", "Frame.SLDDRW", "Frame.SLDPRT"), "Status"))
+    End Sub
+
+    <Test>
     Public Sub Convert_SettingsShownOnHover()
         Dim oBoxes() As CheckBox = {m_oForm.chkSaveToSTEP, m_oForm.chkSaveToDXF, m_oForm.chkSaveToIGES, m_oForm.chkSaveToSTL}
         Dim sLines() As String = {"STEP version number = STEP AP214 format", "Dxf Format = R2000", "IGES Export As Wireframe = False", "STL Deviation = 0.0002"}

@@ -41,7 +41,7 @@ Partial Public Class Form1
             Me.ToolTip1.SetToolTip(Me.txtScale, "Print scale factor from 1% to 1000%")
             Me.ToolTip1.SetToolTip(radSpecifySheetNumber, "Enter the sheet number.")
             Me.ToolTip1.SetToolTip(txtSpecifySheetNumber, "Enter the sheet number.")
-            Me.ToolTip1.SetToolTip(chkListDependents_Traverseflag, "Select Source Excel File.")
+            Me.ToolTip1.SetToolTip(btnReplace_Text__Select_Source_ExcelFile, "Select Source Excel File.")
             Me.ToolTip1.SetToolTip(radReplace_Text__Preview, "Preview mode shows proposed changes without actually modifying any drawing.")
             Me.ToolTip1.SetToolTip(radReplace_Text__Replace, "Attention! Selected drawings will be modified and saved.")
             Me.ToolTip1.SetToolTip(chkListDependents_Traverseflag, "Uncheck if you want only the highest level within the dependencies.")

@@ -150,10 +150,21 @@ Partial Public Class Form1
             Return False
         End If
         dt = Nothing
-        ' Sheet rows are matched to dtFiles rows by position only, starting at the first data
-        ' row. This holds only if dtFiles lists the files in the same order and count as the
-        ' sheet column.
+        ' Sheet rows are matched to dtFiles rows by position, starting at the first data row. A
+        ' list without duplicates holds a repeated path once, so it is first laid out again in
+        ' the sheet's order: the first row of a path takes its status, a repeated one an empty row.
         Dim counter As Integer = CShort(txtReadStartAtRow.Text)
+        If optDuplicatesYes.Checked = False Then
+            Dim dtSheet As DataTable = Nothing
+            Dim dtSheetOrder As DataTable = dtFiles.Clone
+            m_cExcel.ReadColumn(txtReadLookUpColumn.Text, dtSheet, CShort(txtReadStartAtRow.Text), 0)
+            For Each drCell As DataRow In dtSheet.Rows
+                Dim sPath As String = IIf(optUseFolderLoadList.Checked, Me.txtUseFolderListTab.Text, "") & drCell.Item(0).ToString
+                Dim sFilter As String = "[Path and File Name] = '" & sPath.Replace("'", "''") & "'"
+                If dtSheetOrder.Select(sFilter).Length = 0 Then dtSheetOrder.ImportRow(dtFiles.Select(sFilter)(0)) Else dtSheetOrder.Rows.Add()
+            Next
+            dtFiles = dtSheetOrder
+        End If
         For Each dr As DataRow In dtFiles.Rows
             If dr.Item("Status").ToString = "Printed OK." Then
             ElseIf dr.Item("Status").ToString = "Converted OK." Then

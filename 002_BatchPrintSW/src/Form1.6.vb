@@ -393,6 +393,7 @@ Partial Public Class Form1
         Else
             lblBarCodes_Error.Text = ""
             Dim bm As Bitmap = GetBarCodeBitmap()
+            If picBarCodes.Image IsNot Nothing Then picBarCodes.Image.Dispose()
             If Not bm Is Nothing Then
                 picBarCodes.Image = bm
             Else
@@ -413,6 +414,7 @@ Partial Public Class Form1
                 Dim oWriter As ZXing.BarcodeWriter = New ZXing.BarcodeWriter() With {.Format = CType(cboBarCodes_Type.SelectedValue, ZXing.BarcodeFormat), .Options = New ZXing.Common.EncodingOptions With {.Width = picBarCodes.Width, .Height = picBarCodes.Height}}
                 Dim bm As Bitmap = oWriter.Write(txtBarCodes_Text_to_encode.Text)
                 Dim bm2 As New Bitmap(bm)
+                bm.Dispose()
                 lblBarCodes_Error.Text = ""
                 Return bm2
             Else
@@ -538,7 +540,8 @@ Partial Public Class Form1
     ''' <summary>
     ''' Polls the watch folder. The timer is stopped before scanning because a batch run plus
     ''' DoEvents can take a long time, and further ticks would otherwise start overlapping runs. It
-    ''' is started again only after the whole folder has been gone through.
+    ''' is started again after the whole folder has been gone through, or a failed listing, unless
+    ''' Cancel ended the watch meanwhile.
     ''' </summary>
     Private Sub Timer1_Tick(sender As System.Object, e As System.EventArgs) Handles Timer1.Tick
         Dim sName As String
@@ -575,9 +578,10 @@ Partial Public Class Form1
                     End If
                 End If
             Next
-            Timer1.Start()
         Catch ex As Exception
             clsLogToFile.WriteToErrorLog(clsLogToFile.Title.Err, ex.ToString, "")
+        Finally
+            If Me.btnExit.Text = "Cancel" Then Timer1.Start()
         End Try
     End Sub
 

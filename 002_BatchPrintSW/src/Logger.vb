@@ -4,19 +4,24 @@ Imports System.IO
 
 Public Class Logger
 
+    Private Shared m_bWriting As Boolean
+
     ''' <summary>
     ''' Appends one time-stamped line to the file named by the LogFile app setting. LogFile and
-    ''' LogDirectory must both exist, since ToString on a missing setting throws before any Try.
+    ''' LogDirectory must both exist, since ToString on a missing setting throws before any Try. A
+    ''' line that fails to be written is not logged again through this same file.
     ''' </summary>
     Private Shared Sub Info(ByVal info As Object)
 
 
-        MsgBox(Application.LocalUserAppDataPath)
+        Debug.WriteLine(Application.LocalUserAppDataPath)
 
         Dim logDir As String = ConfigurationManager.AppSettings("LogDirectory").ToString
         Dim TFileName As String = ConfigurationManager.AppSettings("LogFile").ToString
 
         Dim logDirInfo As DirectoryInfo = New DirectoryInfo(logDir)
+        If m_bWriting Then Exit Sub
+        m_bWriting = True
 
         If File.Exists(TFileName) Then
 
@@ -35,13 +40,16 @@ Public Class Logger
                 LogInfo(ex)
             Catch ex As Exception
                 LogInfo(ex)
+            Finally
+                If fs IsNot Nothing Then fs.Close()
             End Try
         Else
             ' On the first write the directory is created, which does nothing if it already
             ' exists. The file is then created and gets the same line.
+            Dim fileStream As FileStream = Nothing
             Try
                 logDirInfo = Directory.CreateDirectory(logDirInfo.FullName)
-                Dim fileStream As FileStream = File.Create(TFileName)
+                fileStream = File.Create(TFileName)
                 Dim fileWriter As New StreamWriter(fileStream)
                 fileWriter.WriteLine(Date.Now.ToString() + " " + info.ToString())
                 fileWriter.Close()
@@ -52,8 +60,11 @@ Public Class Logger
                 LogInfo(ex)
             Catch ex As Exception
                 LogInfo(ex)
+            Finally
+                If fileStream IsNot Nothing Then fileStream.Close()
             End Try
         End If
+        m_bWriting = False
     End Sub
 
 #Region "LogInfo(ByVal ex As Exception)"

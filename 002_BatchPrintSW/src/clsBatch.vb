@@ -562,23 +562,24 @@ Public Class clsBatch
         Application.DoEvents()
 
         'Start Each conversion.
+        bConvertResult = False
         '10Mar2012. CONTINUE USING FOLDER TO USE
         '====================================
-        If oForm1.chkSaveToCATIA.Checked Then bConvertResult = SaveToCATIA(oForm1.radUseFolderConvertion.Checked, oForm1.txtConvertedFileLocation.Text)
+        If oForm1.chkSaveToCATIA.Checked Then bConvertResult = bConvertResult Or SaveToCATIA(oForm1.radUseFolderConvertion.Checked, oForm1.txtConvertedFileLocation.Text)
         ' Each checked format is exported in turn from the same open document, in this order.
-        ' bConvertResult keeps only the last export's result.
-        If oForm1.chkExport_ToDWG.Checked Then bConvertResult = SaveToDWG(oForm1.radUseFolderConvertion.Checked, oForm1.txtConvertedFileLocation.Text)
-        If oForm1.chkSaveToDXF.Checked Then bConvertResult = SaveToDXF(oForm1.radUseFolderConvertion.Checked, oForm1.txtConvertedFileLocation.Text)
-        If oForm1.chkSaveToeDrawings.Checked Then bConvertResult = SaveToeDrawings(oForm1.radUseFolderConvertion.Checked, oForm1.txtConvertedFileLocation.Text)
-        If oForm1.chkSaveToIGES.Checked Then bConvertResult = SaveToIGES(oForm1.radUseFolderConvertion.Checked, oForm1.txtConvertedFileLocation.Text)
-        If oForm1.chkSaveToJPG.Checked Then bConvertResult = SaveToJPG(oForm1.radUseFolderConvertion.Checked, oForm1.txtConvertedFileLocation.Text)
-        If oForm1.chkConvert_ToPDF.Checked Then bConvertResult = SaveToPDF3D(oForm1, oForm1.radUseFolderConvertion.Checked, oForm1.txtConvertedFileLocation.Text, oForm1.chkConvert_Enable_3D_PDF.Checked)
-        If oForm1.chkSaveToSTEP.Checked Then bConvertResult = SaveToSTEP(oForm1.radUseFolderConvertion.Checked, oForm1.txtConvertedFileLocation.Text)
-        If oForm1.chkSaveToSTL.Checked Then bConvertResult = SaveToSTL(oForm1.radUseFolderConvertion.Checked, oForm1.txtConvertedFileLocation.Text)
-        If oForm1.chkSaveToTIF.Checked Then bConvertResult = SaveToTIF(oForm1.radUseFolderConvertion.Checked, oForm1.txtConvertedFileLocation.Text)
+        ' The file counts as converted when at least one export succeeded.
+        If oForm1.chkExport_ToDWG.Checked Then bConvertResult = bConvertResult Or SaveToDWG(oForm1.radUseFolderConvertion.Checked, oForm1.txtConvertedFileLocation.Text)
+        If oForm1.chkSaveToDXF.Checked Then bConvertResult = bConvertResult Or SaveToDXF(oForm1.radUseFolderConvertion.Checked, oForm1.txtConvertedFileLocation.Text)
+        If oForm1.chkSaveToeDrawings.Checked Then bConvertResult = bConvertResult Or SaveToeDrawings(oForm1.radUseFolderConvertion.Checked, oForm1.txtConvertedFileLocation.Text)
+        If oForm1.chkSaveToIGES.Checked Then bConvertResult = bConvertResult Or SaveToIGES(oForm1.radUseFolderConvertion.Checked, oForm1.txtConvertedFileLocation.Text)
+        If oForm1.chkSaveToJPG.Checked Then bConvertResult = bConvertResult Or SaveToJPG(oForm1.radUseFolderConvertion.Checked, oForm1.txtConvertedFileLocation.Text)
+        If oForm1.chkConvert_ToPDF.Checked Then bConvertResult = bConvertResult Or SaveToPDF3D(oForm1, oForm1.radUseFolderConvertion.Checked, oForm1.txtConvertedFileLocation.Text, oForm1.chkConvert_Enable_3D_PDF.Checked)
+        If oForm1.chkSaveToSTEP.Checked Then bConvertResult = bConvertResult Or SaveToSTEP(oForm1.radUseFolderConvertion.Checked, oForm1.txtConvertedFileLocation.Text)
+        If oForm1.chkSaveToSTL.Checked Then bConvertResult = bConvertResult Or SaveToSTL(oForm1.radUseFolderConvertion.Checked, oForm1.txtConvertedFileLocation.Text)
+        If oForm1.chkSaveToTIF.Checked Then bConvertResult = bConvertResult Or SaveToTIF(oForm1.radUseFolderConvertion.Checked, oForm1.txtConvertedFileLocation.Text)
 
 
-        dtFiles.Rows(lngRowCount).Item("Status") = "Converted OK."
+        dtFiles.Rows(lngRowCount).Item("Status") = If(bConvertResult, "Converted OK.", "Error!")
         Application.DoEvents()
 
         'Close file.
@@ -1623,6 +1624,7 @@ Public Class clsBatch
     SetUserDGV1_BatchResults(oForm1.UserDGV1_BatchResults.DataGridView1)
     For lngRowCount = 0 To dtFiles.Rows.Count - 1
       If m_oForm1.btnExit.Text = "Exit" Then Exit For
+      bResult = False
       'Smart Scroll.
       oForm1.UserDGV1_BatchResults.DataGridView1.FirstDisplayedScrollingRowIndex = IIf(lngRowCount - oForm1.UserDGV1_BatchResults.DataGridView1.DisplayedRowCount(False) < 0, 0, 1 + lngRowCount - oForm1.UserDGV1_BatchResults.DataGridView1.DisplayedRowCount(False))
 
@@ -1659,7 +1661,7 @@ Public Class clsBatch
 
       End If
       m_dtFiles.Rows(lngRowCount).Item("date") = Now
-      ' bResult is declared outside the row loop, so it carries over between rows. Save runs only
+      ' bResult is cleared at the start of each row, so only this row's read counts. Save runs only
       ' on the file tabs, where this batch opened the document; documents the user already had
       ' open are not saved here.
       If bResult Then
@@ -1720,6 +1722,7 @@ Public Class clsBatch
 
     For lngRowCount = 0 To m_dtFiles.Rows.Count - 1
       If m_oForm1.btnExit.Text = "Exit" Then Exit For
+      bResult = False
       'Smart Scroll.
       m_oForm1.UserDGV1_BatchResults.DataGridView1.FirstDisplayedScrollingRowIndex = IIf(lngRowCount - m_oForm1.UserDGV1_BatchResults.DataGridView1.DisplayedRowCount(False) < 0, 0, 1 + lngRowCount - m_oForm1.UserDGV1_BatchResults.DataGridView1.DisplayedRowCount(False))
 

@@ -45,7 +45,7 @@ Partial Public Class clsSW_LateBind
                 End If
 
                 'Include Subassembly Name in BOM
-                If NewParseString(ComponentName & "", "/", True, 2) = "" Then
+                If NewParseString(ComponentNameFull & "", "/", True, 2) = "" Then
                     ItemName = ComponentName
                 Else
                     ItemName = NewParseString(ComponentNameFull & "", "/", True, 0) + "/" + ComponentName + ""
@@ -124,6 +124,7 @@ Partial Public Class clsSW_LateBind
                 ' "PUMP". A title without ".SLD" is kept whole.
                 ComponentName = NewParseString(UCase(m_swModelDoc.GetTitle), ".SLD", False, 0)
             End If
+            ItemName = ComponentName
 
             Rev = m_swModelDoc.CustomInfo2("", "REVISION")
             Desc = m_swModelDoc.CustomInfo2(oConfiguration.Name, "DESCRIPTION")
@@ -209,15 +210,15 @@ Partial Public Class clsSW_LateBind
 
     Sub MakeTempBOM(ByRef oForm1 As Form1, ByVal Level As Integer, ByVal ItemNameFull As String, ByVal ItemName As String, ByVal User1 As String, ByVal User2 As String, ByVal User3 As String, ByVal User4 As String, ByVal User5 As String, ByVal User6 As String, ByVal User7 As String)
         ' The root row clears the list. It is added before any child is traversed, so child rows
-        ' follow it.
+        ' follow it. One row per component: the full name, then the item name, the count and the
+        ' user columns.
         If Level = 0 Then
             oForm1.ListBoxTempBOM.Items.Clear()
         End If
-        oForm1.ListBoxTempBOM.Items.Add(ItemNameFull)
-        Dim lvi As System.Windows.Forms.ListViewItem
+        Dim lvi As New System.Windows.Forms.ListViewItem(ItemNameFull)
         ' The Integer 1 is stored as the string "1".
         Dim sub1() As String = New String() {ItemName, 1, User1, User2, User3, User4, User5, User6, User7}
-        lvi = New System.Windows.Forms.ListViewItem(sub1)
+        lvi.SubItems.AddRange(sub1)
         oForm1.ListBoxTempBOM.Items.Add(lvi)
     End Sub
 

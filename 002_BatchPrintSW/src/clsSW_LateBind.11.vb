@@ -13,9 +13,9 @@ Partial Public Class clsSW_LateBind
 
 
     ''' <summary>
-    ''' Merges rows whose first column yields the same NewParseString key, then drops the
-    ''' merged-away rows. Example: three rows with one key, each with count 1, leave one row with
-    ''' count 3.
+    ''' Merges rows whose first column (the full name) yields the same NewParseString key, then drops
+    ''' the merged-away rows. The count is column 2. Example: three rows with one key, each with
+    ''' count 1, leave one row with count 3.
     ''' </summary>
     Public Sub CompactTempBOM(ByRef oForm1 As Form1)
         Dim iLastItem As Integer = oForm1.ListBoxTempBOM.Items.Count - 1
@@ -26,13 +26,13 @@ Partial Public Class clsSW_LateBind
         ' Starts at 1, so row 0 is never used as a key and is never merged into another row.
         For i = 1 To oForm1.ListBoxTempBOM.Items.Count - 1
             ' Rows already blanked by an earlier match are skipped as keys.
-            If oForm1.ListBoxTempBOM.Items(i).SubItems(0).ToString <> "" Then
+            If oForm1.ListBoxTempBOM.Items(i).SubItems(0).Text <> "" Then
                 For j = i + 1 To iLastItem
-                    If oForm1.ListBoxTempBOM.Items(j).SubItems(0).ToString <> "" Then
-                        If NewParseString(oForm1.ListBoxTempBOM.Items(i).SubItems(0).ToString, "-", True, 0) = NewParseString(oForm1.ListBoxTempBOM.Items(j).SubItems(0).ToString, "-", True, 0) Then
+                    If oForm1.ListBoxTempBOM.Items(j).SubItems(0).Text <> "" Then
+                        If NewParseString(oForm1.ListBoxTempBOM.Items(i).SubItems(0).Text, "-", True, 0) = NewParseString(oForm1.ListBoxTempBOM.Items(j).SubItems(0).Text, "-", True, 0) Then
                             ' Adds 1 per duplicate, not the duplicate's own count.
-                            oForm1.ListBoxTempBOM.Items(i).SubItems(2) = CInt(oForm1.ListBoxTempBOM.Items(i).SubItems(2)) + 1
-                            oForm1.ListBoxTempBOM.Items(j).SubItems(0) = ""
+                            oForm1.ListBoxTempBOM.Items(i).SubItems(2).Text = CInt(oForm1.ListBoxTempBOM.Items(i).SubItems(2).Text) + 1
+                            oForm1.ListBoxTempBOM.Items(j).SubItems(0).Text = ""
                         End If
                     End If
                 Next
@@ -45,7 +45,7 @@ Partial Public Class clsSW_LateBind
             If k > oForm1.ListBoxTempBOM.Items.Count - 1 Then Exit For
             ' RemoveAt shifts the next row down to k, so a run of blank rows is cleared here
             ' before k moves on.
-            Do While oForm1.ListBoxTempBOM.Items(k).SubItems(0) = ""
+            Do While oForm1.ListBoxTempBOM.Items(k).SubItems(0).Text = ""
                 oForm1.ListBoxTempBOM.Items.RemoveAt(k)
                 If k > oForm1.ListBoxTempBOM.Items.Count - 1 Then Exit For
             Loop

@@ -74,11 +74,11 @@ Partial Public Class clsSW_LateBind
 
         Try
             '' see tlbinf32.dll for constants
-            If InStr(LCase(sDocumentName), "sldprt") > 0 Then
+            If LCase(System.IO.Path.GetExtension(sDocumentName)) = ".sldprt" Then
                 swDocType = swDocPART
-            ElseIf InStr(LCase(sDocumentName), "sldasm") > 0 Then
+            ElseIf LCase(System.IO.Path.GetExtension(sDocumentName)) = ".sldasm" Then
                 swDocType = swDocASSEMBLY
-            ElseIf InStr(LCase(sDocumentName), "slddrw") > 0 Then
+            ElseIf LCase(System.IO.Path.GetExtension(sDocumentName)) = ".slddrw" Then
                 swDocType = swDocDRAWING
             Else
                 swDocType = 0
@@ -98,9 +98,9 @@ Partial Public Class clsSW_LateBind
             End If
 
             '' specifies whether the document is redrawn or not
-            If lWarnings = IMAGEQUALITY_Redraw Then
+            If (lWarnings And IMAGEQUALITY_Redraw) <> 0 Then
 
-                ' This runs only when the warnings value equals exactly 128, not when 128 is
+                ' The warnings are bit flags: this runs whenever bit 128 is set, also when it is
                 ' combined with other bits.
                 ActivateDocByName(sDocumentName)
             End If
@@ -180,10 +180,10 @@ Partial Public Class clsSW_LateBind
 
         If bUseSizeSavedInDoc Then
             ' Re-applies the paper size already stored in the document.
-            m_swModelDoc.PageSetup.PrinterPaperSize(m_swModelDoc.PageSetup.PrinterPaperSize)
+            m_swModelDoc.PageSetup.PrinterPaperSize = m_swModelDoc.PageSetup.PrinterPaperSize
         Else
             ' Uses iMediaSizeIndex, not a parameter of Print.
-            m_swModelDoc.PageSetup.PrinterPaperSize(iMediaSizeIndex)
+            m_swModelDoc.PageSetup.PrinterPaperSize = iMediaSizeIndex
         End If
         '' Option is scale to fit
         swPageSetup.ScaleToFit = bScaleToFit

@@ -17,9 +17,9 @@ Partial Public Class clsSW_LateBind
             If bUseSizeSavedInDoc = True Then
                 ' Reapplies the paper size already stored in the document, so the document's own
                 ' size is used.
-                m_swModelDoc.PageSetup.PrinterPaperSize(m_swModelDoc.PageSetup.PrinterPaperSize)
+                m_swModelDoc.PageSetup.PrinterPaperSize = m_swModelDoc.PageSetup.PrinterPaperSize
             Else
-                m_swModelDoc.PageSetup.PrinterPaperSize(iMediaSizeIndex)
+                m_swModelDoc.PageSetup.PrinterPaperSize = iMediaSizeIndex
             End If
 
             swPrintSetup.ScaleToFit = bScaleToFit
@@ -56,15 +56,16 @@ Partial Public Class clsSW_LateBind
                         sFilePrint = ""
                     End If
 
-                    ' A plot path with commas is printed under a comma-free name, then renamed
+                    ' A plot file name with commas is printed under a comma-free name, then renamed
                     ' back so the final file keeps the document title. The rename keeps the same
-                    ' folder.
-                    If sFilePrint.Contains(",") Then
+                    ' folder, and replaces the plot file of an earlier print of the same title.
+                    If System.IO.Path.GetFileName(sFilePrint).Contains(",") Then
                         Dim sSlddrwFileName As String = sFilePrint
-                        sFilePrint = sFilePrint.Replace(",", "")
+                        sFilePrint = sSpoolPath & System.IO.Path.GetFileName(sFilePrint).Replace(",", "")
 
                         m_swModelDoc.Extension.PrintOut2(iSheetNumber, iNumCopies, True, sPrinterName, sFilePrint)
 
+                        File.Delete(sSlddrwFileName)
                         My.Computer.FileSystem.RenameFile(sFilePrint, System.IO.Path.GetFileName(sSlddrwFileName))
                         ' A failed rename is only logged, and the function still returns True.
                         If Not File.Exists(sSlddrwFileName) Then clsLogToFile.WriteToErrorLog(clsLogToFile.Title.PrecheckErrorLog, "Could not RenameFile to:" & sSlddrwFileName, "")
@@ -89,12 +90,13 @@ Partial Public Class clsSW_LateBind
                         sFilePrint = ""
                     End If
 
-                    If sFilePrint.Contains(",") Then
+                    If System.IO.Path.GetFileName(sFilePrint).Contains(",") Then
                         Dim sSlddrwFileName As String = sFilePrint
-                        sFilePrint = sFilePrint.Replace(",", "")
+                        sFilePrint = sSpoolPath & System.IO.Path.GetFileName(sFilePrint).Replace(",", "")
 
                         m_swModelDoc.Extension.PrintOut2(iSheetNumber, iNumCopies, True, sPrinterName, sFilePrint)
 
+                        File.Delete(sSlddrwFileName)
                         My.Computer.FileSystem.RenameFile(sFilePrint, System.IO.Path.GetFileName(sSlddrwFileName))
                         If Not File.Exists(sSlddrwFileName) Then clsLogToFile.WriteToErrorLog(clsLogToFile.Title.PrecheckErrorLog, "Could not RenameFile to:" & sSlddrwFileName, "")
                     Else
@@ -117,11 +119,12 @@ Partial Public Class clsSW_LateBind
                 End If
 
 
-                If sFilePrint.Contains(",") Then
+                If System.IO.Path.GetFileName(sFilePrint).Contains(",") Then
                     sPartOrAssemblyFileName = sFilePrint
-                    sFilePrint = sFilePrint.Replace(",", "")
+                    sFilePrint = sSpoolPath & System.IO.Path.GetFileName(sFilePrint).Replace(",", "")
                     m_swModelDoc.Extension.PrintOut2(iSheetNumber, iNumCopies, True, sPrinterName, sFilePrint)
 
+                    File.Delete(sPartOrAssemblyFileName)
                     My.Computer.FileSystem.RenameFile(sFilePrint, System.IO.Path.GetFileName(sPartOrAssemblyFileName))
                     If Not File.Exists(sPartOrAssemblyFileName) Then clsLogToFile.WriteToErrorLog(clsLogToFile.Title.PrecheckErrorLog, "Could not RenameFile to:" & sPartOrAssemblyFileName, "")
 

@@ -182,7 +182,7 @@ Partial Public Class clsSW_LateBind
                 sMyIGES_Settings &= vbCrLf & "IGES Export Free Curves = " & m_swApp.GetUserPreferenceToggle(swConst.swUserPreferenceToggle_e.swIGESExportFreeCurves)
                 sMyIGES_Settings &= vbCrLf & "IGES Export Sketch Entities = " & m_swApp.GetUserPreferenceToggle(swConst.swUserPreferenceToggle_e.swIGESExportSketchEntities)
                 sMyIGES_Settings &= vbCrLf & "IGES Export Solid And Surface = " & m_swApp.GetUserPreferenceToggle(swConst.swUserPreferenceToggle_e.swIGESExportSolidAndSurface)
-                sMyIGES_Settings &= vbCrLf & "IGES High Trim Curve Accuracy = " & m_swApp.GetUserPreferenceIntegerValue(swConst.swUserPreferenceToggle_e.swIGESHighTrimCurveAccuracy)
+                sMyIGES_Settings &= vbCrLf & "IGES High Trim Curve Accuracy = " & m_swApp.GetUserPreferenceToggle(swConst.swUserPreferenceToggle_e.swIGESHighTrimCurveAccuracy)
                 sMyIGES_Settings &= vbCrLf & vbCrLf & "Use SolidWorks to change these settings."
             End If
 

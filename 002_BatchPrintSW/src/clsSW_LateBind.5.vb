@@ -71,6 +71,7 @@ Partial Public Class clsSW_LateBind
                     End If
                     sFileName = Base.clsUtil.Path_FixTrailingSeparator(System.IO.Path.GetDirectoryName(sFileName), "") & System.IO.Path.GetFileNameWithoutExtension(sFileName)
 
+                    vResult = True
                     For i = 0 To UBound(vSheetNames)
                         'Export each sheet individually to pdf
                         boolstatus = m_swModelDoc.ActivateSheet(vSheetNames(i))
@@ -86,27 +87,29 @@ Partial Public Class clsSW_LateBind
                         boolstatus = swExportPDFData.SetSheets(swExportDataSheetsToExport_e.swExportData_ExportCurrentSheet, vSheetPrefs)
 
                         ' One PDF per sheet, named base name, underscore, sheet name and ".pdf";
-                        ' "D:\Out\Frame" with sheet "Sheet1" gives "D:\Out\Frame_Sheet1.pdf".
-                        m_swModelDoc.Extension.SaveAs(sFileName & "_" & CStr(saSheetPrefs(0)) & sExt,
+                        ' "D:\Out\Frame" with sheet "Sheet1" gives "D:\Out\Frame_Sheet1.pdf". A failed
+                        ' sheet fails the whole export.
+                        If Not m_swModelDoc.Extension.SaveAs(sFileName & "_" & CStr(saSheetPrefs(0)) & sExt,
                             swSaveAsVersion_e.swSaveAsCurrentVersion,
-                            swSaveAsOptions_e.swSaveAsOptions_Silent, swExportPDFData, errors, warnings)
+                            swSaveAsOptions_e.swSaveAsOptions_Silent, swExportPDFData, errors, warnings) Then vResult = False
                     Next i
                     ' Returns here so the combined SaveAs below does not run again for this mode.
-                    Return True
+                    Return vResult
                 End If
             ElseIf oForm1.radSpecifySheetNumber.Checked Then
                 vSheetNames = m_swModelDoc.GetSheetNames
                 ReDim vSheets(UBound(vSheetNames))
                 For i = 0 To UBound(vSheetNames)
                     ' The entered number is 1-based, so "3" selects index 2. Non-numeric text
-                    ' makes CInt throw. An out-of-range number activates nothing, so whichever
-                    ' sheet is already active gets exported.
+                    ' makes CInt throw. An out-of-range number activates nothing, and nothing is
+                    ' exported.
                     If i = CInt(oForm1.txtSpecifySheetNumber.Text) - 1 Then
                         boolstatus = m_swModelDoc.ActivateSheet(vSheetNames(i))
                         Exit For
                     Else 'Continue on the for loop
                     End If
                 Next i
+                If Not boolstatus Then Return False
                 Dim saCurrentSheet(0) As String
                 Dim vCurrentSheet As Object
                 saCurrentSheet(0) = m_swModelDoc.GetCurrentSheet.GetName

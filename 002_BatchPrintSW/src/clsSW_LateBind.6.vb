@@ -59,7 +59,7 @@ Partial Public Class clsSW_LateBind
 
     Public Sub SetUserPreferenceToggle(bValue As Boolean)
         'DXF Scale
-        m_swApp.SetUserPreferenceToggle(SWCONST.swUserPreferenceIntegerValue_e.swDxfOutputNoScale, bValue)
+        m_swApp.SetUserPreferenceIntegerValue(SWCONST.swUserPreferenceIntegerValue_e.swDxfOutputNoScale, If(bValue, 1, 0))
     End Sub
 
     ''' <summary>
@@ -211,6 +211,7 @@ Partial Public Class clsSW_LateBind
         For Each sDocumentName As String In sDocumentList
             If bSaveDocument Then
                 ' Save the file
+                ActivateDocByName(sDocumentName)
                 m_swModelDoc.Save3(SWCONST.swSaveAsOptions_e.swSaveAsOptions_Silent, longstatus, longwarnings)
             End If
 

@@ -70,6 +70,7 @@ Partial Public Class clsSW_LateBind
 
         Catch ex As Exception
             Base.clsLogToFile.WriteToErrorLog(clsLogToFile.Title.Application, ex.Message, "")
+            CloseDocument((System.IO.Path.ChangeExtension(sPathAndFileName, ".SLDDRW")))
             SaveConfigurationsAsDrawings = ex.Message
         End Try
 

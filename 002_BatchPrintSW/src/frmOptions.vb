@@ -48,7 +48,7 @@ Public Class frmOptions
     Private Sub MainForm_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         m_cMainFormSettings.SaveFormSettings(Me)
         GC.Collect()
-        Base.clsLogToFile.WriteToErrorLog(Base.clsLogToFile.Title.Start, "", "") ' Write End to Log.
+        Base.clsLogToFile.WriteToErrorLog(Base.clsLogToFile.Title.TOC_HEADING, "", "") ' Write End to Log.
     End Sub
 
 End Class

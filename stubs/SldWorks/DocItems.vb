@@ -405,13 +405,14 @@ Public Class PageSetup
     End Property
 
     ''' <summary>The paper size (a printer paper RawKind); -1 until set: the sheet's own size.</summary>
-    Public Function PrinterPaperSize() As Integer
-        Return m_iPaperSize
-    End Function
-
-    Public Sub PrinterPaperSize(ByVal PaperSize As Integer)
-        m_iPaperSize = PaperSize
-    End Sub
+    Public Property PrinterPaperSize() As Integer
+        Get
+            Return m_iPaperSize
+        End Get
+        Set(ByVal value As Integer)
+            m_iPaperSize = value
+        End Set
+    End Property
 
     Public Property ScaleToFit() As Boolean
         Get

@@ -406,7 +406,7 @@ Public Class DrawingDoc
     ''' <summary>A drawing's export holds its current sheet, or the sheets the PDF data names.</summary>
     Friend Overrides Function ExportDescription(ByVal sExt As String, ByVal oPdfData As ExportPdfData) As String
         Dim s As String = "Sheets: " & If(oPdfData IsNot Nothing AndAlso oPdfData.m_lSheets.Count > 0, String.Join(", ", oPdfData.m_lSheets.ToArray), m_oCurrentSheet.m_sName) & vbLf
-        If sExt = "DWG" OrElse sExt = "DXF" Then s &= "Scale 1:1: " & (SldWorks.s_dToggles.ContainsKey(136) AndAlso SldWorks.s_dToggles(136)).ToString & vbLf
+        If sExt = "DWG" OrElse sExt = "DXF" Then s &= "Scale 1:1: " & (SldWorks.s_dIntegers.ContainsKey(136) AndAlso SldWorks.s_dIntegers(136) = 1).ToString & vbLf
         If oPdfData IsNot Nothing Then s &= "3D: " & oPdfData.ExportAs3D.ToString & vbLf
         Return s
     End Function

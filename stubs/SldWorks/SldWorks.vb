@@ -49,6 +49,8 @@ Public Class SldWorks
     Private Shared s_oActiveDoc As ModelDoc2
     ''' <summary>Toggles set by the program (SetUserPreferenceToggle), by preference id.</summary>
     Friend Shared s_dToggles As New Dictionary(Of Integer, Boolean)
+    ''' <summary>Integer preferences set by the program (SetUserPreferenceIntegerValue), by id.</summary>
+    Friend Shared s_dIntegers As New Dictionary(Of Integer, Integer)
 
     Public Sub New()
         If Not s_bRunning Then StartSession()
@@ -202,8 +204,14 @@ Public Class SldWorks
         s_dToggles(UserPreferenceValue) = OnFlag
     End Sub
 
-    ''' <summary>The host's own settings: DXF version R2000 (3), STEP AP214; others 0.</summary>
+    Public Function SetUserPreferenceIntegerValue(ByVal UserPreferenceValue As Integer, ByVal Value As Integer) As Boolean
+        s_dIntegers(UserPreferenceValue) = Value
+        Return True
+    End Function
+
+    ''' <summary>The value the program set, else the host's own: DXF version R2000 (3), STEP AP214; others 0.</summary>
     Public Function GetUserPreferenceIntegerValue(ByVal UserPreferenceValue As Integer) As Integer
+        If s_dIntegers.ContainsKey(UserPreferenceValue) Then Return s_dIntegers(UserPreferenceValue)
         Select Case UserPreferenceValue
             Case 0 : Return 3
             Case 75 : Return 214
