@@ -71,6 +71,7 @@ Public Class SldWorks
         s_lDocs.Clear()
         s_oActiveDoc = Nothing
         s_dToggles.Clear()
+        s_dIntegers.Clear()
         Dim iErrors As Integer
         For Each sPath As String In (Environment.GetEnvironmentVariable(ENV_OPEN_DOCS) & "").Split(";"c)
             If sPath.Trim <> "" Then OpenDocument(sPath.Trim, iErrors)
