@@ -218,7 +218,7 @@ Public Class ExcelTests
 
         Assert.AreEqual(2, Directory.GetFiles(sArchive, "list*.xlsx").Length)
         Assert.AreEqual("Printed OK.", Results.Rows(0)("Status"))
-        Dim cBatch As BatchPrintSW.clsBatch = GetType(BatchPrintSW.Form1).GetField("m_cBatch", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(m_oForm)
+        Dim cBatch As BatchPrintSW.clsBatch = Batch(m_oForm)
         Assert.IsFalse(cBatch.Get_SW(2016), "the host is closed")
 
         m_oForm.btnExit.PerformClick()

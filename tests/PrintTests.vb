@@ -151,10 +151,6 @@ Public Class PrintTests
         Return f.Controls.Find(sName, True)(0)
     End Function
 
-    Private Shared Function Batch(ByVal f As BatchPrintSW.Form1) As BatchPrintSW.clsBatch
-        Return CType(f.GetType.GetField("m_cBatch", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), BatchPrintSW.clsBatch)
-    End Function
-
     ''' <summary>
     ''' The folder cups-pdf writes into: the "Out" line of its configuration, with ${HOME} the
     ''' home of the user printing.

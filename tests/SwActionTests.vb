@@ -69,11 +69,6 @@ Public Class SwActionTests
         Return CType(m_oForm.UserDGV1_BatchResults.DataGridView1.DataSource, DataTable)
     End Function
 
-    ''' <summary>The batch of the main window, whose file list keeps each file's own Status.</summary>
-    Private Function Batch() As BatchPrintSW.clsBatch
-        Return CType(GetType(BatchPrintSW.Form1).GetField("m_cBatch", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(m_oForm), BatchPrintSW.clsBatch)
-    End Function
-
     ''' <summary>The column's cells, each followed by ";", with the test folder left out.</summary>
     Private Function Column(ByVal dt As DataTable, ByVal sColumn As String) As String
         Dim s As String = ""
@@ -232,7 +227,7 @@ Public Class SwActionTests
         Assert.AreEqual("  Unit-1 <Default>;    Unit-1/Plate-1 <Long>;    Unit-1/Bolt-1 <Default>;;", Column(dt, "Component <Configuration>"))
         Assert.AreEqual("Visible;Visible;Hidden;;", Column(dt, "Visibility"))
         Assert.AreEqual("Read OK.;Read OK.;Read OK.;Not an assembly file type.;", Column(dt, "Status"))
-        Assert.AreEqual("Not an assembly file type.", Batch.dtFiles.Rows(1)("Status"))
+        Assert.AreEqual("Not an assembly file type.", Batch(m_oForm).dtFiles.Rows(1)("Status"))
         m_oForm.radVisibility_MakeAllComponentsVisible.Checked = True
         Assert.AreEqual("Visible;Visible;", Column(Run("Visibility", "Unit.SLDASM"), "Visibility"))
         StringAssert.Contains("Component=sub/Bolt.SLDPRT|Default|1|0", Body("Unit.SLDASM"))
@@ -248,7 +243,7 @@ Public Class SwActionTests
         Assert.AreEqual("True;True;;", Column(dt, "Visible"))
         Assert.AreEqual("0;0.5;;", Column(dt, "Angle").Replace(",", "."))
         Assert.AreEqual("Read OK.;Read OK.;Not a drawing file type.;", Column(dt, "Status"))
-        Assert.AreEqual("Not a drawing file type.", Batch.dtFiles.Rows(2)("Status"))
+        Assert.AreEqual("Not a drawing file type.", Batch(m_oForm).dtFiles.Rows(2)("Status"))
     End Sub
 
 #End Region

@@ -30,6 +30,11 @@ Public Module TestStart
         frm.Close()
     End Sub
 
+    ''' <summary>The window's batch, whose file list keeps each file's own Status.</summary>
+    Public Function Batch(ByVal frm As BatchPrintSW.Form1) As BatchPrintSW.clsBatch
+        Return CType(GetType(BatchPrintSW.Form1).GetField("m_cBatch", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frm), BatchPrintSW.clsBatch)
+    End Function
+
     ''' <summary>Writes a document of the CAD host's stand-in (its format: stubs/SldWorks/SldWorks.vb).</summary>
     Public Function WriteStandInDoc(ByVal sPath As String, ByVal aLines() As String) As String
         File.WriteAllText(sPath, "[StandInCAD]" & vbLf & String.Join(vbLf, aLines) & vbLf)
