@@ -586,6 +586,7 @@ Partial Public Class Form1
         ' The values are copied back however the dialog was closed.
         Me.txtSWPath.Text = frm.txtSWPath.Text
         Me.txtFileCountBeforeRestartSW.Text = frm.txtFileCountBeforeRestartSW.Text
+        frm.Dispose()
     End Sub
 
     ''' <summary>

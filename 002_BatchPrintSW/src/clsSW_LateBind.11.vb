@@ -199,8 +199,8 @@ Partial Public Class clsSW_LateBind
     End Function
 
     ''' <summary>
-    ''' Polls once a second, up to 20 times. Returns as soon as no SLDWORKS process is found, else
-    ''' after about 20 s.
+    ''' Polls once a second, up to 20 times. Returns True as soon as no SLDWORKS process is found,
+    ''' else False after about 20 s.
     ''' </summary>
     Public Function ExitApp() As Boolean
         m_swApp.ExitApp()
@@ -214,7 +214,7 @@ Partial Public Class clsSW_LateBind
                 iWait = iWait + 1
                 Thread.Sleep(1000)
                 If IsProcessRunning("SLDWORKS") = 0 Then
-                    Exit Function
+                    Return True
                 End If
             Loop
         Catch ex As Exception
