@@ -192,10 +192,10 @@ Partial Public Class UserDGV
 
         If (e.Button And MouseButtons.Left) = MouseButtons.Left Then
             If Not IsCellOrRowHeader(e.X, e.Y) AndAlso rowIndexSrc >= 0 Then
-                Dim dropEffect As DragDropEffects = DataGridView1.DoDragDrop(DataGridView1.Rows(rowIndexSrc), DragDropEffects.None)
+                DataGridView1.DoDragDrop(DataGridView1.Rows(rowIndexSrc), DragDropEffects.None)
             Else
                 If dragBoxSrc <> Rectangle.Empty AndAlso Not dragBoxSrc.Contains(e.X, e.Y) Then
-                    Dim dropEffect As DragDropEffects = DataGridView1.DoDragDrop(DataGridView1.Rows(rowIndexSrc), DragDropEffects.Move)
+                    DataGridView1.DoDragDrop(DataGridView1.Rows(rowIndexSrc), DragDropEffects.Move)
                 End If
             End If
         End If
@@ -254,7 +254,6 @@ Partial Public Class UserDGV
     Private Sub dataGridView1_DragOver(ByVal sender As Object, ByVal e As DragEventArgs) Handles DataGridView1.DragOver
         If e.AllowedEffect = DragDropEffects.Move Then
             Dim p As Point = DataGridView1.PointToClient(New Point(e.X, e.Y))
-            Dim hr As DataGridViewHitTestType = DataGridView1.HitTest(p.X, p.Y).Type
             If IsCellOrRowHeader(p.X, p.Y) Then
                 e.Effect = DragDropEffects.Move
             Else
@@ -268,7 +267,7 @@ Partial Public Class UserDGV
     ''' File drops get every effect. The host is raised afterwards so it can change e.Effect; other
     ''' data keeps whatever effect it already had.
     ''' </summary>
-    Private Sub lstDragDrop_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles DataGridView1.DragEnter
+    Private Sub DataGridView1_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles DataGridView1.DragEnter
         If e.Data.GetDataPresent(DataFormats.FileDrop) Then
             e.Effect = DragDropEffects.All
         End If
@@ -280,7 +279,7 @@ Partial Public Class UserDGV
     ''' column. The row move runs only when the drop effect is Move and relies on rowIndexSrc
     ''' already being set.
     ''' </summary>
-    Private Sub dgvDragDrop_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles DataGridView1.DragDrop
+    Private Sub DataGridView1_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles DataGridView1.DragDrop
         Dim a As String()
         Dim i As Integer
 
@@ -295,7 +294,6 @@ Partial Public Class UserDGV
         Dim p As Point = DataGridView1.PointToClient(New Point(e.X, e.Y))
         rowIndexTar = DataGridView1.HitTest(p.X, p.Y).RowIndex
         If e.Effect = DragDropEffects.Move Then
-            Dim rowMoveToIndex As DataGridViewRow = TryCast(e.Data.GetData(GetType(DataGridViewRow)), DataGridViewRow)
             MoveRow(rowIndexSrc, rowIndexTar)
         End If
 

@@ -35,8 +35,6 @@ Public NotInheritable Class frmSplashScreen
     End Function
 
     Protected Overrides Sub OnPaintBackground(ByVal pevent As PaintEventArgs)
-        Dim g As Graphics
-        g = pevent.Graphics
     End Sub
 
     Private Sub SplashScreen_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
