@@ -30,7 +30,7 @@ Public Class frmSelectItem
         Me.Hide()
     End Sub
 
-    Protected Friend Sub UserDGV11_CellContentDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles UserDGV1.DataGridView_CellContentDoubleClick
+    Protected Friend Sub UserDGV1_CellContentDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles UserDGV1.DataGridView_CellContentDoubleClick
         ' A double click on the header row returns nothing.
         If e.RowIndex < 0 Then Exit Sub
         ' Hiding rather than closing keeps the form and its Tag readable by the caller.
