@@ -25,7 +25,6 @@ Public Class clsBatch
   Private m_sPaperName As String
   Private m_dScale As Double
   Private m_iNumberCopies As Integer
-  Private m_sSplicedFileName As String
 
 #End Region
 
@@ -329,7 +328,7 @@ Public Class clsBatch
             ' equals the number in the box. A value of 5 restarts before the sixth file. An empty
             ' box (the Options dialog never set it) restarts nothing. If the restart fails, the
             ' loop ends and the remaining rows stay "Pending.".
-            If Not RestartSW(oForm1.txtSWPath.Text, 2016) Then
+            If Not RestartSW(oForm1.txtSWPath.Text, Form1.m_iYearVersion) Then
               Exit For
             End If
           End If
@@ -385,9 +384,9 @@ Public Class clsBatch
           Case True : iSheetOrientation = 0 ' Autoselect
           Case Else
             Select Case Form1.rad0Degrees.Checked
-              Case True : iSheetOrientation = 1 ' Portrait
+              Case True : iSheetOrientation = swDocumentOrientation.swDocPORTRAIT
               Case Else
-                If Form1.rad90Degrees.Checked Then iSheetOrientation = 2 ' Landscape
+                If Form1.rad90Degrees.Checked Then iSheetOrientation = swDocumentOrientation.swDocLANDSCAPE
             End Select
         End Select
 
@@ -525,7 +524,7 @@ Public Class clsBatch
         If IO.File.Exists(m_dtFiles.Rows(lngRowCount).Item("Path and File Name").ToString) Then
           'Re-Start SolidWorks.
           If oForm1.txtFileCountBeforeRestartSW.Text <> "" AndAlso CInt(oForm1.txtFileCountBeforeRestartSW.Text) = lngRowCount Then
-            If Not RestartSW(oForm1.txtSWPath.Text, 2016) Then
+            If Not RestartSW(oForm1.txtSWPath.Text, Form1.m_iYearVersion) Then
               Exit For
             End If
           End If
@@ -751,13 +750,13 @@ Public Class clsBatch
           Dim bResult As Boolean
           Dim i As Integer
           Dim vSheetNames As Object()
-          Dim nIndex As Long
+          Dim lTextMatches As Long
           i = 0
           If oForm1.radActiveSheet.Checked = True Then
 
             ' The last argument is the literal "Preview" or "Replace", chosen by the radio button.
             ' The case-sensitivity box is passed as its CheckState, not as a Boolean.
-            If TextNoteSearchReplace(dtQuery, nIndex, sLookupDataFromExcel, sReplaceDataFromExcel, oForm1.chkReplace_Text__CaseSensitive.CheckState, IIf(oForm1.radReplace_Text__Preview.Checked, "Preview", "Replace").ToString) = True Then
+            If TextNoteSearchReplace(dtQuery, lTextMatches, sLookupDataFromExcel, sReplaceDataFromExcel, oForm1.chkReplace_Text__CaseSensitive.CheckState, IIf(oForm1.radReplace_Text__Preview.Checked, "Preview", "Replace").ToString) = True Then
               bResult = True
             Else
               bResult = False
@@ -771,7 +770,7 @@ Public Class clsBatch
               For i = 0 To UBound(vSheetNames)
 
                 If ActivateSheet(CStr(vSheetNames(i))) = True Then
-                  If TextNoteSearchReplace(dtQuery, nIndex, sLookupDataFromExcel, sReplaceDataFromExcel, oForm1.chkReplace_Text__CaseSensitive.CheckState, IIf(oForm1.radReplace_Text__Preview.Checked, "Preview", "Replace").ToString) = True Then
+                  If TextNoteSearchReplace(dtQuery, lTextMatches, sLookupDataFromExcel, sReplaceDataFromExcel, oForm1.chkReplace_Text__CaseSensitive.CheckState, IIf(oForm1.radReplace_Text__Preview.Checked, "Preview", "Replace").ToString) = True Then
                     bResult = True
                   Else
                     bResult = False
@@ -794,7 +793,7 @@ Public Class clsBatch
                 ' bResult keeps whatever value it already had.
                 If i = (CInt(oForm1.txtSpecifySheetNumber.Text) - 1) Then
                   If ActivateSheet(CStr(vSheetNames(i))) = True Then
-                    If TextNoteSearchReplace(dtQuery, nIndex, sLookupDataFromExcel, sReplaceDataFromExcel, oForm1.chkReplace_Text__CaseSensitive.CheckState, IIf(oForm1.radReplace_Text__Preview.Checked, "Preview", "Replace").ToString) = True Then
+                    If TextNoteSearchReplace(dtQuery, lTextMatches, sLookupDataFromExcel, sReplaceDataFromExcel, oForm1.chkReplace_Text__CaseSensitive.CheckState, IIf(oForm1.radReplace_Text__Preview.Checked, "Preview", "Replace").ToString) = True Then
                       bResult = True
                     Else
                       bResult = False
@@ -957,7 +956,7 @@ Public Class clsBatch
   ''' </summary>
   Public Function StartBatch_SaveConfigurationsAsFiles(ByRef oForm1 As Form1) As Boolean
     Dim bConvertResult As Boolean
-    Dim sExportFileName As String
+    Dim sExportFolder As String
     Dim sPrefixCustomName As String
 
     If Not m_dtFiles.Columns.Contains("Status") Then
@@ -1007,9 +1006,9 @@ Public Class clsBatch
           '=========================================================================================
           If oForm1.radSaveConfig_UseInitialSWFileLoc.Checked Then
             'Changes 8Feb2012. The Folder.
-            sExportFileName = clsUtil.Path_FixTrailingSeparator(IO.Path.GetDirectoryName(m_dtFiles.Rows(lngRowCount).Item("Path and File Name").ToString), "")
+            sExportFolder = clsUtil.Path_FixTrailingSeparator(IO.Path.GetDirectoryName(m_dtFiles.Rows(lngRowCount).Item("Path and File Name").ToString), "")
           Else
-            sExportFileName = clsUtil.Path_FixTrailingSeparator(m_oForm1.txtSaveConfig_UseFolder.Text, "")
+            sExportFolder = clsUtil.Path_FixTrailingSeparator(m_oForm1.txtSaveConfig_UseFolder.Text, "")
           End If
 
           'Display Saving status.
@@ -1026,7 +1025,7 @@ Public Class clsBatch
             sPrefixCustomName = ""
           End If
 
-          bConvertResult = SaveConfigurationsAsFiles(oForm1, sExportFileName, sPrefixCustomName, (sExportFileName & IO.Path.GetFileNameWithoutExtension(m_dtFiles.Rows(lngRowCount).Item("Path and File Name").ToString)))
+          bConvertResult = SaveConfigurationsAsFiles(oForm1, sExportFolder, sPrefixCustomName, (sExportFolder & IO.Path.GetFileNameWithoutExtension(m_dtFiles.Rows(lngRowCount).Item("Path and File Name").ToString)))
           '
           'Update our DT.
           'Changes 8Feb2012.
@@ -1058,8 +1057,8 @@ Public Class clsBatch
   ''' beside the part.
   ''' </summary>
   Public Function StartBatch_SaveConfigurationsAsDrawings(ByRef oForm1 As Form1) As Boolean
-    Dim bConvertResult As String
-    Dim sExportFileName As String
+    Dim sSaveResult As String
+    Dim sExportFolder As String
     Dim sPrefixCustomName As String
 
     If Not m_dtFiles.Columns.Contains("Status") Then
@@ -1117,9 +1116,9 @@ Public Class clsBatch
           '=========================================================================================
           If oForm1.radSaveConfigAsDrawings_UseInitialSWFileLoc.Checked Then
             'Changes 12Mar2012. The Folder.
-            sExportFileName = clsUtil.Path_FixTrailingSeparator(IO.Path.GetDirectoryName(m_dtFiles.Rows(lngRowCount).Item("Path and File Name").ToString), "")
+            sExportFolder = clsUtil.Path_FixTrailingSeparator(IO.Path.GetDirectoryName(m_dtFiles.Rows(lngRowCount).Item("Path and File Name").ToString), "")
           Else
-            sExportFileName = clsUtil.Path_FixTrailingSeparator(m_oForm1.txtSaveConfigAsDrawings_UseFolder.Text, "")
+            sExportFolder = clsUtil.Path_FixTrailingSeparator(m_oForm1.txtSaveConfigAsDrawings_UseFolder.Text, "")
           End If
 
           'Display Saving status.
@@ -1134,15 +1133,15 @@ Public Class clsBatch
             sPrefixCustomName = ""
           End If
           'Changes 8Feb2012.
-          bConvertResult = SaveConfigurationsAsDrawings(oForm1, m_dtFiles.Rows(lngRowCount).Item("Path and File Name").ToString, sExportFileName, sPrefixCustomName, (sExportFileName & IO.Path.GetFileNameWithoutExtension(m_dtFiles.Rows(lngRowCount).Item("Path and File Name").ToString)))
+          sSaveResult = SaveConfigurationsAsDrawings(oForm1, m_dtFiles.Rows(lngRowCount).Item("Path and File Name").ToString, sExportFolder, sPrefixCustomName, (sExportFolder & IO.Path.GetFileNameWithoutExtension(m_dtFiles.Rows(lngRowCount).Item("Path and File Name").ToString)))
 
           'Update our DT.
-          If bConvertResult = "" Then
+          If sSaveResult = "" Then
             m_dtFiles.Rows(lngRowCount).Item("Status") = "Saved OK."
           Else
             ' This result is a string, not a Boolean. An empty string means success, and any other
             ' text is shown as the row status.
-            m_dtFiles.Rows(lngRowCount).Item("Status") = bConvertResult
+            m_dtFiles.Rows(lngRowCount).Item("Status") = sSaveResult
           End If
 
           'Close file.
@@ -1314,12 +1313,12 @@ Public Class clsBatch
            CStr(m_dtFiles.Rows(lngRowCount).Item("Status")) = "Opening..." Then
           m_dtFiles.Rows(lngRowCount).Item("Status") = "Reading..."
           Application.DoEvents()
-          Dim bOpenResult As Boolean
+          Dim bListResult As Boolean
           ' This mode never calls OpenDoc. It only checks that the file exists and hands the path
           ' to ListDependents, so only "Pending." rows reach this point.
-          bOpenResult = ListDependents(oForm1, m_dtFiles.Rows(lngRowCount).Item("Path and File Name").ToString, dtQuery)
+          bListResult = ListDependents(oForm1, m_dtFiles.Rows(lngRowCount).Item("Path and File Name").ToString, dtQuery)
 
-          If bOpenResult Then
+          If bListResult Then
             m_dtFiles.Rows(lngRowCount).Item("Status") = "Read OK."
           Else
             m_dtFiles.Rows(lngRowCount).Item("Status") = "Error!"
@@ -1391,7 +1390,7 @@ Public Class clsBatch
 
     Application.DoEvents()
 
-    Dim bPartDocListMassPropResult As Boolean
+    Dim bResult As Boolean
 
     SetUserDGV1_BatchResults(oForm1.UserDGV1_BatchResults.DataGridView1)
     For lngRowCount = 0 To dtFiles.Rows.Count - 1
@@ -1423,8 +1422,8 @@ Public Class clsBatch
           m_dtFiles.Rows(lngRowCount).Item("Status") = "Reading..."
           Application.DoEvents()
           'Changes 21Jul2011
-          bPartDocListMassPropResult = List_Mass_Properties(oForm1, m_dtFiles.Rows(lngRowCount))
-          If bPartDocListMassPropResult Then
+          bResult = List_Mass_Properties(oForm1, m_dtFiles.Rows(lngRowCount))
+          If bResult Then
           Else
             m_dtFiles.Rows(lngRowCount).Item("Status") = "Error!"
           End If
@@ -1455,9 +1454,9 @@ Public Class clsBatch
       m_dtFiles.Columns.Add("Date", GetType(DateTime))
     End If
 
-    Dim bPartDocExportBOMResult As Boolean
-    Dim qtQuery As DataTable
-    qtQuery = m_dtFiles.Clone
+    Dim bResult As Boolean
+    Dim dtQuery As DataTable
+    dtQuery = m_dtFiles.Clone
 
     Application.DoEvents()
 
@@ -1490,9 +1489,9 @@ Public Class clsBatch
            CStr(m_dtFiles.Rows(lngRowCount).Item("Status")) = "Opening..." Then
           m_dtFiles.Rows(lngRowCount).Item("Status") = "Reading..."
           Application.DoEvents()
-          bPartDocExportBOMResult = Export_BOM(oForm1, m_dtFiles.Rows(lngRowCount), qtQuery)
+          bResult = Export_BOM(oForm1, m_dtFiles.Rows(lngRowCount), dtQuery)
 
-          If bPartDocExportBOMResult Then
+          If bResult Then
           Else
             m_dtFiles.Rows(lngRowCount).Item("Status") = "Error!"
           End If
@@ -1500,13 +1499,13 @@ Public Class clsBatch
         End If
       Else
         'Populate data to Grid.
-        qtQuery.Rows.Add(m_dtFiles.Rows(lngRowCount).Item("Path and File Name").ToString, "Not an assembly or drawing file type.", Now)
+        dtQuery.Rows.Add(m_dtFiles.Rows(lngRowCount).Item("Path and File Name").ToString, "Not an assembly or drawing file type.", Now)
       End If
       m_dtFiles.Rows(lngRowCount).Item("date") = Now
     Next
 
     'Changes 13Jul2011; Changes 5Oct2011
-    oForm1.UserDGV1_BatchResults.DataGridView1.DataSource = qtQuery
+    oForm1.UserDGV1_BatchResults.DataGridView1.DataSource = dtQuery
     '30Jul2012.
     'SET COLUMN WIDTH SO THAT THEY COMFORTABLLY FIT INFO OUR FORM
     For K = 0 To oForm1.UserDGV1_BatchResults.DataGridView1.Columns.Count - 1
@@ -1543,9 +1542,9 @@ Public Class clsBatch
     m_dtFiles.Columns.Add("Description", GetType(String))
     m_dtFiles.Columns.Add("Config", GetType(String))
 
-    Dim bPartDocGenerateBOMResult As Boolean
-    Dim qtQuery As DataTable
-    qtQuery = m_dtFiles.Clone
+    Dim bResult As Boolean
+    Dim dtQuery As DataTable
+    dtQuery = m_dtFiles.Clone
 
     Application.DoEvents()
 
@@ -1576,9 +1575,9 @@ Public Class clsBatch
            CStr(m_dtFiles.Rows(lngRowCount).Item("Status")) = "Opening..." Then
           m_dtFiles.Rows(lngRowCount).Item("Status") = "Reading..."
           Application.DoEvents()
-          bPartDocGenerateBOMResult = Generate_BOM(oForm1, m_dtFiles.Rows(lngRowCount), qtQuery)
+          bResult = Generate_BOM(oForm1, m_dtFiles.Rows(lngRowCount), dtQuery)
 
-          If bPartDocGenerateBOMResult Then
+          If bResult Then
           Else
             m_dtFiles.Rows(lngRowCount).Item("Status") = "Error!"
           End If
@@ -1586,7 +1585,7 @@ Public Class clsBatch
         End If
       Else
         '
-        qtQuery.Rows.Add(m_dtFiles.Rows(lngRowCount).Item("Path and File Name").ToString, "Not an assembly file type.", Now, "", "", "")
+        dtQuery.Rows.Add(m_dtFiles.Rows(lngRowCount).Item("Path and File Name").ToString, "Not an assembly file type.", Now, "", "", "")
       End If
       '
       m_dtFiles.Rows(lngRowCount).Item("date") = Now
@@ -1619,8 +1618,8 @@ Public Class clsBatch
     m_dtFiles.Columns.Add("Visibility", GetType(String))
 
     Dim bResult As Boolean
-    Dim qtQuery As DataTable
-    qtQuery = m_dtFiles.Clone
+    Dim dtQuery As DataTable
+    dtQuery = m_dtFiles.Clone
     SetUserDGV1_BatchResults(oForm1.UserDGV1_BatchResults.DataGridView1)
     For lngRowCount = 0 To dtFiles.Rows.Count - 1
       If m_oForm1.btnExit.Text = "Exit" Then Exit For
@@ -1648,7 +1647,7 @@ Public Class clsBatch
            CStr(m_dtFiles.Rows(lngRowCount).Item("Status")) = "Opening..." Then
           m_dtFiles.Rows(lngRowCount).Item("Status") = "Reading..."
           Application.DoEvents()
-          bResult = Visibility(oForm1.radVisibility_MakeAllComponentsVisible.Checked, m_dtFiles.Rows(lngRowCount), qtQuery)
+          bResult = Visibility(oForm1.radVisibility_MakeAllComponentsVisible.Checked, m_dtFiles.Rows(lngRowCount), dtQuery)
           If bResult Then
           Else
             m_dtFiles.Rows(lngRowCount).Item("Status") = "Error!"
@@ -1657,7 +1656,7 @@ Public Class clsBatch
         End If
       Else
         m_dtFiles.Rows(lngRowCount).Item("Status") = "Not an assembly file type."
-        qtQuery.Rows.Add(m_dtFiles.Rows(lngRowCount).Item("Path and File Name").ToString, "Not an assembly file type.", Now, "")
+        dtQuery.Rows.Add(m_dtFiles.Rows(lngRowCount).Item("Path and File Name").ToString, "Not an assembly file type.", Now, "")
 
       End If
       m_dtFiles.Rows(lngRowCount).Item("date") = Now
@@ -1674,7 +1673,7 @@ Public Class clsBatch
         '
       End If
     Next
-    oForm1.UserDGV1_BatchResults.DataGridView1.DataSource = qtQuery
+    oForm1.UserDGV1_BatchResults.DataGridView1.DataSource = dtQuery
     '30Jul2012.
     'SET COLUMN WIDTH SO THAT THEY COMFORTABLLY FIT INFO OUR FORM
     For K = 0 To oForm1.UserDGV1_BatchResults.DataGridView1.Columns.Count - 1
@@ -1712,8 +1711,8 @@ Public Class clsBatch
     m_dtFiles.Columns.Add("Visible", GetType(String))
     m_dtFiles.Columns.Add("Angle", GetType(String))
 
-    Dim qtQuery As DataTable
-    qtQuery = m_dtFiles.Clone
+    Dim dtQuery As DataTable
+    dtQuery = m_dtFiles.Clone
     Dim bResult As Boolean
 
 
@@ -1747,7 +1746,7 @@ Public Class clsBatch
            CStr(m_dtFiles.Rows(lngRowCount).Item("Status")) = "Opening..." Then
           m_dtFiles.Rows(lngRowCount).Item("Status") = "Reading..."
           Application.DoEvents()
-          bResult = List_Notes(m_oForm1.radVisibility_MakeAllComponentsVisible.Checked, m_dtFiles.Rows(lngRowCount), qtQuery)
+          bResult = List_Notes(m_oForm1.radVisibility_MakeAllComponentsVisible.Checked, m_dtFiles.Rows(lngRowCount), dtQuery)
 
           If bResult Then
           Else
@@ -1760,7 +1759,7 @@ Public Class clsBatch
         m_dtFiles.Rows(lngRowCount).Item("Status") = "Not a drawing file type."
 
         'Populate data to Grid.
-        qtQuery.Rows.Add( _
+        dtQuery.Rows.Add( _
                  m_dtFiles.Rows(lngRowCount).Item("Path and File Name").ToString, _
                  "Not a drawing file type.", _
                  Now, _
@@ -1775,7 +1774,7 @@ Public Class clsBatch
     Next
 
     'Changes 13Jul2011.
-    m_oForm1.UserDGV1_BatchResults.DataGridView1.DataSource = qtQuery
+    m_oForm1.UserDGV1_BatchResults.DataGridView1.DataSource = dtQuery
     '30Jul2012.
     'SET COLUMN WIDTH SO THAT THEY COMFORTABLLY FIT INTO OUR FORM
     For K = 0 To m_oForm1.UserDGV1_BatchResults.DataGridView1.Columns.Count - 1
