@@ -2,7 +2,6 @@ Option Explicit On
 
 Imports System.IO
 Imports System.Math
-Imports System.Object
 Imports System.Runtime.InteropServices
 Imports System.Threading
 Imports SolidWorks.Interop.sldworks
@@ -143,7 +142,7 @@ Partial Public Class clsSW_LateBind
             Try
                 swPart = Nothing
                 If File.Exists(dr(0).ToString) Then
-                    swPart = m_swApp.OpenDoc4(dr(0).ToString, 1, 0, "", nErrors)
+                    swPart = m_swApp.OpenDoc4(dr(0).ToString, swDocPART, 0, "", nErrors)
                     If nErrors = 0 Then
                         m_swModelDoc.AddComponent(dr(0).ToString, CDbl(dr(1)), CDbl(dr(2)), CDbl(dr(3)))
                         dtResults.Rows.Add(dr(0).ToString, "Part added.", Now, "", "")
@@ -178,7 +177,7 @@ Partial Public Class clsSW_LateBind
                     If File.Exists(dr(0).ToString) Then
                         ' The part is opened before it is added and closed after it is placed. Any
                         ' nErrors other than 0 counts as a failed open.
-                        swPart = m_swApp.OpenDoc4(dr(0).ToString, 1, 0, "", nErrors)
+                        swPart = m_swApp.OpenDoc4(dr(0).ToString, swDocPART, 0, "", nErrors)
                         If nErrors = 0 Then
                             m_swModelDoc.AddComponent(dr(0).ToString, CDbl(dr(1)), CDbl(dr(2)), CDbl(dr(3)))
                             dtResults.Rows.Add(dr(0).ToString, "Part added.", Now, "", "")

@@ -65,7 +65,7 @@ Partial Public Class clsSW_LateBind
     Function OpenDoc(ByVal sDocumentName) As Boolean
         '-------------------------------------------------
         '' sDocumentName should be full path and file name
-        Const IMAGEQUALITY_Redraw As Integer = 128
+        Const swFileLoadWarning_AlreadyOpen As Integer = 128
 
         Dim swDocType As Integer
         Dim lOpenDocOptions As swConst.swOpenDocOptions_e
@@ -97,8 +97,8 @@ Partial Public Class clsSW_LateBind
                 Return False
             End If
 
-            '' specifies whether the document is redrawn or not
-            If (lWarnings And IMAGEQUALITY_Redraw) <> 0 Then
+            '' the document was already open: it is made the active one
+            If (lWarnings And swFileLoadWarning_AlreadyOpen) <> 0 Then
 
                 ' The warnings are bit flags: this runs whenever bit 128 is set, also when it is
                 ' combined with other bits.

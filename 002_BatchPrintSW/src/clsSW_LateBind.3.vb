@@ -60,15 +60,15 @@ Partial Public Class clsSW_LateBind
                     ' back so the final file keeps the document title. The rename keeps the same
                     ' folder, and replaces the plot file of an earlier print of the same title.
                     If System.IO.Path.GetFileName(sFilePrint).Contains(",") Then
-                        Dim sSlddrwFileName As String = sFilePrint
+                        Dim sPlotFileName As String = sFilePrint
                         sFilePrint = sSpoolPath & System.IO.Path.GetFileName(sFilePrint).Replace(",", "")
 
                         m_swModelDoc.Extension.PrintOut2(iSheetNumber, iNumCopies, True, sPrinterName, sFilePrint)
 
-                        File.Delete(sSlddrwFileName)
-                        My.Computer.FileSystem.RenameFile(sFilePrint, System.IO.Path.GetFileName(sSlddrwFileName))
+                        File.Delete(sPlotFileName)
+                        My.Computer.FileSystem.RenameFile(sFilePrint, System.IO.Path.GetFileName(sPlotFileName))
                         ' A failed rename is only logged, and the function still returns True.
-                        If Not File.Exists(sSlddrwFileName) Then clsLogToFile.WriteToErrorLog(clsLogToFile.Title.PrecheckErrorLog, "Could not RenameFile to:" & sSlddrwFileName, "")
+                        If Not File.Exists(sPlotFileName) Then clsLogToFile.WriteToErrorLog(clsLogToFile.Title.PrecheckErrorLog, "Could not RenameFile to:" & sPlotFileName, "")
 
                     Else
                         m_swModelDoc.Extension.PrintOut2(iSheetNumber, iNumCopies, True, sPrinterName, sFilePrint)
@@ -91,21 +91,21 @@ Partial Public Class clsSW_LateBind
                     End If
 
                     If System.IO.Path.GetFileName(sFilePrint).Contains(",") Then
-                        Dim sSlddrwFileName As String = sFilePrint
+                        Dim sPlotFileName As String = sFilePrint
                         sFilePrint = sSpoolPath & System.IO.Path.GetFileName(sFilePrint).Replace(",", "")
 
                         m_swModelDoc.Extension.PrintOut2(iSheetNumber, iNumCopies, True, sPrinterName, sFilePrint)
 
-                        File.Delete(sSlddrwFileName)
-                        My.Computer.FileSystem.RenameFile(sFilePrint, System.IO.Path.GetFileName(sSlddrwFileName))
-                        If Not File.Exists(sSlddrwFileName) Then clsLogToFile.WriteToErrorLog(clsLogToFile.Title.PrecheckErrorLog, "Could not RenameFile to:" & sSlddrwFileName, "")
+                        File.Delete(sPlotFileName)
+                        My.Computer.FileSystem.RenameFile(sFilePrint, System.IO.Path.GetFileName(sPlotFileName))
+                        If Not File.Exists(sPlotFileName) Then clsLogToFile.WriteToErrorLog(clsLogToFile.Title.PrecheckErrorLog, "Could not RenameFile to:" & sPlotFileName, "")
                     Else
                         m_swModelDoc.Extension.PrintOut2(iSheetNumber, iNumCopies, True, sPrinterName, sFilePrint)
 
                     End If
                 End If
             Else
-                Dim sPartOrAssemblyFileName As String
+                Dim sPlotFileName As String
                 '//Check the orientation of the current sheet, if the iPortraitOrLandscape Is 0 (auto), then select landscape if width Is greater than height Else portrait.
                 If iPortraitOrLandscape = 0 Then
                     iPortraitOrLandscape = AutoSelectOrientation()
@@ -120,13 +120,13 @@ Partial Public Class clsSW_LateBind
 
 
                 If System.IO.Path.GetFileName(sFilePrint).Contains(",") Then
-                    sPartOrAssemblyFileName = sFilePrint
+                    sPlotFileName = sFilePrint
                     sFilePrint = sSpoolPath & System.IO.Path.GetFileName(sFilePrint).Replace(",", "")
                     m_swModelDoc.Extension.PrintOut2(iSheetNumber, iNumCopies, True, sPrinterName, sFilePrint)
 
-                    File.Delete(sPartOrAssemblyFileName)
-                    My.Computer.FileSystem.RenameFile(sFilePrint, System.IO.Path.GetFileName(sPartOrAssemblyFileName))
-                    If Not File.Exists(sPartOrAssemblyFileName) Then clsLogToFile.WriteToErrorLog(clsLogToFile.Title.PrecheckErrorLog, "Could not RenameFile to:" & sPartOrAssemblyFileName, "")
+                    File.Delete(sPlotFileName)
+                    My.Computer.FileSystem.RenameFile(sFilePrint, System.IO.Path.GetFileName(sPlotFileName))
+                    If Not File.Exists(sPlotFileName) Then clsLogToFile.WriteToErrorLog(clsLogToFile.Title.PrecheckErrorLog, "Could not RenameFile to:" & sPlotFileName, "")
 
                 Else
                     m_swModelDoc.Extension.PrintOut2(iSheetNumber, iNumCopies, True, sPrinterName, sFilePrint)
@@ -180,19 +180,19 @@ Partial Public Class clsSW_LateBind
         Dim warnings As Integer
         ' Extension is appended as is, so it must include the leading dot. For example,
         ' "C:\Out\Part1" and ".step" give "C:\Out\Part1.step".
-        Return swModelDoc.SaveAs4(CurrentPathNewFileName & Extension, swSaveAsVersion_e.swSaveAsCurrentVersion, 3, errors, warnings)
+        Return swModelDoc.SaveAs4(CurrentPathNewFileName & Extension, swSaveAsVersion_e.swSaveAsCurrentVersion, swSaveAsOptions_e.swSaveAsOptions_Silent Or swSaveAsOptions_e.swSaveAsOptions_Copy, errors, warnings)
     End Function
 
     Public Sub DeleteConfig(ByVal DocObj As Object)
         Dim arrConfigNames As Object
         Dim ConfigName As Object
-        Dim ConfigNameActive As Object
+        Dim ActiveConfig As Object
         arrConfigNames = DocObj.GetConfigurationNames
         ' The active configuration is read once, before any deletion, and is the only one kept.
-        ConfigNameActive = DocObj.GetActiveConfiguration()
+        ActiveConfig = DocObj.GetActiveConfiguration()
 
         For Each ConfigName In arrConfigNames '// Loop through each configurationname
-            If ConfigName <> ConfigNameActive.Name Then
+            If ConfigName <> ActiveConfig.Name Then
                 DocObj.DeleteConfiguration2(ConfigName)
             End If
         Next
@@ -200,10 +200,10 @@ Partial Public Class clsSW_LateBind
 
     Public Function SaveToCATIA(ByVal bUseFolder As Object, ByVal sConvertedFileLocation As Object) As Boolean
         '//Converts the active part or assembly to CGR.
-        Dim CATPartType As String = ".CGR"
+        Dim sExportExtension As String = ".CGR"
         Dim sSaveAsFullPathAndName As String = GetActiveDocumentFullName()
 
-        sSaveAsFullPathAndName = System.IO.Path.ChangeExtension(sSaveAsFullPathAndName, CATPartType)
+        sSaveAsFullPathAndName = System.IO.Path.ChangeExtension(sSaveAsFullPathAndName, sExportExtension)
 
         If bUseFolder = True Then
             ' sConvertedFileLocation must end with a directory separator, because the file name is
@@ -211,8 +211,8 @@ Partial Public Class clsSW_LateBind
             sSaveAsFullPathAndName = sConvertedFileLocation + System.IO.Path.GetFileName(sSaveAsFullPathAndName)
         End If
 
-        sSaveAsFullPathAndName = System.IO.Path.ChangeExtension(sSaveAsFullPathAndName, CATPartType)
-        Dim iSaveAsResult As Object = m_swModelDoc.SaveAs3(sSaveAsFullPathAndName, 0, 0)
+        sSaveAsFullPathAndName = System.IO.Path.ChangeExtension(sSaveAsFullPathAndName, sExportExtension)
+        Dim iSaveAsResult As Object = m_swModelDoc.SaveAs3(sSaveAsFullPathAndName, swSaveAsVersion_e.swSaveAsCurrentVersion, 0)
 
         ' Only a result of 0 counts as success.
         If iSaveAsResult = 0 Then
@@ -224,16 +224,16 @@ Partial Public Class clsSW_LateBind
 
     Public Function SaveToDWG() As Boolean
         '//Converts the active part, assembly or drawing to DWG.
-        Dim CATPartType As String = ".dwg"
+        Dim sExportExtension As String = ".dwg"
         Dim warnings As Integer
         Dim errors As Integer
 
         Dim sSaveAsFullPathAndName As String = GetActiveDocumentFullName()
         ' The DWG is written beside the active document, with the same name and a ".dwg"
         ' extension, and overwrites any existing file of that name.
-        sSaveAsFullPathAndName = System.IO.Path.ChangeExtension(sSaveAsFullPathAndName, CATPartType)
+        sSaveAsFullPathAndName = System.IO.Path.ChangeExtension(sSaveAsFullPathAndName, sExportExtension)
 
-        Return m_swModelDoc.SaveAs4(sSaveAsFullPathAndName, 0, 0, errors, warnings)
+        Return m_swModelDoc.SaveAs4(sSaveAsFullPathAndName, swSaveAsVersion_e.swSaveAsCurrentVersion, 0, errors, warnings)
     End Function
 
 End Class

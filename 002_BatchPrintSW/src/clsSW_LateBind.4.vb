@@ -18,7 +18,6 @@ Partial Public Class clsSW_LateBind
 
         Dim lErrors As Integer
         Dim lWarnings As Integer
-        Dim bStatus As Boolean
 
         'set new file name by changing the extension to .dwg
         sNewFileName = GetActiveDocumentFullName()
@@ -32,9 +31,7 @@ Partial Public Class clsSW_LateBind
 
         'Confirm that we are saving to this filename
         'Using the conversion functions in SolidWorks
-        bStatus = m_swModelDoc.SaveAs4(sNewFileName, 0, 0, lErrors, lWarnings)
-
-        Return bStatus
+        Return m_swModelDoc.SaveAs4(sNewFileName, swSaveAsVersion_e.swSaveAsCurrentVersion, 0, lErrors, lWarnings)
 
 
     End Function
@@ -81,7 +78,6 @@ Partial Public Class clsSW_LateBind
 
         Dim lErrors As Integer
         Dim lWarnings As Integer
-        Dim bStatus As Boolean
 
         'set new file name by changing the extension to .dxf
         sNewFileName = GetActiveDocumentFullName()
@@ -89,9 +85,7 @@ Partial Public Class clsSW_LateBind
 
         'Confirm that we are saving to this filename
         'Using the conversion functions in SolidWorks
-        bStatus = m_swModelDoc.SaveAs4(sNewFileName, 0, 0, lErrors, lWarnings)
-
-        Return bStatus
+        Return m_swModelDoc.SaveAs4(sNewFileName, swSaveAsVersion_e.swSaveAsCurrentVersion, 0, lErrors, lWarnings)
 
     End Function
 
@@ -104,7 +98,6 @@ Partial Public Class clsSW_LateBind
 
         Dim lErrors As Integer
         Dim lWarnings As Integer
-        Dim bStatus As Boolean
 
         'set new file name by changing the extension to .dxf
         sNewFileName = GetActiveDocumentFullName()
@@ -118,9 +111,7 @@ Partial Public Class clsSW_LateBind
 
         'Confirm that we are saving to this filename
         'Using the conversion functions in SolidWorks
-        bStatus = m_swModelDoc.SaveAs4(sNewFileName, 0, 0, lErrors, lWarnings)
-
-        Return bStatus
+        Return m_swModelDoc.SaveAs4(sNewFileName, swSaveAsVersion_e.swSaveAsCurrentVersion, 0, lErrors, lWarnings)
 
     End Function
 
@@ -159,7 +150,7 @@ Partial Public Class clsSW_LateBind
 
         ' This export uses SaveAs3, which returns a code rather than a Boolean. Zero is treated as
         ' success and any other value as failure.
-        retval = m_swModelDoc.SaveAs3(sNewFileName, 0, 0)
+        retval = m_swModelDoc.SaveAs3(sNewFileName, swSaveAsVersion_e.swSaveAsCurrentVersion, 0)
 
         If retval = 0 Then
             Return True
@@ -197,7 +188,6 @@ Partial Public Class clsSW_LateBind
 
         Dim lErrors As Integer
         Dim lWarnings As Integer
-        Dim bStatus As Boolean
 
         'set new file name by changing the extension to .igs
         sNewFileName = GetActiveDocumentFullName()
@@ -205,9 +195,7 @@ Partial Public Class clsSW_LateBind
 
         'Confirm that we are saving to this filename
         'Using the conversion functions in SolidWorks
-        bStatus = m_swModelDoc.SaveAs4(sNewFileName, 0, 0, lErrors, lWarnings)
-
-        Return bStatus
+        Return m_swModelDoc.SaveAs4(sNewFileName, swSaveAsVersion_e.swSaveAsCurrentVersion, 0, lErrors, lWarnings)
 
     End Function
 
@@ -218,7 +206,6 @@ Partial Public Class clsSW_LateBind
 
         Dim lErrors As Integer
         Dim lWarnings As Integer
-        Dim bStatus As Boolean
 
         'set new file name by changing the extension to .igs
         sNewFileName = GetActiveDocumentFullName()
@@ -229,9 +216,7 @@ Partial Public Class clsSW_LateBind
         End If
         'Confirm that we are saving to this filename
         'Using the conversion functions in SolidWorks
-        bStatus = m_swModelDoc.SaveAs4(sNewFileName, 0, 0, lErrors, lWarnings)
-
-        Return bStatus
+        Return m_swModelDoc.SaveAs4(sNewFileName, swSaveAsVersion_e.swSaveAsCurrentVersion, 0, lErrors, lWarnings)
 
     End Function
 
@@ -242,7 +227,6 @@ Partial Public Class clsSW_LateBind
 
         Dim lErrors As Integer
         Dim lWarnings As Integer
-        Dim bStatus As Boolean
 
         'set new file name by changing the extension to .jpg
         sNewFileName = GetActiveDocumentFullName()
@@ -250,9 +234,7 @@ Partial Public Class clsSW_LateBind
 
         'Confirm that we are saving to this filename
         'Using the conversion functions in SolidWorks
-        bStatus = m_swModelDoc.SaveAs4(sNewFileName, 0, 0, lErrors, lWarnings)
-
-        Return bStatus
+        Return m_swModelDoc.SaveAs4(sNewFileName, swSaveAsVersion_e.swSaveAsCurrentVersion, 0, lErrors, lWarnings)
 
     End Function
 
@@ -263,7 +245,6 @@ Partial Public Class clsSW_LateBind
 
         Dim lErrors As Integer
         Dim lWarnings As Integer
-        Dim bStatus As Boolean
 
         'set new file name by changing the extension to .jpg
         sNewFileName = GetActiveDocumentFullName()
@@ -276,9 +257,7 @@ Partial Public Class clsSW_LateBind
 
         'Confirm that we are saving to this filename
         'Using the conversion functions in SolidWorks
-        bStatus = m_swModelDoc.SaveAs4(sNewFileName, 0, 0, lErrors, lWarnings)
-
-        Return bStatus
+        Return m_swModelDoc.SaveAs4(sNewFileName, swSaveAsVersion_e.swSaveAsCurrentVersion, 0, lErrors, lWarnings)
 
     End Function
 
@@ -291,7 +270,6 @@ Partial Public Class clsSW_LateBind
 
         Dim lErrors As Integer
         Dim lWarnings As Integer
-        Dim bStatus As Boolean
 
         'set new file name by changing the extension to .pdf
         sNewFileName = GetActiveDocumentFullName()
@@ -299,9 +277,7 @@ Partial Public Class clsSW_LateBind
 
         'Confirm that we are saving to this filename
         'Using the conversion functions in SolidWorks
-        bStatus = m_swModelDoc.SaveAs4(sNewFileName, 0, 0, lErrors, lWarnings)
-
-        Return bStatus
+        Return m_swModelDoc.SaveAs4(sNewFileName, swSaveAsVersion_e.swSaveAsCurrentVersion, 0, lErrors, lWarnings)
 
     End Function
 
@@ -316,7 +292,6 @@ Partial Public Class clsSW_LateBind
 
         Dim lErrors As Integer
         Dim lWarnings As Integer
-        Dim bStatus As Boolean
 
         'set new file name by changing the extension to .pdf
         sNewFileName = GetActiveDocumentFullName()
@@ -331,9 +306,7 @@ Partial Public Class clsSW_LateBind
 
         'Confirm that we are saving to this filename
         'Using the conversion functions in SolidWorks
-        bStatus = m_swModelDoc.SaveAs4(sNewFileName, 0, 0, lErrors, lWarnings)
-
-        Return bStatus
+        Return m_swModelDoc.SaveAs4(sNewFileName, swSaveAsVersion_e.swSaveAsCurrentVersion, 0, lErrors, lWarnings)
 
     End Function
 

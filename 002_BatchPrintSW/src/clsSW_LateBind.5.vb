@@ -89,7 +89,7 @@ Partial Public Class clsSW_LateBind
                         ' One PDF per sheet, named base name, underscore, sheet name and ".pdf";
                         ' "D:\Out\Frame" with sheet "Sheet1" gives "D:\Out\Frame_Sheet1.pdf". A failed
                         ' sheet fails the whole export.
-                        If Not m_swModelDoc.Extension.SaveAs(sFileName & "_" & CStr(saSheetPrefs(0)) & sExt,
+                        If Not m_swModelDoc.Extension.SaveAs(sFileName & "_" & saSheetPrefs(0) & sExt,
                             swSaveAsVersion_e.swSaveAsCurrentVersion,
                             swSaveAsOptions_e.swSaveAsOptions_Silent, swExportPDFData, errors, warnings) Then vResult = False
                     Next i
@@ -181,16 +181,16 @@ Partial Public Class clsSW_LateBind
     Public Function SaveToSLDLFP() As Boolean
         'Saving to different format
         Dim errors As Integer
-        Dim gFileSaveFormat As String = ".sldlfp"
+        Dim sExportExtension As String = ".sldlfp"
 
         Dim warnings As Integer
 
         Dim sFileName As String
         sFileName = GetActiveDocumentFullName()
         ' "Bracket.SLDPRT" becomes "Bracket.sldlfp" in the same folder.
-        sFileName = System.IO.Path.ChangeExtension(sFileName, gFileSaveFormat)  'This automatically calculates the new extension!  Good
+        sFileName = System.IO.Path.ChangeExtension(sFileName, sExportExtension)  'This automatically calculates the new extension!  Good
 
-        SaveToSLDLFP = m_swModelDoc.SaveAs4(sFileName, 0, 0, errors, warnings)
+        SaveToSLDLFP = m_swModelDoc.SaveAs4(sFileName, swSaveAsVersion_e.swSaveAsCurrentVersion, 0, errors, warnings)
 
     End Function
 
@@ -198,20 +198,20 @@ Partial Public Class clsSW_LateBind
     Public Function SaveToSLDLFP(bUseFolder, sConvertedFileLocation) As Boolean
         'Saving to different format
         Dim errors As Integer
-        Dim gFileSaveFormat As String = ".sldlfp"
+        Dim sExportExtension As String = ".sldlfp"
 
         Dim warnings As Integer
 
         Dim sFileName As String
         sFileName = GetActiveDocumentFullName()
-        sFileName = System.IO.Path.ChangeExtension(sFileName, gFileSaveFormat)  'This automatically calculates the new extension!  Good
+        sFileName = System.IO.Path.ChangeExtension(sFileName, sExportExtension)  'This automatically calculates the new extension!  Good
 
         If bUseFolder = True Then
             ' The folder must end with a separator, because only the file name is appended to it.
             sFileName = sConvertedFileLocation + System.IO.Path.GetFileName(sFileName)
         End If
 
-        SaveToSLDLFP = m_swModelDoc.SaveAs4(sFileName, 0, 0, errors, warnings)
+        SaveToSLDLFP = m_swModelDoc.SaveAs4(sFileName, swSaveAsVersion_e.swSaveAsCurrentVersion, 0, errors, warnings)
     End Function
 
     Public ReadOnly Property GetSTEP_Settings() As String
@@ -247,15 +247,15 @@ Partial Public Class clsSW_LateBind
         'Saving to different format
         Dim errors As Integer
 
-        Dim gFileSaveFormat As String = ".step"
+        Dim sExportExtension As String = ".step"
 
         Dim warnings As Integer
         Dim sFileName As String
         sFileName = GetActiveDocumentFullName()
 
         ' Only the extension changes, so the STEP file is written next to the source document.
-        sFileName = System.IO.Path.ChangeExtension(sFileName, gFileSaveFormat)  'This automatically calculates the new extension!  Good
-        SaveToSTEP = m_swModelDoc.SaveAs4(sFileName, 0, 0, errors, warnings)
+        sFileName = System.IO.Path.ChangeExtension(sFileName, sExportExtension)  'This automatically calculates the new extension!  Good
+        SaveToSTEP = m_swModelDoc.SaveAs4(sFileName, swSaveAsVersion_e.swSaveAsCurrentVersion, 0, errors, warnings)
 
     End Function
 
@@ -263,18 +263,18 @@ Partial Public Class clsSW_LateBind
         'Saving to different format
         Dim errors As Integer
 
-        Dim gFileSaveFormat As String = ".step"
+        Dim sExportExtension As String = ".step"
 
         Dim warnings As Integer
         Dim sFileName As String
         sFileName = GetActiveDocumentFullName()
-        sFileName = System.IO.Path.ChangeExtension(sFileName, gFileSaveFormat)  'This automatically calculates the new extension!  Good
+        sFileName = System.IO.Path.ChangeExtension(sFileName, sExportExtension)  'This automatically calculates the new extension!  Good
 
         If bUseFolder = True Then
             sFileName = sConvertedFileLocation + System.IO.Path.GetFileName(sFileName)
         End If
 
-        SaveToSTEP = m_swModelDoc.SaveAs4(sFileName, 0, 0, errors, warnings)
+        SaveToSTEP = m_swModelDoc.SaveAs4(sFileName, swSaveAsVersion_e.swSaveAsCurrentVersion, 0, errors, warnings)
 
     End Function
 

@@ -67,19 +67,18 @@ Partial Public Class clsSW_LateBind
     ''' </summary>
     ''' <returns>false if save error</returns>
     Public Function SaveToSTL() As Boolean
-        Dim fileName As String = ".stl"
+        Dim sExportExtension As String = ".stl"
         Dim filePath As String = GetActiveDocumentFullName()
         ' ChangeExtension keeps the folder and base name, for example "Bracket.SLDPRT" becomes
         ' "Bracket.stl". The extension is the only thing that separates the STL save from the TIF
         ' save.
-        Dim newFileName As String = System.IO.Path.ChangeExtension(filePath, fileName)
+        Dim newFileName As String = System.IO.Path.ChangeExtension(filePath, sExportExtension)
 
         Dim longstatus As Integer
         Dim longwarnings As Integer
         ' Save the file using the Save As command
         ' Specify the folder and file type to save to
-        Dim bVal As Boolean = m_swModelDoc.SaveAs4(newFileName, 0, 0, longstatus, longwarnings)
-        Return bVal
+        Return m_swModelDoc.SaveAs4(newFileName, swSaveAsVersion_e.swSaveAsCurrentVersion, 0, longstatus, longwarnings)
     End Function
 
     ''' <summary>
@@ -87,9 +86,9 @@ Partial Public Class clsSW_LateBind
     ''' </summary>
     ''' <returns>false if save error</returns>
     Public Function SaveToSTL(ByVal bUseFolder As Object, ByVal sConvertedFileLocation As Object) As Boolean
-        Dim fileName As String = ".stl"
+        Dim sExportExtension As String = ".stl"
         Dim filePath As String = GetActiveDocumentFullName()
-        Dim newFileName As String = System.IO.Path.ChangeExtension(filePath, fileName)
+        Dim newFileName As String = System.IO.Path.ChangeExtension(filePath, sExportExtension)
         ' The folder is joined by plain concatenation, so it must end with a path separator. For
         ' example "C:\out\" + "Bracket.stl" gives "C:\out\Bracket.stl", while "C:\out" would give
         ' "C:\outBracket.stl".
@@ -99,8 +98,7 @@ Partial Public Class clsSW_LateBind
         Dim longwarnings As Integer
         ' Save the file using the Save As command
         ' Specify the folder and file type to save to
-        Dim bVal As Boolean = m_swModelDoc.SaveAs4(newFileName, 0, 0, longstatus, longwarnings)
-        Return bVal
+        Return m_swModelDoc.SaveAs4(newFileName, swSaveAsVersion_e.swSaveAsCurrentVersion, 0, longstatus, longwarnings)
     End Function
 
     '------------------
@@ -111,16 +109,15 @@ Partial Public Class clsSW_LateBind
     ''' </summary>
     ''' <returns>false if save error</returns>
     Public Function SaveToTIF() As Boolean
-        Dim fileName As String = ".tif"
+        Dim sExportExtension As String = ".tif"
         Dim filePath As String = GetActiveDocumentFullName()
-        Dim newFileName As String = System.IO.Path.ChangeExtension(filePath, fileName)
+        Dim newFileName As String = System.IO.Path.ChangeExtension(filePath, sExportExtension)
 
         Dim longstatus As Integer
         Dim longwarnings As Integer
         ' Save the file using the Save As command
         ' Specify the folder and file type to save to
-        Dim bVal As Boolean = m_swModelDoc.SaveAs4(newFileName, 0, 0, longstatus, longwarnings)
-        Return bVal
+        Return m_swModelDoc.SaveAs4(newFileName, swSaveAsVersion_e.swSaveAsCurrentVersion, 0, longstatus, longwarnings)
     End Function
 
     ''' <summary>
@@ -128,17 +125,16 @@ Partial Public Class clsSW_LateBind
     ''' </summary>
     ''' <returns>false if save error</returns>
     Public Function SaveToTIF(ByVal bUseFolder As Object, ByVal sConvertedFileLocation As Object) As Boolean
-        Dim fileName As String = ".tif"
+        Dim sExportExtension As String = ".tif"
         Dim filePath As String = GetActiveDocumentFullName()
-        Dim newFileName As String = System.IO.Path.ChangeExtension(filePath, fileName)
+        Dim newFileName As String = System.IO.Path.ChangeExtension(filePath, sExportExtension)
         If bUseFolder = True Then newFileName = sConvertedFileLocation + System.IO.Path.GetFileName(newFileName)
 
         Dim longstatus As Integer
         Dim longwarnings As Integer
         ' Save the file using the Save As command
         ' Specify the folder and file type to save to
-        Dim bVal As Boolean = m_swModelDoc.SaveAs4(newFileName, 0, 0, longstatus, longwarnings)
-        Return bVal
+        Return m_swModelDoc.SaveAs4(newFileName, swSaveAsVersion_e.swSaveAsCurrentVersion, 0, longstatus, longwarnings)
     End Function
 
 #End Region
@@ -241,9 +237,8 @@ Partial Public Class clsSW_LateBind
                                           ByVal bCaseSensitive As Boolean, ByVal sPreviewOrReplace As String) As Boolean
         Dim i As Long
         Dim j As Long
-        Dim v As Long
+        Dim lTextCount As Long
         Dim sText As String
-        Dim sOrig As String
 
         Dim swDraw As Object = m_swModelDoc
         Dim Note As Object
@@ -272,10 +267,9 @@ Partial Public Class clsSW_LateBind
                 If Note.IsCompoundNote Then
                     ' A compound note keeps its text in fragments indexed from 1. Each fragment is
                     ' searched and written back on its own.
-                    v = Note.GetTextCount
-                    For i = 1 To v
+                    lTextCount = Note.GetTextCount
+                    For i = 1 To lTextCount
                         sText = Note.GetTextAtIndex(i)
-                        sOrig = sText
                         For j = LBound(sLookupDataFromExcel) + 1 To UBound(sLookupDataFromExcel)
                             If DoReplaceString(dtResults, sText, sLookupDataFromExcel(j), sReplaceDataFromExcel(j), bCaseSensitive, sPreviewOrReplace) > 0 Then
                                 If sPreviewOrReplace = "Replace" Then
@@ -291,7 +285,6 @@ Partial Public Class clsSW_LateBind
                     Next i
                 Else
                     sText = Note.GetText
-                    sOrig = sText
                     For j = LBound(sLookupDataFromExcel) + 1 To UBound(sLookupDataFromExcel)
                         If DoReplaceString(dtResults, sText, sLookupDataFromExcel(j), sReplaceDataFromExcel(j), bCaseSensitive, sPreviewOrReplace) > 0 Then
                             If sPreviewOrReplace = "Replace" Then

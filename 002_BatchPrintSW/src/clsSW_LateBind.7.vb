@@ -87,9 +87,8 @@ Partial Public Class clsSW_LateBind
     End Function
 
 
-    Public Function ExportFlatPatternView(ByRef oForm1 As Form1, ByVal sNewPathAndFileNameNoEXT As String, ByVal bDWG As Boolean, ByVal bDXF As Boolean, ByRef chkConfigNameSufix As Boolean, ByVal chkAddSheetmetalThicknessSufix As Boolean, ByVal chkRemoveBendLines As Boolean) As Boolean
+    Public Function ExportFlatPatternView(ByRef oForm1 As Form1, ByVal sNewPathAndFileNameNoEXT As String, ByVal bDWG As Boolean, ByVal bDXF As Boolean, ByRef bConfigNameSuffix As Boolean, ByVal bAddThicknessSuffix As Boolean, ByVal bRemoveBendLines As Boolean) As Boolean
         Dim i As Integer
-        Dim Boolstatus As Boolean
         Dim vConfNames As Object
         Dim sConfName As String
         Dim sTargetFileName As String
@@ -102,15 +101,15 @@ Partial Public Class clsSW_LateBind
         vConfNames = m_swModelDoc.GetConfigurationNames
         ' With no configuration names, the first sheet is saved as DWG, and a second sheet, if
         ' present, is saved as a second DWG. The DWG/DXF flags are not read on this path.
-        If vConfNames Is Nothing = False Then   'Config(s) required?
+        If vConfNames IsNot Nothing Then   'Config(s) required?
             For i = 0 To UBound(vConfNames)
                 sConfName = vConfNames(i)
-                Boolstatus = m_swModelDoc.ShowConfiguration2(sConfName)
+                m_swModelDoc.ShowConfiguration2(sConfName)
                 If oForm1.chkForceRebuild.Checked = True Then
                     ForceRebuild()
                 End If
                 'Change File Name
-                If chkConfigNameSufix = True Then
+                If bConfigNameSuffix = True Then
                     sTargetFileName = sNewPathAndFileNameNoEXT & " - " & sConfName
                 Else
                     ' Without the configuration suffix every configuration writes the same file
@@ -120,7 +119,7 @@ Partial Public Class clsSW_LateBind
                 End If
 
                 'Get the sheet thickness info
-                If chkAddSheetmetalThicknessSufix = True Then
+                If bAddThicknessSuffix = True Then
                     'Iterate through features in _this config_, use config specific data
                     swSheetMetalFeat = m_swModelDoc.FirstFeature
                     While Not swSheetMetalFeat Is Nothing
@@ -139,10 +138,10 @@ Partial Public Class clsSW_LateBind
                 End If
 
                 If bDWG = True Then
-                    ExportFlatPatternView = m_swModelDoc.ExportFlatPatternView(sTargetFileName & ".dwg", chkRemoveBendLines)
+                    ExportFlatPatternView = m_swModelDoc.ExportFlatPatternView(sTargetFileName & ".dwg", bRemoveBendLines)
                 End If
                 If bDXF = True Then
-                    ExportFlatPatternView = m_swModelDoc.ExportFlatPatternView(sTargetFileName & ".dxf", chkRemoveBendLines)
+                    ExportFlatPatternView = m_swModelDoc.ExportFlatPatternView(sTargetFileName & ".dxf", bRemoveBendLines)
                 End If
 
             Next i
@@ -181,12 +180,11 @@ Partial Public Class clsSW_LateBind
         Dim aModelList(0) As String
 
         Dim i As Integer    'loop
-        Dim iOpenDocVisibility As Integer
         Dim iOpenDocError As Integer
         Dim iOpenDocWarning As Integer
 
         Dim vConfNames As Object
-        Dim vSwConf As Object
+        Dim swConfigDoc As Object
 
         success = True
 
@@ -232,18 +230,17 @@ Partial Public Class clsSW_LateBind
             'Then export the models as new configurations
             'We can use this function for parts and assemblies
             For i = 1 To UBound(aModelList)
-                iOpenDocVisibility = 1      'Open Again
-                vSwConf = Me.m_swApp.OpenDoc6(sNewPath & aModelList(i) & ".sldprt", iOpenDocVisibility, 33, "", iOpenDocError, iOpenDocWarning)
+                swConfigDoc = Me.m_swApp.OpenDoc6(sNewPath & aModelList(i) & ".sldprt", swDocPART, swOpenDocOptions_e.swOpenDocOptions_Silent Or swOpenDocOptions_e.swOpenDocOptions_AutoMissingConfig, "", iOpenDocError, iOpenDocWarning)
                 ' A part that fails to open is skipped and does not clear success.
-                If Not vSwConf Is Nothing Then
-                    Me.DeleteConfig(vSwConf)
+                If Not swConfigDoc Is Nothing Then
+                    Me.DeleteConfig(swConfigDoc)
 
                     If oForm1.chkSaveConfig_DeleteDesignTable.Checked = True Then
-                        vSwConf.DeleteDesignTable()
+                        swConfigDoc.DeleteDesignTable()
                     End If
                     'Re-Save individual configs
                     If oForm1.chkConfigToACIS.Checked = True Then
-                        boolstatus = SaveAs(vSwConf, sNewPath & aModelList(i), ".sat")
+                        boolstatus = SaveAs(swConfigDoc, sNewPath & aModelList(i), ".sat")
                         ' A failed format marks the batch as failed, but the remaining formats are
                         ' still tried.
                         If boolstatus = False Then
@@ -251,47 +248,47 @@ Partial Public Class clsSW_LateBind
                         End If
                     End If
                     If oForm1.chkConfigToCGR.Checked = True Then
-                        boolstatus = SaveAs(vSwConf, sNewPath & aModelList(i), ".cgr")
+                        boolstatus = SaveAs(swConfigDoc, sNewPath & aModelList(i), ".cgr")
                         If boolstatus = False Then
                             success = False
                         End If
                     End If
                     If oForm1.chkConfigToeDrawing.Checked = True Then
-                        boolstatus = SaveAs(vSwConf, sNewPath & aModelList(i), ".eprt")
+                        boolstatus = SaveAs(swConfigDoc, sNewPath & aModelList(i), ".eprt")
                         If boolstatus = False Then
                             success = False
                         End If
                     End If
                     If oForm1.chkConfigToIGES.Checked = True Then
-                        boolstatus = SaveAs(vSwConf, sNewPath & aModelList(i), ".igs")
+                        boolstatus = SaveAs(swConfigDoc, sNewPath & aModelList(i), ".igs")
                         If boolstatus = False Then
                             success = False
                         End If
                     End If
 
                     If oForm1.chkConfigToJPEG.Checked = True Then
-                        boolstatus = SaveAs(vSwConf, sNewPath & aModelList(i), ".jpg")
+                        boolstatus = SaveAs(swConfigDoc, sNewPath & aModelList(i), ".jpg")
                         If boolstatus = False Then
                             success = False
                         End If
                     End If
 
                     If oForm1.chkConfigToParasolid.Checked = True Then
-                        boolstatus = SaveAs(vSwConf, sNewPath & aModelList(i), ".x_t")
+                        boolstatus = SaveAs(swConfigDoc, sNewPath & aModelList(i), ".x_t")
                         If boolstatus = False Then
                             success = False
                         End If
                     End If
 
                     If oForm1.chkProEConfigToProEPart.Checked = True Then
-                        boolstatus = SaveAs(vSwConf, sNewPath & aModelList(i), ".prt")
+                        boolstatus = SaveAs(swConfigDoc, sNewPath & aModelList(i), ".prt")
                         If boolstatus = False Then
                             success = False
                         End If
                     End If
 
                     If oForm1.chkConfigToSTEP.Checked = True Then
-                        boolstatus = SaveAs(vSwConf, sNewPath & aModelList(i), ".step")
+                        boolstatus = SaveAs(swConfigDoc, sNewPath & aModelList(i), ".step")
                         If boolstatus = False Then
                             success = False
                         End If
@@ -299,14 +296,14 @@ Partial Public Class clsSW_LateBind
 
 
                     If oForm1.chkConfigToSTL.Checked = True Then
-                        boolstatus = SaveAs(vSwConf, sNewPath & aModelList(i), ".stl")
+                        boolstatus = SaveAs(swConfigDoc, sNewPath & aModelList(i), ".stl")
                         If boolstatus = False Then
                             success = False
                         End If
                     End If
 
                     If oForm1.chkConfigToTif.Checked = True Then
-                        boolstatus = SaveAs(vSwConf, sNewPath & aModelList(i), ".tif")
+                        boolstatus = SaveAs(swConfigDoc, sNewPath & aModelList(i), ".tif")
                         If boolstatus = False Then
                             success = False
                         End If
@@ -314,12 +311,12 @@ Partial Public Class clsSW_LateBind
 
                     'vrml
                     If oForm1.chkConfigToVRML.Checked = True Then
-                        boolstatus = SaveAs(vSwConf, sNewPath & aModelList(i), ".wrl")
+                        boolstatus = SaveAs(swConfigDoc, sNewPath & aModelList(i), ".wrl")
                         If boolstatus = False Then
                             success = False
                         End If
                     End If
-                    If Not vSwConf.Save3(SWCONST.swSaveAsOptions_e.swSaveAsOptions_Silent, iOpenDocError, iOpenDocWarning) Then success = False
+                    If Not swConfigDoc.Save3(SWCONST.swSaveAsOptions_e.swSaveAsOptions_Silent, iOpenDocError, iOpenDocWarning) Then success = False
                     CloseDocument(sNewPath & aModelList(i) & ".sldprt")
                 End If
             Next

@@ -14,7 +14,7 @@ Partial Public Class clsSW_LateBind
         Dim Warnings As Integer
 
         Try
-            Dim swDrawModelDoc As Object = m_swApp.OpenDoc6(System.IO.Path.ChangeExtension(sPathAndFileName, ".SLDDRW"), 3, 33, "", Errors, Warnings)
+            Dim swDrawModelDoc As Object = m_swApp.OpenDoc6(System.IO.Path.ChangeExtension(sPathAndFileName, ".SLDDRW"), swDocDRAWING, swOpenDocOptions_e.swOpenDocOptions_Silent Or swOpenDocOptions_e.swOpenDocOptions_AutoMissingConfig, "", Errors, Warnings)
             If (swDrawModelDoc Is Nothing) Then
                 SaveConfigurationsAsDrawings = "Cannot open SLDDRW."
                 Exit Function
@@ -25,7 +25,7 @@ Partial Public Class clsSW_LateBind
 
                 For n As Integer = 0 To UBound(sConfigs)
                     sConfig = CStr(sConfigs(n))
-                    Dim bShowConfiguration2 As Boolean = m_swModelDoc.ShowConfiguration2(sConfig)
+                    m_swModelDoc.ShowConfiguration2(sConfig)
                     If oForm1.chkForceRebuild.Checked = True Then
                         ForceRebuild()
                     End If
@@ -56,7 +56,7 @@ Partial Public Class clsSW_LateBind
                         If UCase(sNewPathAndFileNameNoEXT + ".SLDDRW") = UCase(sNewPath + sPrefixWithFileName + sConfig + ".SLDDRW") Then
                             sConfig = sConfig + "_1"
                         End If
-                        Dim bSaveAs4 As Boolean = swDrawModelDoc.SaveAs4((sNewPath + sPrefixWithFileName + sConfig + ".SLDDRW"), swSaveAsVersion_e.swSaveAsCurrentVersion, 3, Errors, Warnings)
+                        Dim bSaveAs4 As Boolean = swDrawModelDoc.SaveAs4((sNewPath + sPrefixWithFileName + sConfig + ".SLDDRW"), swSaveAsVersion_e.swSaveAsCurrentVersion, swSaveAsOptions_e.swSaveAsOptions_Silent Or swSaveAsOptions_e.swSaveAsOptions_Copy, Errors, Warnings)
                         If bSaveAs4 = False Then
                             ' Any failed configuration makes the whole call return this message,
                             ' and a later successful save does not clear it.
@@ -87,9 +87,8 @@ Partial Public Class clsSW_LateBind
             ' The plain rebuild always runs; the forced rebuild is added only when the option is
             ' checked.
             m_swModelDoc.EditRebuild3()
-            Dim bForceRebuild As Boolean
             If oForm1.chkForceRebuild.Checked = True Then
-                bForceRebuild = ForceRebuild()
+                ForceRebuild()
             End If
 
             Dim bSaveAsJPEG As Boolean
@@ -243,11 +242,11 @@ Partial Public Class clsSW_LateBind
                 drFile.Item("momYZ (kg*m^2)") = vMassData(11)
             End If
 
-            If nReturnValue = 0 Then
+            If nReturnValue = swMassPropertiesStatus_e.swMassPropertiesStatus_OK Then
                 drFile.Item("Status") = "OK."
-            ElseIf nReturnValue = 1 Then
+            ElseIf nReturnValue = swMassPropertiesStatus_e.swMassPropertiesStatus_UnknownError Then
                 drFile.Item("Status") = "Calc. failed for an unknown reason."
-            ElseIf nReturnValue = 2 Then
+            ElseIf nReturnValue = swMassPropertiesStatus_e.swMassPropertiesStatus_NoBody Then
                 drFile.Item("Status") = "No body in the model"
             End If
 

@@ -81,7 +81,7 @@ Partial Public Class clsSW_LateBind
             Return True
 
         Catch excError As Exception
-            Base.clsLogToFile.WriteToErrorLog([Base].clsLogToFile.Title.sw, excError.Message, "")
+            Base.clsLogToFile.WriteToErrorLog(Base.clsLogToFile.Title.sw, excError.Message, "")
             Return False
         End Try
         '____________________________________________________________________________________
@@ -126,7 +126,7 @@ Partial Public Class clsSW_LateBind
             Return True
 
         Catch excError As Exception
-            Base.clsLogToFile.WriteToErrorLog([Base].clsLogToFile.Title.sw, excError.Message, "")
+            Base.clsLogToFile.WriteToErrorLog(Base.clsLogToFile.Title.sw, excError.Message, "")
             Return False
         End Try
         '____________________________________________________________________________________
@@ -139,7 +139,6 @@ Partial Public Class clsSW_LateBind
     ''' </summary>
     Public Sub BOMSetup(ByRef oForm1 As Form1, ByVal MultiBOM As Boolean, ByVal iConfigQty As Integer, ByVal oConfigNam As Object, ByVal oConfiguration As Object)
         Dim swRootComp As Object ' A IComponent2 object
-        Dim sJunk As String = ""
 
         For iConfig = 0 To iConfigQty - 1
             oConfiguration = m_swModelDoc.GetConfigurationByName(oConfigNam(iConfig))

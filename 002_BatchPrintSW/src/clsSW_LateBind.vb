@@ -29,19 +29,19 @@ Partial Public Class clsSW_LateBind
         Return UBound(processes) + 1
     End Function
 
-    Private Function CreateSW_2017(Optional ByRef AcVisiblity As Boolean = True) As Boolean
+    Private Function CreateSW_2017(Optional ByRef bVisible As Boolean = True) As Boolean
         Try
             ' CreateObject starts a new instance of this release. Visible is set only after the
             ' object exists, so a failed start skips it.
             m_swApp = CreateObject("SldWorks.Application.25")
-            m_swApp.Visible = AcVisiblity
+            m_swApp.Visible = bVisible
             CreateSW_2017 = True
         Catch ex As Exception
             CreateSW_2017 = False
         End Try
     End Function
 
-    Private Function GetSW_2017(Optional ByRef AcVisiblity As Boolean = True) As Boolean
+    Private Function GetSW_2017(Optional ByRef bVisible As Boolean = True) As Boolean
         Try
             ' GetObject with no path attaches only to an instance already running under this
             ' versioned ProgID. It never starts one, and it does not change visibility.
@@ -52,17 +52,17 @@ Partial Public Class clsSW_LateBind
         End Try
     End Function
 
-    Private Function CreateSW_2016(Optional ByRef AcVisiblity As Boolean = True) As Boolean
+    Private Function CreateSW_2016(Optional ByRef bVisible As Boolean = True) As Boolean
         Try
             m_swApp = CreateObject("SldWorks.Application.24")
-            m_swApp.Visible = AcVisiblity
+            m_swApp.Visible = bVisible
             CreateSW_2016 = True
         Catch ex As Exception
             CreateSW_2016 = False
         End Try
     End Function
 
-    Private Function GetSW_2016(Optional ByRef AcVisiblity As Boolean = True) As Boolean
+    Private Function GetSW_2016(Optional ByRef bVisible As Boolean = True) As Boolean
         Try
             m_swApp = GetObject(, "SldWorks.Application.24")
             GetSW_2016 = True
@@ -71,17 +71,17 @@ Partial Public Class clsSW_LateBind
         End Try
     End Function
 
-    Private Function CreateSW_2015(Optional ByRef AcVisiblity As Boolean = True) As Boolean
+    Private Function CreateSW_2015(Optional ByRef bVisible As Boolean = True) As Boolean
         Try
             m_swApp = CreateObject("SldWorks.Application.23")
-            m_swApp.Visible = AcVisiblity
+            m_swApp.Visible = bVisible
             CreateSW_2015 = True
         Catch ex As Exception
             CreateSW_2015 = False
         End Try
     End Function
 
-    Private Function GetSW_2015(Optional ByRef AcVisiblity As Boolean = True) As Boolean
+    Private Function GetSW_2015(Optional ByRef bVisible As Boolean = True) As Boolean
         Try
             m_swApp = GetObject(, "SldWorks.Application.23")
             GetSW_2015 = True
@@ -90,17 +90,17 @@ Partial Public Class clsSW_LateBind
         End Try
     End Function
 
-    Private Function CreateSW_2014(Optional ByRef AcVisiblity As Boolean = True) As Boolean
+    Private Function CreateSW_2014(Optional ByRef bVisible As Boolean = True) As Boolean
         Try
             m_swApp = CreateObject("SldWorks.Application.22")
-            m_swApp.Visible = AcVisiblity
+            m_swApp.Visible = bVisible
             CreateSW_2014 = True
         Catch ex As Exception
             CreateSW_2014 = False
         End Try
     End Function
 
-    Private Function GetSW_2014(Optional ByRef AcVisiblity As Boolean = True) As Boolean
+    Private Function GetSW_2014(Optional ByRef bVisible As Boolean = True) As Boolean
         Try
             m_swApp = GetObject(, "SldWorks.Application.22")
             GetSW_2014 = True
@@ -109,17 +109,17 @@ Partial Public Class clsSW_LateBind
         End Try
     End Function
 
-    Private Function CreateSW_2013(Optional ByRef AcVisiblity As Boolean = True) As Boolean
+    Private Function CreateSW_2013(Optional ByRef bVisible As Boolean = True) As Boolean
         Try
             m_swApp = CreateObject("SldWorks.Application.21")
-            m_swApp.Visible = AcVisiblity
+            m_swApp.Visible = bVisible
             CreateSW_2013 = True
         Catch ex As Exception
             CreateSW_2013 = False
         End Try
     End Function
 
-    Private Function GetSW_2013(Optional ByRef AcVisiblity As Boolean = True) As Boolean
+    Private Function GetSW_2013(Optional ByRef bVisible As Boolean = True) As Boolean
         Try
             m_swApp = GetObject(, "SldWorks.Application.21")
             GetSW_2013 = True
@@ -128,7 +128,7 @@ Partial Public Class clsSW_LateBind
         End Try
     End Function
 
-    Private Function GetSW_2012(Optional ByRef AcVisiblity As Boolean = True) As Boolean
+    Private Function GetSW_2012(Optional ByRef bVisible As Boolean = True) As Boolean
         Try
             m_swApp = GetObject(, "SldWorks.Application.20")
             GetSW_2012 = True
@@ -137,17 +137,17 @@ Partial Public Class clsSW_LateBind
         End Try
     End Function
 
-    Private Function CreateSW_2012(Optional ByRef AcVisiblity As Boolean = True) As Boolean
+    Private Function CreateSW_2012(Optional ByRef bVisible As Boolean = True) As Boolean
         Try
             m_swApp = CreateObject("SldWorks.Application.20")
-            m_swApp.Visible = AcVisiblity
+            m_swApp.Visible = bVisible
             CreateSW_2012 = True
         Catch ex As Exception
             CreateSW_2012 = False
         End Try
     End Function
 
-    Private Function GetSW_2011(Optional ByRef AcVisiblity As Boolean = True) As Boolean
+    Private Function GetSW_2011(Optional ByRef bVisible As Boolean = True) As Boolean
         Try
             m_swApp = GetObject(, "SldWorks.Application.19")
             GetSW_2011 = True
@@ -156,17 +156,17 @@ Partial Public Class clsSW_LateBind
         End Try
     End Function
 
-    Private Function CreateSW_2011(Optional ByRef AcVisiblity As Boolean = True) As Boolean
+    Private Function CreateSW_2011(Optional ByRef bVisible As Boolean = True) As Boolean
         Try
             m_swApp = CreateObject("SldWorks.Application.19")
-            m_swApp.Visible = AcVisiblity
+            m_swApp.Visible = bVisible
             CreateSW_2011 = True
         Catch ex As Exception
             CreateSW_2011 = False
         End Try
     End Function
 
-    Private Function GetSW_2010(Optional ByRef AcVisiblity As Boolean = True) As Boolean
+    Private Function GetSW_2010(Optional ByRef bVisible As Boolean = True) As Boolean
         Try
             m_swApp = GetObject(, "SldWorks.Application.18")
             GetSW_2010 = True
@@ -175,17 +175,17 @@ Partial Public Class clsSW_LateBind
         End Try
     End Function
 
-    Private Function CreateSW_2010(Optional ByRef AcVisiblity As Boolean = True) As Boolean
+    Private Function CreateSW_2010(Optional ByRef bVisible As Boolean = True) As Boolean
         Try
             m_swApp = CreateObject("SldWorks.Application.18")
-            m_swApp.Visible = AcVisiblity
+            m_swApp.Visible = bVisible
             CreateSW_2010 = True
         Catch ex As Exception
             CreateSW_2010 = False
         End Try
     End Function
 
-    Function GetSW_2009(Optional ByRef AcVisiblity As Boolean = True) As Boolean
+    Function GetSW_2009(Optional ByRef bVisible As Boolean = True) As Boolean
         Try
             m_swApp = GetObject(, "SldWorks.Application.17")
             GetSW_2009 = True
@@ -194,17 +194,17 @@ Partial Public Class clsSW_LateBind
         End Try
     End Function
 
-    Function CreateSW_2009(Optional ByRef AcVisiblity As Boolean = True) As Boolean
+    Function CreateSW_2009(Optional ByRef bVisible As Boolean = True) As Boolean
         Try
             m_swApp = CreateObject("SldWorks.Application.17")
-            m_swApp.Visible = AcVisiblity
+            m_swApp.Visible = bVisible
             CreateSW_2009 = True
         Catch ex As Exception
             CreateSW_2009 = False
         End Try
     End Function
 
-    Function GetSW_2008(Optional ByRef AcVisiblity As Boolean = True) As Boolean
+    Function GetSW_2008(Optional ByRef bVisible As Boolean = True) As Boolean
         Try
             m_swApp = GetObject(, "SldWorks.Application.16")
             GetSW_2008 = True
@@ -213,17 +213,17 @@ Partial Public Class clsSW_LateBind
         End Try
     End Function
 
-    Function CreateSW_2008(Optional ByRef AcVisiblity As Boolean = True) As Boolean
+    Function CreateSW_2008(Optional ByRef bVisible As Boolean = True) As Boolean
         Try
             m_swApp = CreateObject("SldWorks.Application.16")
-            m_swApp.Visible = AcVisiblity
+            m_swApp.Visible = bVisible
             CreateSW_2008 = True
         Catch Ex As Exception
             CreateSW_2008 = False
         End Try
     End Function
 
-    Function GetSW_2007(Optional ByRef AcVisiblity As Boolean = True) As Boolean
+    Function GetSW_2007(Optional ByRef bVisible As Boolean = True) As Boolean
         Try
             m_swApp = GetObject(, "SldWorks.Application.15")
             GetSW_2007 = True
@@ -232,17 +232,17 @@ Partial Public Class clsSW_LateBind
         End Try
     End Function
 
-    Function CreateSW_2007(Optional ByRef AcVisiblity As Boolean = True) As Boolean
+    Function CreateSW_2007(Optional ByRef bVisible As Boolean = True) As Boolean
         Try
             m_swApp = CreateObject("SldWorks.Application.15")
-            m_swApp.Visible = AcVisiblity
+            m_swApp.Visible = bVisible
             CreateSW_2007 = True
         Catch ex As Exception
             CreateSW_2007 = False
         End Try
     End Function
 
-    Function GetSW_2006(Optional ByRef AcVisiblity As Boolean = True) As Boolean
+    Function GetSW_2006(Optional ByRef bVisible As Boolean = True) As Boolean
         Try
             m_swApp = GetObject(, "SldWorks.Application.14")
             GetSW_2006 = True
@@ -251,10 +251,10 @@ Partial Public Class clsSW_LateBind
         End Try
     End Function
 
-    Function CreateSW_2006(Optional ByRef AcVisiblity As Boolean = True) As Boolean
+    Function CreateSW_2006(Optional ByRef bVisible As Boolean = True) As Boolean
         Try
             m_swApp = CreateObject("SldWorks.Application.14")
-            m_swApp.Visible = AcVisiblity
+            m_swApp.Visible = bVisible
             CreateSW_2006 = True
         Catch ex As Exception
             CreateSW_2006 = False
@@ -264,30 +264,30 @@ Partial Public Class clsSW_LateBind
     ''' <summary>
     ''' Only 2010 to 2017 are handled here. Any other year returns False without touching m_swApp.
     ''' </summary>
-    Public Function Get_SW(ByVal iYearVersion As Integer, Optional ByRef AcVisiblity As Boolean = True) As Boolean
+    Public Function Get_SW(ByVal iYearVersion As Integer, Optional ByRef bVisible As Boolean = True) As Boolean
         Select Case iYearVersion
             Case 2017
-                Return GetSW_2017(AcVisiblity)
+                Return GetSW_2017(bVisible)
             Case 2016
-                Return GetSW_2016(AcVisiblity)
+                Return GetSW_2016(bVisible)
             Case 2015
-                Return GetSW_2015(AcVisiblity)
+                Return GetSW_2015(bVisible)
             Case 2014
-                Return GetSW_2014(AcVisiblity)
+                Return GetSW_2014(bVisible)
             Case 2013
-                Return GetSW_2013(AcVisiblity)
+                Return GetSW_2013(bVisible)
             Case 2012
-                Return GetSW_2012(AcVisiblity)
+                Return GetSW_2012(bVisible)
             Case 2011
-                Return GetSW_2011(AcVisiblity)
+                Return GetSW_2011(bVisible)
             Case 2010
-                Return GetSW_2010(AcVisiblity)
+                Return GetSW_2010(bVisible)
             Case Else
                 Return False
         End Select
     End Function
 
-    Public Overloads Function GetSW(Optional ByRef AcVisiblity As Boolean = True) As Boolean
+    Public Overloads Function GetSW(Optional ByRef bVisible As Boolean = True) As Boolean
         ' For the active object, Replace New with GetObject Nothing
         Try
             ' The version-independent ProgID attaches to whichever release is currently registered
@@ -299,10 +299,10 @@ Partial Public Class clsSW_LateBind
         End Try
     End Function
 
-    Public Overloads Function CreateSW(Optional ByRef AcVisiblity As Boolean = True) As Boolean
+    Public Overloads Function CreateSW(Optional ByRef bVisible As Boolean = True) As Boolean
         Try
             m_swApp = CreateObject("SldWorks.Application")
-            m_swApp.Visible = AcVisiblity
+            m_swApp.Visible = bVisible
             CreateSW = True
         Catch Ex As Exception
             CreateSW = False
@@ -313,30 +313,30 @@ Partial Public Class clsSW_LateBind
     ''' Creation covers 2006 to 2016, a different range from Get_SW. Any other year returns False
     ''' and leaves m_swApp as it was.
     ''' </summary>
-    Public Overloads Function CreateSW(ByVal iYearVersion As Integer, Optional ByRef AcVisiblity As Boolean = True) As Boolean
+    Public Overloads Function CreateSW(ByVal iYearVersion As Integer, Optional ByRef bVisible As Boolean = True) As Boolean
         Select Case iYearVersion
             Case 2016
-                Return CreateSW_2016(AcVisiblity)
+                Return CreateSW_2016(bVisible)
             Case 2015
-                Return CreateSW_2015(AcVisiblity)
+                Return CreateSW_2015(bVisible)
             Case 2014
-                Return CreateSW_2014(AcVisiblity)
+                Return CreateSW_2014(bVisible)
             Case 2013
-                Return CreateSW_2013(AcVisiblity)
+                Return CreateSW_2013(bVisible)
             Case 2012
-                Return CreateSW_2012(AcVisiblity)
+                Return CreateSW_2012(bVisible)
             Case 2011
-                Return CreateSW_2011(AcVisiblity)
+                Return CreateSW_2011(bVisible)
             Case 2010
-                Return CreateSW_2010(AcVisiblity)
+                Return CreateSW_2010(bVisible)
             Case 2009
-                Return CreateSW_2009(AcVisiblity)
+                Return CreateSW_2009(bVisible)
             Case 2008
-                Return CreateSW_2008(AcVisiblity)
+                Return CreateSW_2008(bVisible)
             Case 2007
-                Return CreateSW_2007(AcVisiblity)
+                Return CreateSW_2007(bVisible)
             Case 2006
-                Return CreateSW_2006(AcVisiblity)
+                Return CreateSW_2006(bVisible)
             Case Else
                 Return False
         End Select
@@ -391,10 +391,10 @@ Partial Public Class clsSW_LateBind
     End Function
 
     Public Function ActivateDocByName(ByRef sFullName As String)
-        Dim iOption As Integer
-        ' iOption receives the error code from ActivateDoc2 and is then discarded. m_swModelDoc is
+        Dim iErrors As Integer
+        ' iErrors receives the error code from ActivateDoc2 and is then discarded. m_swModelDoc is
         ' replaced by the result even when activation returns Nothing.
-        m_swModelDoc = m_swApp.ActivateDoc2(sFullName, True, iOption)
+        m_swModelDoc = m_swApp.ActivateDoc2(sFullName, True, iErrors)
         Return m_swModelDoc
     End Function
 
@@ -410,11 +410,11 @@ Partial Public Class clsSW_LateBind
 
     Function GetAllOpenDocumentFullNames(ByVal sDummy As String) As String()
         ' Start with an empty String
-        Dim sString() As String
+        Dim sFullNames() As String
         Dim i As Integer = 0
         ' The array always ends with one spare slot. Each visible document fills that slot and
         ' then adds a new one, so the list needs trimming after the loop.
-        ReDim sString(i)
+        ReDim sFullNames(i)
 
         ' Documents are walked with GetFirstDocument and GetNext until GetNext returns Nothing.
         Dim swDoc As Object = m_swApp.GetFirstDocument()
@@ -422,21 +422,21 @@ Partial Public Class clsSW_LateBind
             ' Only visible documents are listed. Invisible documents are walked past but not
             ' added.
             If swDoc.Visible Then
-                sString(UBound(sString)) = swDoc.GetPathName
+                sFullNames(UBound(sFullNames)) = swDoc.GetPathName
                 ' A document that has never been saved has no path, so its title is stored
                 ' instead. Such entries are not full paths and may need handling by the caller.
-                If Len(sString(UBound(sString))) = 0 Then
-                    sString(UBound(sString)) = swDoc.GetTitle
+                If Len(sFullNames(UBound(sFullNames))) = 0 Then
+                    sFullNames(UBound(sFullNames)) = swDoc.GetTitle
                 End If
-                ReDim Preserve sString(UBound(sString) + 1)
+                ReDim Preserve sFullNames(UBound(sFullNames) + 1)
             End If
             swDoc = swDoc.GetNext
         Loop
 
         ' This drops the spare slot left after the last document. With no visible documents the
         ' bound becomes -1, so the caller gets an empty array, not Nothing.
-        ReDim Preserve sString(UBound(sString) - 1)
-        Return sString
+        ReDim Preserve sFullNames(UBound(sFullNames) - 1)
+        Return sFullNames
     End Function
 
 End Class
