@@ -115,7 +115,7 @@ Partial Class Form1
         chkExportFlatPatternDWG.UseVisualStyleBackColor = True
         chkExportFlatPatternDXF.AutoSize = True
         chkExportFlatPatternDXF.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        chkExportFlatPatternDXF.Location = New System.Drawing.Point(26, m_iLoad_List_from_Excel_Auto__Restart_SW_After)
+        chkExportFlatPatternDXF.Location = New System.Drawing.Point(26, 50)
         chkExportFlatPatternDXF.Name = "chkExportFlatPatternDXF"
         chkExportFlatPatternDXF.Size = New System.Drawing.Size(149, 17)
         chkExportFlatPatternDXF.TabIndex = 27
@@ -274,7 +274,7 @@ Partial Class Form1
         chkSaveConfig_PrefixWithFileName.UseVisualStyleBackColor = True
         chkConfigToTif.AutoSize = True
         chkConfigToTif.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        chkConfigToTif.Location = New System.Drawing.Point(508, m_iLoad_List_from_Excel_Auto__Restart_SW_After)
+        chkConfigToTif.Location = New System.Drawing.Point(508, 50)
         chkConfigToTif.Name = "chkConfigToTif"
         chkConfigToTif.Size = New System.Drawing.Size(62, 17)
         chkConfigToTif.TabIndex = 29
@@ -282,7 +282,7 @@ Partial Class Form1
         chkConfigToTif.UseVisualStyleBackColor = True
         chkConfigToVRML.AutoSize = True
         chkConfigToVRML.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        chkConfigToVRML.Location = New System.Drawing.Point(601, m_iLoad_List_from_Excel_Auto__Restart_SW_After)
+        chkConfigToVRML.Location = New System.Drawing.Point(601, 50)
         chkConfigToVRML.Name = "chkConfigToVRML"
         chkConfigToVRML.Size = New System.Drawing.Size(85, 17)
         chkConfigToVRML.TabIndex = 29
@@ -290,7 +290,7 @@ Partial Class Form1
         chkConfigToVRML.UseVisualStyleBackColor = True
         chkConfigToSTL.AutoSize = True
         chkConfigToSTL.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        chkConfigToSTL.Location = New System.Drawing.Point(388, m_iLoad_List_from_Excel_Auto__Restart_SW_After)
+        chkConfigToSTL.Location = New System.Drawing.Point(388, 50)
         chkConfigToSTL.Name = "chkConfigToSTL"
         chkConfigToSTL.Size = New System.Drawing.Size(72, 17)
         chkConfigToSTL.TabIndex = 29
@@ -298,7 +298,7 @@ Partial Class Form1
         chkConfigToSTL.UseVisualStyleBackColor = True
         chkConfigToSTEP.AutoSize = True
         chkConfigToSTEP.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        chkConfigToSTEP.Location = New System.Drawing.Point(253, m_iLoad_List_from_Excel_Auto__Restart_SW_After)
+        chkConfigToSTEP.Location = New System.Drawing.Point(253, 50)
         chkConfigToSTEP.Name = "chkConfigToSTEP"
         chkConfigToSTEP.Size = New System.Drawing.Size(90, 17)
         chkConfigToSTEP.TabIndex = 29
@@ -306,7 +306,7 @@ Partial Class Form1
         chkConfigToSTEP.UseVisualStyleBackColor = True
         chkProEConfigToProEPart.AutoSize = True
         chkProEConfigToProEPart.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        chkProEConfigToProEPart.Location = New System.Drawing.Point(138, m_iLoad_List_from_Excel_Auto__Restart_SW_After)
+        chkProEConfigToProEPart.Location = New System.Drawing.Point(138, 50)
         chkProEConfigToProEPart.Name = "chkProEConfigToProEPart"
         chkProEConfigToProEPart.Size = New System.Drawing.Size(99, 17)
         chkProEConfigToProEPart.TabIndex = 29
@@ -314,7 +314,7 @@ Partial Class Form1
         chkProEConfigToProEPart.UseVisualStyleBackColor = True
         chkConfigToParasolid.AutoSize = True
         chkConfigToParasolid.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        chkConfigToParasolid.Location = New System.Drawing.Point(21, m_iLoad_List_from_Excel_Auto__Restart_SW_After)
+        chkConfigToParasolid.Location = New System.Drawing.Point(21, 50)
         chkConfigToParasolid.Name = "chkConfigToParasolid"
         chkConfigToParasolid.Size = New System.Drawing.Size(99, 17)
         chkConfigToParasolid.TabIndex = 29
@@ -551,7 +551,7 @@ Partial Class Form1
         chkFront.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         chkFront.Location = New System.Drawing.Point(64, 22)
         chkFront.Name = "chkFront"
-        chkFront.Size = New System.Drawing.Size(m_iLoad_List_from_Excel_Auto__Restart_SW_After, 17)
+        chkFront.Size = New System.Drawing.Size(50, 17)
         chkFront.TabIndex = 36
         chkFront.Text = "Front"
         chkFront.UseVisualStyleBackColor = True

@@ -677,7 +677,7 @@ Partial Class Form1
         'Label5
         '
         Me.Label5.AutoSize = True
-        Me.Label5.Location = New System.Drawing.Point(227, m_iLoad_List_from_Excel_Auto__Restart_SW_After)
+        Me.Label5.Location = New System.Drawing.Point(227, 50)
         Me.Label5.Name = "Label5"
         Me.Label5.Size = New System.Drawing.Size(69, 13)
         Me.Label5.TabIndex = 20
@@ -686,7 +686,7 @@ Partial Class Form1
         'Label4
         '
         Me.Label4.AutoSize = True
-        Me.Label4.Location = New System.Drawing.Point(117, m_iLoad_List_from_Excel_Auto__Restart_SW_After)
+        Me.Label4.Location = New System.Drawing.Point(117, 50)
         Me.Label4.Name = "Label4"
         Me.Label4.Size = New System.Drawing.Size(71, 13)
         Me.Label4.TabIndex = 20
@@ -695,7 +695,7 @@ Partial Class Form1
         'Label3
         '
         Me.Label3.AutoSize = True
-        Me.Label3.Location = New System.Drawing.Point(10, m_iLoad_List_from_Excel_Auto__Restart_SW_After)
+        Me.Label3.Location = New System.Drawing.Point(10, 50)
         Me.Label3.Name = "Label3"
         Me.Label3.Size = New System.Drawing.Size(78, 13)
         Me.Label3.TabIndex = 20
@@ -809,7 +809,7 @@ Partial Class Form1
         'Label58
         '
         Me.Label58.AutoSize = True
-        Me.Label58.Location = New System.Drawing.Point(228, m_iLoad_List_from_Excel_Auto__Restart_SW_After)
+        Me.Label58.Location = New System.Drawing.Point(228, 50)
         Me.Label58.Name = "Label58"
         Me.Label58.Size = New System.Drawing.Size(69, 13)
         Me.Label58.TabIndex = 20
@@ -818,7 +818,7 @@ Partial Class Form1
         'Label59
         '
         Me.Label59.AutoSize = True
-        Me.Label59.Location = New System.Drawing.Point(118, m_iLoad_List_from_Excel_Auto__Restart_SW_After)
+        Me.Label59.Location = New System.Drawing.Point(118, 50)
         Me.Label59.Name = "Label59"
         Me.Label59.Size = New System.Drawing.Size(71, 13)
         Me.Label59.TabIndex = 20
@@ -827,7 +827,7 @@ Partial Class Form1
         'Label60
         '
         Me.Label60.AutoSize = True
-        Me.Label60.Location = New System.Drawing.Point(11, m_iLoad_List_from_Excel_Auto__Restart_SW_After)
+        Me.Label60.Location = New System.Drawing.Point(11, 50)
         Me.Label60.Name = "Label60"
         Me.Label60.Size = New System.Drawing.Size(78, 13)
         Me.Label60.TabIndex = 20
