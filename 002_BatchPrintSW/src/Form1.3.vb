@@ -31,7 +31,7 @@ Partial Public Class Form1
         txtFileCountBeforeRestartSW.Visible = False
         txtSWPath.Visible = False
 
-        'From the menu, we can popup the HelpAndVersion and frmAdvancedOptions forms but we only show those options after the user has clicked "Show All Options"
+        'From the menu, we can popup the HelpAndVersion and frmOptions forms but we only show those options after the user has clicked "Show All Options"
         btnOptions.Visible = False
 
         ' The lblHide handlers are called directly with Nothing for sender and e, so they must not
@@ -59,11 +59,11 @@ Partial Public Class Form1
             optFileLocationInExcelLoadList.Checked = True
         End If
 
-        ' X = 0 - 2 = -2 shifts each panel two pixels past the left edge of its container, while Y
+        ' X = -2 shifts each panel two pixels past the left edge of its container, while Y
         ' keeps its designer value.
-        TableLayoutPanel1.Location = New Point(0 - 2, TableLayoutPanel1.Location.Y)
-        TableLayoutPanel2.Location = New Point(0 - 2, TableLayoutPanel2.Location.Y)
-        TableLayoutPanel3.Location = New Point(0 - 2, TableLayoutPanel3.Location.Y)
+        TableLayoutPanel1.Location = New Point(-2, TableLayoutPanel1.Location.Y)
+        TableLayoutPanel2.Location = New Point(-2, TableLayoutPanel2.Location.Y)
+        TableLayoutPanel3.Location = New Point(-2, TableLayoutPanel3.Location.Y)
 
         'Get the command line arguments
         Dim args() As String = Environment.GetCommandLineArgs()

@@ -58,9 +58,8 @@ Partial Public Class Form1
 
 
             m_cBatch = New clsBatch(Me)
-            Dim sTemp As String
-            For Each sTemp In System.Drawing.Printing.PrinterSettings.InstalledPrinters
-                Me.lstPlotDevices.Items.Add(sTemp)
+            For Each sPrinterName As String In System.Drawing.Printing.PrinterSettings.InstalledPrinters
+                Me.lstPlotDevices.Items.Add(sPrinterName)
             Next
 
             ' Assigning Text selects the list item whose text matches, so any selection change

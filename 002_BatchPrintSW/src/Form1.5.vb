@@ -53,7 +53,7 @@ Partial Public Class Form1
         frm.ShowDialog()
         ' The dialog passes the chosen workbook back through its Tag; Nothing means no choice
         ' was made.
-        If frm.Tag Is Nothing = False Then
+        If frm.Tag IsNot Nothing Then
             txtReadDataFromFile.Text = frm.Tag.ToString
         End If
         frm.Dispose()
@@ -274,11 +274,11 @@ Partial Public Class Form1
         ResetInterface()
     End Sub
 
-    Private Sub RecursiveSearch(ByVal sPath As String, ByVal strPattern As String, ByRef m_sAllFileNames() As String)
+    Private Sub RecursiveSearch(ByVal sPath As String, ByVal strPattern As String, ByRef sFileNames() As String)
         'Look at every directory in sPath and its subdirectories.
         'sPath = folder to start looking for files.
         'strPattern = type of file to look for.
-        'm_sAllFileNames = returns list of filenames and paths found.
+        'sFileNames = returns list of filenames and paths found.
         Application.DoEvents()
         ' Cancelling sets the button text back to "Exit", so this check is how a search stops;
         ' DoEvents above lets the click be processed between folders.
@@ -297,8 +297,8 @@ Partial Public Class Form1
                 With fi.FileInfo
                     ' The array grows by one slot per file and index 0 is left empty by the
                     ' caller, so found names start at index 1.
-                    ReDim Preserve m_sAllFileNames(m_sAllFileNames.Length)
-                    m_sAllFileNames(m_sAllFileNames.Length - 1) = .DirectoryName & "\" & .Name
+                    ReDim Preserve sFileNames(sFileNames.Length)
+                    sFileNames(sFileNames.Length - 1) = .DirectoryName & "\" & .Name
                 End With
             Next
 
@@ -306,7 +306,7 @@ Partial Public Class Form1
             ' folders not yet visited.
             If chkUseSubFolders.CheckState = Windows.Forms.CheckState.Checked Then
                 For Each d As String In directories
-                    RecursiveSearch(d, strPattern, m_sAllFileNames)
+                    RecursiveSearch(d, strPattern, sFileNames)
                 Next
             End If
         Catch
@@ -441,19 +441,19 @@ Partial Public Class Form1
         ElseIf Me.tabAction.SelectedTab.Text = "BarCodes" Then
             ' The list is filled only once, on the first visit to this tab.
             If Me.cboBarCodes_Type.Items.Count = 0 Then
-                Dim dtSaveType As DataTable = New DataTable
-                dtSaveType.Columns.Add("User_Code")
-                dtSaveType.Columns.Add("Internal_Code")
-                dtSaveType.Rows.Add(New Object() {"Code 39", 4})
-                dtSaveType.Rows.Add(New Object() {"Code 128", 16})
-                dtSaveType.Rows.Add(New Object() {"PDF 417", 1024})
-                dtSaveType.Rows.Add(New Object() {"QR code", 2048})
+                Dim dtBarcodeTypes As DataTable = New DataTable
+                dtBarcodeTypes.Columns.Add("User_Code")
+                dtBarcodeTypes.Columns.Add("Internal_Code")
+                dtBarcodeTypes.Rows.Add(New Object() {"Code 39", CInt(ZXing.BarcodeFormat.CODE_39)})
+                dtBarcodeTypes.Rows.Add(New Object() {"Code 128", CInt(ZXing.BarcodeFormat.CODE_128)})
+                dtBarcodeTypes.Rows.Add(New Object() {"PDF 417", CInt(ZXing.BarcodeFormat.PDF_417)})
+                dtBarcodeTypes.Rows.Add(New Object() {"QR code", CInt(ZXing.BarcodeFormat.QR_CODE)})
                 Me.cboBarCodes_Type.DisplayMember = "User_Code"
                 Me.cboBarCodes_Type.ValueMember = "Internal_Code"
                 ' Binding a DataSource changes the selected item, so the text held before
                 ' binding is saved here and its item selected after (none for an empty text).
                 Dim s As String = Me.cboBarCodes_Type.Text
-                Me.cboBarCodes_Type.DataSource = dtSaveType
+                Me.cboBarCodes_Type.DataSource = dtBarcodeTypes
                 Me.cboBarCodes_Type.SelectedIndex = Me.cboBarCodes_Type.FindStringExact(s)
                 ' Called with Nothing so that the dependent fields refresh for the restored
                 ' barcode type.
@@ -540,7 +540,7 @@ Partial Public Class Form1
     End Sub
     Private Sub chkSaveToJPG_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkSaveToJPG.MouseHover
     End Sub
-    Private Sub chkSaveToPDF_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkConvert_ToPDF.MouseHover
+    Private Sub chkConvert_ToPDF_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkConvert_ToPDF.MouseHover
     End Sub
     Private Sub chkSaveToSTL_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkSaveToSTL.MouseHover
         Me.ToolTip1.SetToolTip(Me.chkSaveToSTL, m_cBatch.GetSTL_Settings)

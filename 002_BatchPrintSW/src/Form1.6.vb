@@ -28,7 +28,7 @@ Partial Public Class Form1
     ''' the same rule.
     ''' </summary>
     Private Sub btnExportFlatPatternUseFolder_Click(sender As System.Object, e As System.EventArgs) Handles btnExportFlatPatternUseFolder.Click
-        Dim fileChooser As DialogResult
+        Dim result As DialogResult
         Dim sPath As String
 
         sPath = txtExportFlatPatternUseFolder.Text
@@ -39,8 +39,8 @@ Partial Public Class Form1
             FolderBrowserDialog1.SelectedPath = sPath
         End If
         FolderBrowserDialog1.Description = "Select a Folder"
-        fileChooser = FolderBrowserDialog1.ShowDialog()
-        If fileChooser = Windows.Forms.DialogResult.OK Then
+        result = FolderBrowserDialog1.ShowDialog()
+        If result = Windows.Forms.DialogResult.OK Then
             sPath = FolderBrowserDialog1.SelectedPath
             If Mid(sPath, Len(sPath), 1) <> "\" Then sPath = FolderBrowserDialog1.SelectedPath & "\"
             txtExportFlatPatternUseFolder.Text = sPath
@@ -55,7 +55,7 @@ Partial Public Class Form1
             'dans Excel, c'est la méthode la plus efficace qui donne
             'les données tabulées:
             Dim table As DataTable
-            table = GetTableFromRtfString(Clipboard.GetText(TextDataFormat.Rtf).ToString())
+            table = GetTableFromRtfString(Clipboard.GetText(TextDataFormat.Rtf))
 
             For Each row As DataRow In table.Rows
                 For Each column As DataColumn In table.Columns
@@ -262,7 +262,7 @@ Partial Public Class Form1
 #End Region
 
     Private Sub btnSaveConfig_UseFolder_Click(sender As System.Object, e As System.EventArgs) Handles btnSaveConfig_UseFolder.Click
-        Dim fileChooser As DialogResult
+        Dim result As DialogResult
         Dim sPath As String
 
         sPath = txtSaveConfig_UseFolder.Text
@@ -273,8 +273,8 @@ Partial Public Class Form1
             FolderBrowserDialog1.SelectedPath = sPath
         End If
         FolderBrowserDialog1.Description = "Select a Folder"
-        fileChooser = FolderBrowserDialog1.ShowDialog()
-        If fileChooser = Windows.Forms.DialogResult.OK Then
+        result = FolderBrowserDialog1.ShowDialog()
+        If result = Windows.Forms.DialogResult.OK Then
             sPath = FolderBrowserDialog1.SelectedPath
             If Mid(sPath, Len(sPath), 1) <> "\" Then sPath = FolderBrowserDialog1.SelectedPath & "\"
             txtSaveConfig_UseFolder.Text = sPath
@@ -282,7 +282,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub btnSaveConfigAsDrawings_UseFolder_Click(sender As System.Object, e As System.EventArgs) Handles btnSaveConfigAsDrawings_UseFolder.Click
-        Dim fileChooser As DialogResult
+        Dim result As DialogResult
         Dim sPath As String
 
         sPath = txtSaveConfigAsDrawings_UseFolder.Text
@@ -293,8 +293,8 @@ Partial Public Class Form1
             FolderBrowserDialog1.SelectedPath = sPath
         End If
         FolderBrowserDialog1.Description = "Select a Folder"
-        fileChooser = FolderBrowserDialog1.ShowDialog()
-        If fileChooser = Windows.Forms.DialogResult.OK Then
+        result = FolderBrowserDialog1.ShowDialog()
+        If result = Windows.Forms.DialogResult.OK Then
             sPath = FolderBrowserDialog1.SelectedPath
             If Mid(sPath, Len(sPath), 1) <> "\" Then sPath = FolderBrowserDialog1.SelectedPath & "\"
             txtSaveConfigAsDrawings_UseFolder.Text = sPath
@@ -302,7 +302,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub btnView_UseFolder_Click(sender As System.Object, e As System.EventArgs) Handles btnView_UseFolder.Click
-        Dim fileChooser As DialogResult
+        Dim result As DialogResult
         Dim sPath As String
 
         sPath = txtView_UseFolder.Text
@@ -313,8 +313,8 @@ Partial Public Class Form1
             FolderBrowserDialog1.SelectedPath = sPath
         End If
         FolderBrowserDialog1.Description = "Select a Folder"
-        fileChooser = FolderBrowserDialog1.ShowDialog()
-        If fileChooser = Windows.Forms.DialogResult.OK Then
+        result = FolderBrowserDialog1.ShowDialog()
+        If result = Windows.Forms.DialogResult.OK Then
             sPath = FolderBrowserDialog1.SelectedPath
             If Mid(sPath, Len(sPath), 1) <> "\" Then sPath = FolderBrowserDialog1.SelectedPath & "\"
             txtView_UseFolder.Text = sPath
@@ -428,14 +428,9 @@ Partial Public Class Form1
 
 #End Region
 
-#Region "Replace"
+#Region "Dependents"
 
     Private Sub btnFileSelection_List_Dependents_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFileSelection_List_Dependents.Click
-        Dim sModelPathDocName As String
-        Dim fileChooser As DialogResult
-        Dim sModelPath As String
-        Dim sRefModelPathDocName As String
-        Dim iCounter As Integer
 
         UserDGV_FileSelection_Dependents.DataGridView1.Columns.Clear()
 
@@ -453,21 +448,21 @@ Partial Public Class Form1
             Return
         End If
         'Puis ajouter les dépendences
-        Dim MyDataTable As DataTable
-        MyDataTable = New DataTable()
-        MyDataTable.Columns.Add("Sel.", GetType(Boolean))
-        MyDataTable.Columns.Add("Path and File Name", GetType(String))
-        MyDataTable.Columns.Add("Status", GetType(String))
-        MyDataTable.Columns.Add("Dependency Name", GetType(String))
-        MyDataTable.Columns.Add("Dependency File", GetType(String))
+        Dim dtDependents As DataTable
+        dtDependents = New DataTable()
+        dtDependents.Columns.Add("Sel.", GetType(Boolean))
+        dtDependents.Columns.Add("Path and File Name", GetType(String))
+        dtDependents.Columns.Add("Status", GetType(String))
+        dtDependents.Columns.Add("Dependency Name", GetType(String))
+        dtDependents.Columns.Add("Dependency File", GetType(String))
         ' The same table is shown in the grid and stored as dtFiles for the batch.
-        m_cBatch.FileSelection_List_Dependents(Me, m_cBatch.GetActiveDocumentFullName, MyDataTable)
-        m_cBatch.dtFiles = MyDataTable
+        m_cBatch.FileSelection_List_Dependents(Me, m_cBatch.GetActiveDocumentFullName, dtDependents)
+        m_cBatch.dtFiles = dtDependents
 
         UserDGV_FileSelection_Dependents.DataGridView1.AutoGenerateColumns = True
         UserDGV_FileSelection_Dependents.DataGridView1.AllowUserToAddRows = False
         UserDGV_FileSelection_Dependents.DataGridView1.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
-        UserDGV_FileSelection_Dependents.DataGridView1.DataSource = MyDataTable
+        UserDGV_FileSelection_Dependents.DataGridView1.DataSource = dtDependents
 
         ' These indices follow the order the columns were added: 0 is the checkbox, 1 the path, 2
         ' the status (hidden), 3 and 4 the dependency name and file.
@@ -502,8 +497,7 @@ Partial Public Class Form1
 #Region "Load_List_from_Excel_Auto"
 
     Private Sub btnLoad_List_from_Excel_Auto__Select_Folder_Click(sender As System.Object, e As System.EventArgs) Handles btnLoad_List_from_Excel_Auto__Select_Folder.Click
-        Dim fileChooser As DialogResult
-        Dim sPath As String
+        Dim result As DialogResult
 
         FolderBrowserDialog1.ShowNewFolderButton = True
         If Len(txtLoad_List_from_Excel_Auto__Select_Folder.Text) = 0 Then
@@ -512,16 +506,15 @@ Partial Public Class Form1
             FolderBrowserDialog1.SelectedPath = txtLoad_List_from_Excel_Auto__Select_Folder.Text
         End If
         FolderBrowserDialog1.Description = "Select a Folder"
-        fileChooser = FolderBrowserDialog1.ShowDialog()
-        If fileChooser = Windows.Forms.DialogResult.OK Then
+        result = FolderBrowserDialog1.ShowDialog()
+        If result = Windows.Forms.DialogResult.OK Then
             txtLoad_List_from_Excel_Auto__Select_Folder.Text = FolderBrowserDialog1.SelectedPath
             txtLoad_List_from_Excel_Auto__Select_Folder.Text = clsUtil.Path_FixTrailingSeparator(FolderBrowserDialog1.SelectedPath, "")
         End If
     End Sub
 
     Private Sub btnLoad_List_from_Excel_Auto__Select_Folder_Move_Excel_Click(sender As System.Object, e As System.EventArgs) Handles btnLoad_List_from_Excel_Auto__Select_Folder_Move_Excel.Click
-        Dim fileChooser As DialogResult
-        Dim sPath As String
+        Dim result As DialogResult
 
         FolderBrowserDialog1.ShowNewFolderButton = True
         If Len(txtLoad_List_from_Excel_Auto__Move_Excel_After.Text) = 0 Then
@@ -530,8 +523,8 @@ Partial Public Class Form1
             FolderBrowserDialog1.SelectedPath = txtLoad_List_from_Excel_Auto__Move_Excel_After.Text
         End If
         FolderBrowserDialog1.Description = "Select a Folder"
-        fileChooser = FolderBrowserDialog1.ShowDialog()
-        If fileChooser = Windows.Forms.DialogResult.OK Then
+        result = FolderBrowserDialog1.ShowDialog()
+        If result = Windows.Forms.DialogResult.OK Then
             txtLoad_List_from_Excel_Auto__Move_Excel_After.Text = FolderBrowserDialog1.SelectedPath
             txtLoad_List_from_Excel_Auto__Move_Excel_After.Text = clsUtil.Path_FixTrailingSeparator(FolderBrowserDialog1.SelectedPath, "")
         End If
@@ -592,10 +585,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Load_List_from_Excel_Auto__Start_Batch(sExcelFilePathAndName As String)
         Dim bBatchStarted As Boolean
-        Dim MyDataTable As DataTable
-        Dim MyDataTable2 As DataTable
-        Dim MyDataTable3 As DataTable
-        Dim l_iRow As Integer
+        Dim dtFiles As DataTable
 
         bBatchStarted = False
         Try
@@ -606,17 +596,13 @@ Partial Public Class Form1
             ToolStripStatusLabel1.BackColor = System.Drawing.Color.Red
             Me.Cursor = Cursors.WaitCursor
             Application.DoEvents()
-
-            MyDataTable3 = Nothing
-            MyDataTable2 = Nothing
-            MyDataTable = Nothing
+            dtFiles = Nothing
             ' Sheet number, lookup column and start row are passed as the raw text box strings.
-            MyDataTable = clsExcel.ReadCellsFromExcelFile(sExcelFilePathAndName, txtLoad_List_from_Excel_Auto__ReadSheetNumber.Text, txtLoad_List_from_Excel_Auto__ReadLookUpColumn.Text, txtLoad_List_from_Excel_Auto__ReadStartAtRow.Text)
-            l_iRow = 0
-            If Not MyDataTable Is Nothing Then
+            dtFiles = clsExcel.ReadCellsFromExcelFile(sExcelFilePathAndName, txtLoad_List_from_Excel_Auto__ReadSheetNumber.Text, txtLoad_List_from_Excel_Auto__ReadLookUpColumn.Text, txtLoad_List_from_Excel_Auto__ReadStartAtRow.Text)
+            If Not dtFiles Is Nothing Then
                 ' The batch reads its file list from dtFiles, so this must be set before
                 ' StartBatchPrint.
-                m_cBatch.dtFiles = MyDataTable
+                m_cBatch.dtFiles = dtFiles
 
                 'Ensure SolidWorks is started
                 If bBatchStarted = False Then

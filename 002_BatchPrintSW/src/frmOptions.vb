@@ -45,7 +45,7 @@ Public Class frmOptions
     ''' btnOK has DialogResult Cancel, so both OK and the close box come through here and save the
     ''' settings.
     ''' </summary>
-    Private Sub MainForm_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmOptions_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         m_cMainFormSettings.SaveFormSettings(Me)
         GC.Collect()
         Base.clsLogToFile.WriteToErrorLog(Base.clsLogToFile.Title.TOC_HEADING, "", "") ' Write End to Log.

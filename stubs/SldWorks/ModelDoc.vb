@@ -261,7 +261,7 @@ Public Class ModelDoc2
 
     Public Function GetConfigurationNames() As Object
         If m_lConfigs.Count = 0 Then Return Nothing
-        Return CType(m_lConfigs.ToArray, Object())
+        Return m_lConfigs.ToArray
     End Function
 
     Public Function GetConfigurationCount() As Integer
