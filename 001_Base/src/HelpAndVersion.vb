@@ -27,9 +27,7 @@ Public Class HelpAndVersion
 
         m_sThis_Program_Version = My.Application.Info.Version.Major.ToString() & "." & My.Application.Info.Version.Minor.ToString()
 
-        ' The versions are compared as numbers, part by part. For example "1.10" is newer than "1.9".
-        Dim oWebVersion As System.Version = Nothing
-        If m_sWeb_Program_Version <> "" AndAlso System.Version.TryParse(m_sWeb_Program_Version, oWebVersion) AndAlso oWebVersion > New System.Version(m_sThis_Program_Version) Then
+        If IsWebVersionNewer() Then
             ' ========================================================================
             ' SHOW AVAILABLE UPDATE & CHANGE INFO
             clsGradients.PaintControl(btnHelp, System.Drawing.Color.OrangeRed, System.Drawing.Color.White)
@@ -63,16 +61,24 @@ Public Class HelpAndVersion
 
     Private Sub btnHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnHelp.Click
 
-        ' This test matches the one in Check, so the download opens exactly when the button was
-        ' flagged as newer.
-        Dim oWebVersion As System.Version = Nothing
-        If m_sWeb_Program_Version <> "" AndAlso System.Version.TryParse(m_sWeb_Program_Version, oWebVersion) AndAlso oWebVersion > New System.Version(m_sThis_Program_Version) Then
+        ' Check flags the button with the same test, so the download opens exactly when the
+        ' button was flagged as newer.
+        If IsWebVersionNewer() Then
             Process.Start(m_sPathAndFileName & ".zip")
         Else
             Process.Start("http://www.britevio.com")
         End If
 
     End Sub
+
+    ''' <summary>
+    ''' True when the version read from the XML file is newer than this build's. The versions are
+    ''' compared as numbers, part by part: for example "1.10" is newer than "1.9".
+    ''' </summary>
+    Private Function IsWebVersionNewer() As Boolean
+        Dim oWebVersion As System.Version = Nothing
+        Return m_sWeb_Program_Version <> "" AndAlso System.Version.TryParse(m_sWeb_Program_Version, oWebVersion) AndAlso oWebVersion > New System.Version(m_sThis_Program_Version)
+    End Function
 
     Public Sub ParsingUsingXmlDocument(ByVal sPathAndFileName As String, ByRef sProgram_Version As String, ByRef sProgram_Change_Info As String)
         Try
